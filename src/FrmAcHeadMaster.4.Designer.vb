@@ -1,0 +1,53 @@
+Partial Class FrmAcHeadMaster
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents LblPhone As System.Windows.Forms.Label
+    Public WithEvents LblCellNo As System.Windows.Forms.Label
+    Public WithEvents LblPincode As System.Windows.Forms.Label
+    Public WithEvents LblCity As System.Windows.Forms.Label
+    Public WithEvents LblArea As System.Windows.Forms.Label
+    Public WithEvents LblDoorNo As System.Windows.Forms.Label
+    Public WithEvents LblAddress As System.Windows.Forms.Label
+    Public WithEvents LblName As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents LblCo As System.Windows.Forms.Label
+    Public WithEvents TxtPurity As System.Windows.Forms.TextBox
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents TxtPanNo As System.Windows.Forms.TextBox
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents ChkDelete As System.Windows.Forms.CheckBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents SkTimer As System.Windows.Forms.Timer
+    Public WithEvents ChkGroupFilter As System.Windows.Forms.CheckBox
+    Public WithEvents CboAreaMaster As System.Windows.Forms.ComboBox
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents TxtLicenseNo6 As System.Windows.Forms.TextBox
+    Public WithEvents Label31 As System.Windows.Forms.Label
+    Public WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Public WithEvents Label30 As System.Windows.Forms.Label
+    Public WithEvents TxtLicenseNo4 As System.Windows.Forms.TextBox
+    Public WithEvents Label29 As System.Windows.Forms.Label
+    Public WithEvents TxtLicenseNo3 As System.Windows.Forms.TextBox
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Public WithEvents TxtLicenseNo2 As System.Windows.Forms.TextBox
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents TxtLicenseNo1 As System.Windows.Forms.TextBox
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Public WithEvents TxtLicenseName2 As System.Windows.Forms.TextBox
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Public WithEvents TxtLicenseName1 As System.Windows.Forms.TextBox
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents TxtTnGstNo As System.Windows.Forms.TextBox
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents CboLocal As System.Windows.Forms.ComboBox
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents TxtLicenseNo5 As System.Windows.Forms.TextBox
+    Public WithEvents CboSubLedger As System.Windows.Forms.ComboBox
+    Public WithEvents Label32 As System.Windows.Forms.Label
+    Public WithEvents CboOpeningType As System.Windows.Forms.ComboBox
+End Class

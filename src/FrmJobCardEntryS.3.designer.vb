@@ -1,0 +1,49 @@
+Partial Class FrmJobCardEntryS
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents LblPincode As System.Windows.Forms.Label
+    Friend WithEvents DtpToDate As System.Windows.Forms.DateTimePicker
+    Public WithEvents LblArea As System.Windows.Forms.Label
+    Public WithEvents LblDoorNo As System.Windows.Forms.Label
+    Public WithEvents LblCo As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Msf As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents LblUserName As System.Windows.Forms.Label
+    Public WithEvents Label53 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CboModel As System.Windows.Forms.ComboBox
+    Friend WithEvents DtpFrDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents TxtEstAmount As System.Windows.Forms.TextBox
+    Friend WithEvents DtpRDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DtpDueDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cusflx As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TxtJobCardNo As System.Windows.Forms.TextBox
+    Friend WithEvents DtpTranDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TxtFineness As System.Windows.Forms.TextBox
+    Friend WithEvents TxtModel As System.Windows.Forms.TextBox
+    Friend WithEvents FrameCustomer As System.Windows.Forms.GroupBox
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label54 As System.Windows.Forms.Label
+    Public WithEvents LblAddress As System.Windows.Forms.Label
+    Friend WithEvents CboIMEINo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents CboStaff As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtAdvance As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents CboRemarks As System.Windows.Forms.ComboBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents CboCompalaints As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents TxtSNo As System.Windows.Forms.TextBox
+    Friend WithEvents SKPrintDialog As System.Windows.Forms.PrintDialog
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TxtBookNo As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class FrmSecurity
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SkTimer As System.Windows.Forms.Timer
+    Friend WithEvents Cbo2 As System.Windows.Forms.ComboBox
+    Public WithEvents CmdEdit As System.Windows.Forms.Button
+    Public WithEvents CmdDelete As System.Windows.Forms.Button
+    Friend WithEvents CmdCopyUser As System.Windows.Forms.Button
+    Public WithEvents CmdView As System.Windows.Forms.Button
+    Friend WithEvents LblView As System.Windows.Forms.Label
+    Friend WithEvents Cbo1 As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Public WithEvents CmdSave As System.Windows.Forms.Button
+    Public WithEvents CmdExit As System.Windows.Forms.Button
+    Public WithEvents cmdMain As System.Windows.Forms.Button
+    Friend WithEvents LblExit As System.Windows.Forms.Label
+    Friend WithEvents LblDelete As System.Windows.Forms.Label
+    Friend WithEvents LblEdit As System.Windows.Forms.Label
+    Public WithEvents CmdAdd As System.Windows.Forms.Button
+    Friend WithEvents LblAdd As System.Windows.Forms.Label
+    Friend WithEvents LblSave As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Cbocopyuser As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblUserCode As System.Windows.Forms.Label
+    Public WithEvents cmdPwdClear As System.Windows.Forms.Button
+    Friend WithEvents lblUserName As System.Windows.Forms.Label
+    Friend WithEvents TxtOper_Pass As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents LblTrans As System.Windows.Forms.Label
+    Friend WithEvents CboActive As System.Windows.Forms.ComboBox
+    Friend WithEvents CmdGenerate As System.Windows.Forms.Button
+    Friend WithEvents DataProduct As System.Windows.Forms.DataGridView
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents CboAccess As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents CboVisible As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CboOperator As System.Windows.Forms.ComboBox
+    Friend WithEvents Cbo3 As System.Windows.Forms.ListView
+    Friend WithEvents DtptoDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents PanelSavMast As System.Windows.Forms.GroupBox
+    Friend WithEvents DtpFrDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents cmdOperLogRelease As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents FrameRate As System.Windows.Forms.GroupBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Msf As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmTamil
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox358 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox359 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox360 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox361 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox362 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox363 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox364 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox365 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox366 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox367 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox368 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox369 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox370 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox371 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox372 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox373 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox374 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox375 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox376 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox377 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox378 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox379 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox380 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox381 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox382 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox383 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox384 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox385 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox386 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox387 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox388 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox389 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox390 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox391 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox392 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox393 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox394 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox395 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox396 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox397 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox398 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox399 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox400 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox401 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox402 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox403 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox404 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox405 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox406 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox407 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmTamil
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox408 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox409 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox410 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox411 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox412 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox413 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox414 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox415 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox416 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox417 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox418 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox419 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox420 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox421 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox422 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox423 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox424 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox425 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox426 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox427 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox428 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox429 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox430 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox431 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox432 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox433 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox434 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox435 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox436 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox437 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox438 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox439 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox440 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox441 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox442 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox443 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox444 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox445 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox446 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox447 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox448 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox300 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox301 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox302 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox303 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox304 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox305 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox306 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox307 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox308 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmTamil
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox309 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox310 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox311 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox312 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox313 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox314 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox315 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox316 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox317 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox318 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox319 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox320 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox321 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox322 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox261 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox262 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox263 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox264 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox265 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox266 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox267 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox268 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox269 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox270 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox271 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox272 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox273 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox274 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox275 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox276 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox277 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox278 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox279 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox280 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox281 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox282 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox283 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox284 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox285 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox286 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox287 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox288 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox289 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox290 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox291 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox292 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox293 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox295 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox296 As System.Windows.Forms.TextBox
+End Class

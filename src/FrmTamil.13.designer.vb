@@ -1,0 +1,54 @@
+Partial Class FrmTamil
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox147 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox148 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox149 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox150 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox151 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox152 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox153 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox154 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox155 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox156 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox157 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox158 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox159 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox160 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox161 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox162 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox163 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox164 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox165 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox166 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox167 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox168 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox169 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox170 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox171 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox172 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox173 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox174 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox175 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox176 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox177 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox178 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox179 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox180 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox181 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox182 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox183 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox184 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox185 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox186 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox187 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox188 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox189 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox190 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox191 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox192 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox193 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox194 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox195 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox196 As System.Windows.Forms.TextBox
+End Class

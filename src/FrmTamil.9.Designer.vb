@@ -1,0 +1,53 @@
+Partial Class FrmTamil
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox449 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox450 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox451 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox452 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox453 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox454 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox455 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox456 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox457 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox458 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox459 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox460 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox461 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox462 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox323 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox324 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox325 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox326 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox327 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox328 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox329 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox330 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox331 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox332 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox333 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox334 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox335 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox336 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox337 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox338 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox339 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox340 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox341 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox342 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox343 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox344 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox345 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox346 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox347 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox348 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox349 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox350 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox351 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox352 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox353 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox354 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox355 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox356 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox357 As System.Windows.Forms.TextBox
+End Class

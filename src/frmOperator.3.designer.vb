@@ -1,0 +1,57 @@
+Partial Class frmOperator
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents TxtCellNo As System.Windows.Forms.TextBox
+    Public WithEvents LblCellNo As System.Windows.Forms.Label
+    Public WithEvents LblPincode As System.Windows.Forms.Label
+    Public WithEvents LblCity As System.Windows.Forms.Label
+    Public WithEvents LblArea As System.Windows.Forms.Label
+    Public WithEvents LblDoorNo As System.Windows.Forms.Label
+    Public WithEvents LblAddress As System.Windows.Forms.Label
+    Public WithEvents LblSo As System.Windows.Forms.Label
+    Public WithEvents LblCo As System.Windows.Forms.Label
+    Friend WithEvents TxtUser_Pass As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents PanMain As System.Windows.Forms.Panel
+    Friend WithEvents CmdView As System.Windows.Forms.Button
+    Friend WithEvents CmdSave As System.Windows.Forms.Button
+    Friend WithEvents CmdExit As System.Windows.Forms.Button
+    Friend WithEvents CmdAdd As System.Windows.Forms.Button
+    Friend WithEvents lblnew As System.Windows.Forms.Label
+    Friend WithEvents lblExit As System.Windows.Forms.Label
+    Friend WithEvents lblView As System.Windows.Forms.Label
+    Friend WithEvents lblSave As System.Windows.Forms.Label
+    Friend WithEvents imgexit As System.Windows.Forms.PictureBox
+    Friend WithEvents imgview As System.Windows.Forms.PictureBox
+    Friend WithEvents imgsave As System.Windows.Forms.PictureBox
+    Friend WithEvents imgadd As System.Windows.Forms.PictureBox
+    Friend WithEvents TxtOper_Pass As System.Windows.Forms.TextBox
+    Friend WithEvents TxtOper_Name As System.Windows.Forms.TextBox
+    Friend WithEvents TxtOper_Code As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents SkTimer As System.Windows.Forms.Timer
+    Friend WithEvents PhotoPicture1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Public WithEvents cmdFile As System.Windows.Forms.Button
+    Public WithEvents cmdSnap As System.Windows.Forms.Button
+    Public WithEvents cmdphotoclear As System.Windows.Forms.Button
+    Public WithEvents cmdCamara As System.Windows.Forms.Button
+    Public WithEvents cmdCloseCamara As System.Windows.Forms.Button
+    Friend WithEvents PhotoPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents TxtPictPath As System.Windows.Forms.TextBox
+    Friend WithEvents SKOpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SKSaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents CboAgent As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents TxtCommPer As System.Windows.Forms.TextBox
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents TxtShName As System.Windows.Forms.TextBox
+    Friend WithEvents FrameTimeSoftware As System.Windows.Forms.Panel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents CboStaffTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TxtAttnCode As System.Windows.Forms.TextBox
+End Class
