@@ -402,4 +402,33 @@ Partial Module conset
 
         Return str
     End Function
+
+    ''' <summary>
+    ''' Shows each MainForm menu item the operator may see and enables those he may use, from his
+    ''' SecurityMast rows (one per menu Tag, as GenerateSecurity writes them).
+    ''' </summary>
+    Public Sub MenuVisible(ByVal Oper_Code As Double)
+        Dim Mnu As MenuItem
+        For Each Mnu In MainForm.SKMainMenu.MenuItems
+            MenuItemVisible(Mnu, Oper_Code)
+        Next
+    End Sub
+
+    Private Sub MenuItemVisible(ByVal Mnu As MenuItem, ByVal Oper_Code As Double)
+        Dim SubMnu As MenuItem
+        If Trim(Mnu.Tag) <> "" Then
+            Mnu.Visible = SKVisible(Mnu.Tag, Oper_Code)
+            Mnu.Enabled = SKAccess(Mnu.Tag, Oper_Code)
+        End If
+        For Each SubMnu In Mnu.MenuItems
+            MenuItemVisible(SubMnu, Oper_Code)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Sets the display to Width x Height on Windows. Mono under X has no such call, so the display
+    ''' stays as it is and the caller goes on.
+    ''' </summary>
+    Public Sub changeRes(ByVal Width As Integer, ByVal Height As Integer)
+    End Sub
 End Module
