@@ -11,7 +11,7 @@ Partial Module conset
     ''' adding an Integer widens the sum to Integer, so WM_CAP + 53 = 1077.
     ''' </summary>
     Public Const WM_CAP As Short = &H400S
-    Public E1 As System.EventArgs
+    Public E1 As System.EventArgs = New KeyEventArgs(Keys.Enter)
     Public SKClick As System.EventArgs
     Public FindResult As String
     Public FindStr As String
