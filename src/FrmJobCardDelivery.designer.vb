@@ -136,10 +136,10 @@ Partial Class FrmJobCardDelivery
         'cusflx
         '
         Me.cusflx.AllowEditing = False
-        Me.cusflx.Location = New System.Drawing.Point(13, 83)
+        Me.cusflx.Location = New System.Drawing.Point(11, 71)
         Me.cusflx.Name = "cusflx"
         Me.cusflx.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
-        Me.cusflx.Size = New System.Drawing.Size(760, 255)
+        Me.cusflx.Size = New System.Drawing.Size(646, 217)
         Me.cusflx.TabIndex = 40
         Me.cusflx.Visible = False
         '
@@ -149,41 +149,41 @@ Partial Class FrmJobCardDelivery
         Me.GroupBox4.Controls.Add(Me.CmdSave)
         Me.GroupBox4.Controls.Add(Me.CmdView)
         Me.GroupBox4.Controls.Add(Me.CmdExit)
-        Me.GroupBox4.Location = New System.Drawing.Point(4, 0)
+        Me.GroupBox4.Location = New System.Drawing.Point(3, 0)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(330, 38)
+        Me.GroupBox4.Size = New System.Drawing.Size(280, 32)
         Me.GroupBox4.TabIndex = 7
         Me.GroupBox4.TabStop = False
         '
         'CmdAdd
         '
-        Me.CmdAdd.Location = New System.Drawing.Point(6, 11)
+        Me.CmdAdd.Location = New System.Drawing.Point(5, 9)
         Me.CmdAdd.Name = "CmdAdd"
-        Me.CmdAdd.Size = New System.Drawing.Size(75, 23)
+        Me.CmdAdd.Size = New System.Drawing.Size(64, 20)
         Me.CmdAdd.TabIndex = 0
         Me.CmdAdd.Text = "&Add"
         '
         'CmdSave
         '
-        Me.CmdSave.Location = New System.Drawing.Point(86, 11)
+        Me.CmdSave.Location = New System.Drawing.Point(73, 9)
         Me.CmdSave.Name = "CmdSave"
-        Me.CmdSave.Size = New System.Drawing.Size(75, 23)
+        Me.CmdSave.Size = New System.Drawing.Size(64, 20)
         Me.CmdSave.TabIndex = 1
         Me.CmdSave.Text = "&Save"
         '
         'CmdView
         '
-        Me.CmdView.Location = New System.Drawing.Point(166, 11)
+        Me.CmdView.Location = New System.Drawing.Point(141, 9)
         Me.CmdView.Name = "CmdView"
-        Me.CmdView.Size = New System.Drawing.Size(75, 23)
+        Me.CmdView.Size = New System.Drawing.Size(64, 20)
         Me.CmdView.TabIndex = 2
         Me.CmdView.Text = "&View"
         '
         'CmdExit
         '
-        Me.CmdExit.Location = New System.Drawing.Point(246, 11)
+        Me.CmdExit.Location = New System.Drawing.Point(209, 9)
         Me.CmdExit.Name = "CmdExit"
-        Me.CmdExit.Size = New System.Drawing.Size(75, 23)
+        Me.CmdExit.Size = New System.Drawing.Size(64, 20)
         Me.CmdExit.TabIndex = 3
         Me.CmdExit.Text = "E&xit"
         '
@@ -193,9 +193,9 @@ Partial Class FrmJobCardDelivery
         Me.LblTrans.BackColor = System.Drawing.Color.Navy
         Me.LblTrans.Font = New System.Drawing.Font("Times New Roman", 14.25!)
         Me.LblTrans.ForeColor = System.Drawing.Color.White
-        Me.LblTrans.Location = New System.Drawing.Point(340, 8)
+        Me.LblTrans.Location = New System.Drawing.Point(289, 7)
         Me.LblTrans.Name = "LblTrans"
-        Me.LblTrans.Size = New System.Drawing.Size(448, 26)
+        Me.LblTrans.Size = New System.Drawing.Size(381, 22)
         Me.LblTrans.TabIndex = 30
         Me.LblTrans.Text = "JOB CARD DELIVERY"
         Me.LblTrans.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -203,31 +203,31 @@ Partial Class FrmJobCardDelivery
         'cboProject
         '
         Me.cboProject.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboProject.Location = New System.Drawing.Point(400, 46)
+        Me.cboProject.Location = New System.Drawing.Point(340, 39)
         Me.cboProject.Name = "cboProject"
-        Me.cboProject.Size = New System.Drawing.Size(126, 21)
+        Me.cboProject.Size = New System.Drawing.Size(107, 18)
         Me.cboProject.TabIndex = 0
         '
         'CboCashCounter
         '
         Me.CboCashCounter.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.CboCashCounter.Location = New System.Drawing.Point(530, 46)
+        Me.CboCashCounter.Location = New System.Drawing.Point(450, 39)
         Me.CboCashCounter.Name = "CboCashCounter"
-        Me.CboCashCounter.Size = New System.Drawing.Size(126, 21)
+        Me.CboCashCounter.Size = New System.Drawing.Size(107, 18)
         Me.CboCashCounter.TabIndex = 1
         '
         'CboBranch
         '
         Me.CboBranch.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.CboBranch.Location = New System.Drawing.Point(660, 46)
+        Me.CboBranch.Location = New System.Drawing.Point(561, 39)
         Me.CboBranch.Name = "CboBranch"
-        Me.CboBranch.Size = New System.Drawing.Size(128, 21)
+        Me.CboBranch.Size = New System.Drawing.Size(109, 18)
         Me.CboBranch.TabIndex = 2
         '
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(400, 76)
+        Me.Label3.Location = New System.Drawing.Point(340, 65)
         Me.Label3.Name = "Label3"
         Me.Label3.TabIndex = 31
         Me.Label3.Text = "DATE"
@@ -236,15 +236,15 @@ Partial Class FrmJobCardDelivery
         '
         Me.DtpTranDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpTranDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpTranDate.Location = New System.Drawing.Point(440, 72)
+        Me.DtpTranDate.Location = New System.Drawing.Point(374, 61)
         Me.DtpTranDate.Name = "DtpTranDate"
-        Me.DtpTranDate.Size = New System.Drawing.Size(170, 20)
+        Me.DtpTranDate.Size = New System.Drawing.Size(144, 17)
         Me.DtpTranDate.TabIndex = 3
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(618, 76)
+        Me.Label2.Location = New System.Drawing.Point(525, 65)
         Me.Label2.Name = "Label2"
         Me.Label2.TabIndex = 32
         Me.Label2.Text = "JOB NO"
@@ -252,18 +252,18 @@ Partial Class FrmJobCardDelivery
         'CboJobCardNo
         '
         Me.CboJobCardNo.Enabled = False
-        Me.CboJobCardNo.Location = New System.Drawing.Point(664, 72)
+        Me.CboJobCardNo.Location = New System.Drawing.Point(564, 61)
         Me.CboJobCardNo.Name = "CboJobCardNo"
-        Me.CboJobCardNo.Size = New System.Drawing.Size(124, 21)
+        Me.CboJobCardNo.Size = New System.Drawing.Size(105, 18)
         Me.CboJobCardNo.TabIndex = 4
         '
         'DtpRDate
         '
         Me.DtpRDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpRDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpRDate.Location = New System.Drawing.Point(440, 72)
+        Me.DtpRDate.Location = New System.Drawing.Point(374, 61)
         Me.DtpRDate.Name = "DtpRDate"
-        Me.DtpRDate.Size = New System.Drawing.Size(20, 20)
+        Me.DtpRDate.Size = New System.Drawing.Size(17, 17)
         Me.DtpRDate.TabIndex = 34
         Me.DtpRDate.Visible = False
         '
@@ -294,9 +294,9 @@ Partial Class FrmJobCardDelivery
         Me.FrameCustomer.Controls.Add(Me.Label54)
         Me.FrameCustomer.Controls.Add(Me.TxtPhone)
         Me.FrameCustomer.Controls.Add(Me.TxtPanNo)
-        Me.FrameCustomer.Location = New System.Drawing.Point(4, 42)
+        Me.FrameCustomer.Location = New System.Drawing.Point(3, 36)
         Me.FrameCustomer.Name = "FrameCustomer"
-        Me.FrameCustomer.Size = New System.Drawing.Size(392, 334)
+        Me.FrameCustomer.Size = New System.Drawing.Size(333, 284)
         Me.FrameCustomer.TabIndex = 5
         Me.FrameCustomer.TabStop = False
         Me.FrameCustomer.Text = "CUSTOMER"
@@ -304,188 +304,188 @@ Partial Class FrmJobCardDelivery
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(6, 20)
+        Me.Label6.Location = New System.Drawing.Point(5, 17)
         Me.Label6.Name = "Label6"
         Me.Label6.TabIndex = 20
         Me.Label6.Text = "Name"
         '
         'TxtName
         '
-        Me.TxtName.Location = New System.Drawing.Point(70, 16)
+        Me.TxtName.Location = New System.Drawing.Point(60, 14)
         Me.TxtName.Name = "TxtName"
-        Me.TxtName.Size = New System.Drawing.Size(316, 20)
+        Me.TxtName.Size = New System.Drawing.Size(269, 17)
         Me.TxtName.TabIndex = 0
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(6, 46)
+        Me.Label8.Location = New System.Drawing.Point(5, 39)
         Me.Label8.Name = "Label8"
         Me.Label8.TabIndex = 21
         Me.Label8.Text = "CusCode"
         '
         'TxtCusCode
         '
-        Me.TxtCusCode.Location = New System.Drawing.Point(70, 42)
+        Me.TxtCusCode.Location = New System.Drawing.Point(60, 36)
         Me.TxtCusCode.Name = "TxtCusCode"
-        Me.TxtCusCode.Size = New System.Drawing.Size(90, 20)
+        Me.TxtCusCode.Size = New System.Drawing.Size(76, 17)
         Me.TxtCusCode.TabIndex = 1
         '
         'LblCo
         '
         Me.LblCo.AutoSize = True
-        Me.LblCo.Location = New System.Drawing.Point(166, 46)
+        Me.LblCo.Location = New System.Drawing.Point(141, 39)
         Me.LblCo.Name = "LblCo"
         Me.LblCo.TabIndex = 22
         Me.LblCo.Text = "C/o"
         '
         'TxtCo
         '
-        Me.TxtCo.Location = New System.Drawing.Point(196, 42)
+        Me.TxtCo.Location = New System.Drawing.Point(167, 36)
         Me.TxtCo.Name = "TxtCo"
-        Me.TxtCo.Size = New System.Drawing.Size(190, 20)
+        Me.TxtCo.Size = New System.Drawing.Size(162, 17)
         Me.TxtCo.TabIndex = 2
         '
         'LblDoorNo
         '
         Me.LblDoorNo.AutoSize = True
-        Me.LblDoorNo.Location = New System.Drawing.Point(6, 72)
+        Me.LblDoorNo.Location = New System.Drawing.Point(5, 61)
         Me.LblDoorNo.Name = "LblDoorNo"
         Me.LblDoorNo.TabIndex = 23
         Me.LblDoorNo.Text = "Door No"
         '
         'TxtDoorNo
         '
-        Me.TxtDoorNo.Location = New System.Drawing.Point(70, 68)
+        Me.TxtDoorNo.Location = New System.Drawing.Point(60, 58)
         Me.TxtDoorNo.Name = "TxtDoorNo"
-        Me.TxtDoorNo.Size = New System.Drawing.Size(90, 20)
+        Me.TxtDoorNo.Size = New System.Drawing.Size(76, 17)
         Me.TxtDoorNo.TabIndex = 3
         '
         'LblAddress
         '
         Me.LblAddress.AutoSize = True
-        Me.LblAddress.Location = New System.Drawing.Point(166, 72)
+        Me.LblAddress.Location = New System.Drawing.Point(141, 61)
         Me.LblAddress.Name = "LblAddress"
         Me.LblAddress.TabIndex = 24
         Me.LblAddress.Text = "Address"
         '
         'TxtAddress1
         '
-        Me.TxtAddress1.Location = New System.Drawing.Point(216, 68)
+        Me.TxtAddress1.Location = New System.Drawing.Point(184, 58)
         Me.TxtAddress1.Name = "TxtAddress1"
-        Me.TxtAddress1.Size = New System.Drawing.Size(170, 20)
+        Me.TxtAddress1.Size = New System.Drawing.Size(144, 17)
         Me.TxtAddress1.TabIndex = 4
         '
         'Label52
         '
         Me.Label52.AutoSize = True
-        Me.Label52.Location = New System.Drawing.Point(6, 98)
+        Me.Label52.Location = New System.Drawing.Point(5, 83)
         Me.Label52.Name = "Label52"
         Me.Label52.TabIndex = 25
         Me.Label52.Text = "Address1"
         '
         'TxtAddress2
         '
-        Me.TxtAddress2.Location = New System.Drawing.Point(70, 94)
+        Me.TxtAddress2.Location = New System.Drawing.Point(60, 80)
         Me.TxtAddress2.Name = "TxtAddress2"
-        Me.TxtAddress2.Size = New System.Drawing.Size(316, 20)
+        Me.TxtAddress2.Size = New System.Drawing.Size(269, 17)
         Me.TxtAddress2.TabIndex = 5
         '
         'Label53
         '
         Me.Label53.AutoSize = True
-        Me.Label53.Location = New System.Drawing.Point(6, 124)
+        Me.Label53.Location = New System.Drawing.Point(5, 105)
         Me.Label53.Name = "Label53"
         Me.Label53.TabIndex = 26
         Me.Label53.Text = "Address2"
         '
         'TxtAddress3
         '
-        Me.TxtAddress3.Location = New System.Drawing.Point(70, 120)
+        Me.TxtAddress3.Location = New System.Drawing.Point(60, 102)
         Me.TxtAddress3.Name = "TxtAddress3"
-        Me.TxtAddress3.Size = New System.Drawing.Size(316, 20)
+        Me.TxtAddress3.Size = New System.Drawing.Size(269, 17)
         Me.TxtAddress3.TabIndex = 6
         '
         'LblArea
         '
         Me.LblArea.AutoSize = True
-        Me.LblArea.Location = New System.Drawing.Point(6, 150)
+        Me.LblArea.Location = New System.Drawing.Point(5, 128)
         Me.LblArea.Name = "LblArea"
         Me.LblArea.TabIndex = 27
         Me.LblArea.Text = "Area"
         '
         'CboArea
         '
-        Me.CboArea.Location = New System.Drawing.Point(70, 146)
+        Me.CboArea.Location = New System.Drawing.Point(60, 124)
         Me.CboArea.Name = "CboArea"
-        Me.CboArea.Size = New System.Drawing.Size(316, 21)
+        Me.CboArea.Size = New System.Drawing.Size(269, 18)
         Me.CboArea.TabIndex = 7
         '
         'LblCity
         '
         Me.LblCity.AutoSize = True
-        Me.LblCity.Location = New System.Drawing.Point(6, 176)
+        Me.LblCity.Location = New System.Drawing.Point(5, 150)
         Me.LblCity.Name = "LblCity"
         Me.LblCity.TabIndex = 28
         Me.LblCity.Text = "City"
         '
         'CboCity
         '
-        Me.CboCity.Location = New System.Drawing.Point(70, 172)
+        Me.CboCity.Location = New System.Drawing.Point(60, 146)
         Me.CboCity.Name = "CboCity"
-        Me.CboCity.Size = New System.Drawing.Size(180, 21)
+        Me.CboCity.Size = New System.Drawing.Size(153, 18)
         Me.CboCity.TabIndex = 8
         '
         'LblPincode
         '
         Me.LblPincode.AutoSize = True
-        Me.LblPincode.Location = New System.Drawing.Point(256, 176)
+        Me.LblPincode.Location = New System.Drawing.Point(218, 150)
         Me.LblPincode.Name = "LblPincode"
         Me.LblPincode.TabIndex = 29
         Me.LblPincode.Text = "Pincode"
         '
         'TxtPincode
         '
-        Me.TxtPincode.Location = New System.Drawing.Point(306, 172)
+        Me.TxtPincode.Location = New System.Drawing.Point(260, 146)
         Me.TxtPincode.Name = "TxtPincode"
-        Me.TxtPincode.Size = New System.Drawing.Size(80, 20)
+        Me.TxtPincode.Size = New System.Drawing.Size(68, 17)
         Me.TxtPincode.TabIndex = 9
         '
         'LblCellNo
         '
         Me.LblCellNo.AutoSize = True
-        Me.LblCellNo.Location = New System.Drawing.Point(6, 202)
+        Me.LblCellNo.Location = New System.Drawing.Point(5, 172)
         Me.LblCellNo.Name = "LblCellNo"
         Me.LblCellNo.TabIndex = 30
         Me.LblCellNo.Text = "Cell No"
         '
         'TxtCellNo
         '
-        Me.TxtCellNo.Location = New System.Drawing.Point(70, 198)
+        Me.TxtCellNo.Location = New System.Drawing.Point(60, 168)
         Me.TxtCellNo.Name = "TxtCellNo"
-        Me.TxtCellNo.Size = New System.Drawing.Size(130, 20)
+        Me.TxtCellNo.Size = New System.Drawing.Size(110, 17)
         Me.TxtCellNo.TabIndex = 10
         '
         'Label54
         '
         Me.Label54.AutoSize = True
-        Me.Label54.Location = New System.Drawing.Point(206, 202)
+        Me.Label54.Location = New System.Drawing.Point(175, 172)
         Me.Label54.Name = "Label54"
         Me.Label54.TabIndex = 31
         Me.Label54.Text = "Phone"
         '
         'TxtPhone
         '
-        Me.TxtPhone.Location = New System.Drawing.Point(250, 198)
+        Me.TxtPhone.Location = New System.Drawing.Point(212, 168)
         Me.TxtPhone.Name = "TxtPhone"
-        Me.TxtPhone.Size = New System.Drawing.Size(136, 20)
+        Me.TxtPhone.Size = New System.Drawing.Size(116, 17)
         Me.TxtPhone.TabIndex = 11
         '
         'TxtPanNo
         '
-        Me.TxtPanNo.Location = New System.Drawing.Point(70, 224)
+        Me.TxtPanNo.Location = New System.Drawing.Point(60, 190)
         Me.TxtPanNo.Name = "TxtPanNo"
-        Me.TxtPanNo.Size = New System.Drawing.Size(130, 20)
+        Me.TxtPanNo.Size = New System.Drawing.Size(110, 17)
         Me.TxtPanNo.TabIndex = 12
         Me.TxtPanNo.Visible = False
         '
@@ -517,9 +517,9 @@ Partial Class FrmJobCardDelivery
         Me.GroupBox2.Controls.Add(Me.CboWarranty)
         Me.GroupBox2.Controls.Add(Me.Label13)
         Me.GroupBox2.Controls.Add(Me.TxtBalance)
-        Me.GroupBox2.Location = New System.Drawing.Point(400, 96)
+        Me.GroupBox2.Location = New System.Drawing.Point(340, 82)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(388, 280)
+        Me.GroupBox2.Size = New System.Drawing.Size(330, 238)
         Me.GroupBox2.TabIndex = 6
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "JOB"
@@ -527,7 +527,7 @@ Partial Class FrmJobCardDelivery
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(6, 20)
+        Me.Label9.Location = New System.Drawing.Point(5, 17)
         Me.Label9.Name = "Label9"
         Me.Label9.TabIndex = 40
         Me.Label9.Text = "DELIVERY DATE"
@@ -536,189 +536,189 @@ Partial Class FrmJobCardDelivery
         '
         Me.DtpDeliveryDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpDeliveryDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpDeliveryDate.Location = New System.Drawing.Point(100, 16)
+        Me.DtpDeliveryDate.Location = New System.Drawing.Point(85, 14)
         Me.DtpDeliveryDate.Name = "DtpDeliveryDate"
-        Me.DtpDeliveryDate.Size = New System.Drawing.Size(280, 20)
+        Me.DtpDeliveryDate.Size = New System.Drawing.Size(238, 17)
         Me.DtpDeliveryDate.TabIndex = 0
         '
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.Location = New System.Drawing.Point(6, 46)
+        Me.Label20.Location = New System.Drawing.Point(5, 39)
         Me.Label20.Name = "Label20"
         Me.Label20.TabIndex = 41
         Me.Label20.Text = "BRAND"
         '
         'CboBrand
         '
-        Me.CboBrand.Location = New System.Drawing.Point(100, 42)
+        Me.CboBrand.Location = New System.Drawing.Point(85, 36)
         Me.CboBrand.Name = "CboBrand"
-        Me.CboBrand.Size = New System.Drawing.Size(280, 21)
+        Me.CboBrand.Size = New System.Drawing.Size(238, 18)
         Me.CboBrand.TabIndex = 1
         '
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(6, 72)
+        Me.Label21.Location = New System.Drawing.Point(5, 61)
         Me.Label21.Name = "Label21"
         Me.Label21.TabIndex = 42
         Me.Label21.Text = "MODEL"
         '
         'CboModel
         '
-        Me.CboModel.Location = New System.Drawing.Point(100, 68)
+        Me.CboModel.Location = New System.Drawing.Point(85, 58)
         Me.CboModel.Name = "CboModel"
-        Me.CboModel.Size = New System.Drawing.Size(280, 21)
+        Me.CboModel.Size = New System.Drawing.Size(238, 18)
         Me.CboModel.TabIndex = 2
         '
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(6, 98)
+        Me.Label10.Location = New System.Drawing.Point(5, 83)
         Me.Label10.Name = "Label10"
         Me.Label10.TabIndex = 43
         Me.Label10.Text = "IMEI NO"
         '
         'CboIMEINo
         '
-        Me.CboIMEINo.Location = New System.Drawing.Point(100, 94)
+        Me.CboIMEINo.Location = New System.Drawing.Point(85, 80)
         Me.CboIMEINo.Name = "CboIMEINo"
-        Me.CboIMEINo.Size = New System.Drawing.Size(280, 21)
+        Me.CboIMEINo.Size = New System.Drawing.Size(238, 18)
         Me.CboIMEINo.TabIndex = 3
         '
         'Label45
         '
         Me.Label45.AutoSize = True
-        Me.Label45.Location = New System.Drawing.Point(6, 124)
+        Me.Label45.Location = New System.Drawing.Point(5, 105)
         Me.Label45.Name = "Label45"
         Me.Label45.TabIndex = 44
         Me.Label45.Text = "COMPLAINTS"
         '
         'CboCompalaints
         '
-        Me.CboCompalaints.Location = New System.Drawing.Point(100, 120)
+        Me.CboCompalaints.Location = New System.Drawing.Point(85, 102)
         Me.CboCompalaints.Name = "CboCompalaints"
-        Me.CboCompalaints.Size = New System.Drawing.Size(280, 21)
+        Me.CboCompalaints.Size = New System.Drawing.Size(238, 18)
         Me.CboCompalaints.TabIndex = 4
         '
         'Label46
         '
         Me.Label46.AutoSize = True
-        Me.Label46.Location = New System.Drawing.Point(6, 150)
+        Me.Label46.Location = New System.Drawing.Point(5, 128)
         Me.Label46.Name = "Label46"
         Me.Label46.TabIndex = 45
         Me.Label46.Text = "OTHERS"
         '
         'CboRemarks
         '
-        Me.CboRemarks.Location = New System.Drawing.Point(100, 146)
+        Me.CboRemarks.Location = New System.Drawing.Point(85, 124)
         Me.CboRemarks.Name = "CboRemarks"
-        Me.CboRemarks.Size = New System.Drawing.Size(280, 21)
+        Me.CboRemarks.Size = New System.Drawing.Size(238, 18)
         Me.CboRemarks.TabIndex = 5
         '
         'Label55
         '
         Me.Label55.AutoSize = True
-        Me.Label55.Location = New System.Drawing.Point(6, 176)
+        Me.Label55.Location = New System.Drawing.Point(5, 150)
         Me.Label55.Name = "Label55"
         Me.Label55.TabIndex = 46
         Me.Label55.Text = "DELIVERED BY"
         '
         'CboStaff
         '
-        Me.CboStaff.Location = New System.Drawing.Point(100, 172)
+        Me.CboStaff.Location = New System.Drawing.Point(85, 146)
         Me.CboStaff.Name = "CboStaff"
-        Me.CboStaff.Size = New System.Drawing.Size(280, 21)
+        Me.CboStaff.Size = New System.Drawing.Size(238, 18)
         Me.CboStaff.TabIndex = 6
         '
         'Label40
         '
         Me.Label40.AutoSize = True
-        Me.Label40.Location = New System.Drawing.Point(6, 202)
+        Me.Label40.Location = New System.Drawing.Point(5, 172)
         Me.Label40.Name = "Label40"
         Me.Label40.TabIndex = 47
         Me.Label40.Text = "EST AMOUNT"
         '
         'TxtEstAmount
         '
-        Me.TxtEstAmount.Location = New System.Drawing.Point(100, 198)
+        Me.TxtEstAmount.Location = New System.Drawing.Point(85, 168)
         Me.TxtEstAmount.Name = "TxtEstAmount"
-        Me.TxtEstAmount.Size = New System.Drawing.Size(90, 20)
+        Me.TxtEstAmount.Size = New System.Drawing.Size(76, 17)
         Me.TxtEstAmount.TabIndex = 7
         '
         'Label34
         '
         Me.Label34.AutoSize = True
-        Me.Label34.Location = New System.Drawing.Point(196, 202)
+        Me.Label34.Location = New System.Drawing.Point(167, 172)
         Me.Label34.Name = "Label34"
         Me.Label34.TabIndex = 48
         Me.Label34.Text = "ADVANCE"
         '
         'TxtAdvance
         '
-        Me.TxtAdvance.Location = New System.Drawing.Point(270, 198)
+        Me.TxtAdvance.Location = New System.Drawing.Point(230, 168)
         Me.TxtAdvance.Name = "TxtAdvance"
-        Me.TxtAdvance.Size = New System.Drawing.Size(110, 20)
+        Me.TxtAdvance.Size = New System.Drawing.Size(94, 17)
         Me.TxtAdvance.TabIndex = 8
         '
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(6, 228)
+        Me.Label4.Location = New System.Drawing.Point(5, 194)
         Me.Label4.Name = "Label4"
         Me.Label4.TabIndex = 49
         Me.Label4.Text = "FINAL AMOUNT"
         '
         'TxtFinalAmt
         '
-        Me.TxtFinalAmt.Location = New System.Drawing.Point(100, 224)
+        Me.TxtFinalAmt.Location = New System.Drawing.Point(85, 190)
         Me.TxtFinalAmt.Name = "TxtFinalAmt"
-        Me.TxtFinalAmt.Size = New System.Drawing.Size(90, 20)
+        Me.TxtFinalAmt.Size = New System.Drawing.Size(76, 17)
         Me.TxtFinalAmt.TabIndex = 9
         '
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(196, 228)
+        Me.Label12.Location = New System.Drawing.Point(167, 194)
         Me.Label12.Name = "Label12"
         Me.Label12.TabIndex = 50
         Me.Label12.Text = "DISCOUNT"
         '
         'TxtDiscount
         '
-        Me.TxtDiscount.Location = New System.Drawing.Point(270, 224)
+        Me.TxtDiscount.Location = New System.Drawing.Point(230, 190)
         Me.TxtDiscount.Name = "TxtDiscount"
-        Me.TxtDiscount.Size = New System.Drawing.Size(110, 20)
+        Me.TxtDiscount.Size = New System.Drawing.Size(94, 17)
         Me.TxtDiscount.TabIndex = 10
         '
         'ChkWarranty
         '
-        Me.ChkWarranty.Location = New System.Drawing.Point(6, 252)
+        Me.ChkWarranty.Location = New System.Drawing.Point(5, 214)
         Me.ChkWarranty.Name = "ChkWarranty"
-        Me.ChkWarranty.Size = New System.Drawing.Size(90, 17)
+        Me.ChkWarranty.Size = New System.Drawing.Size(76, 14)
         Me.ChkWarranty.TabIndex = 11
         Me.ChkWarranty.Text = "WARRANTY"
         '
         'CboWarranty
         '
-        Me.CboWarranty.Location = New System.Drawing.Point(100, 250)
+        Me.CboWarranty.Location = New System.Drawing.Point(85, 212)
         Me.CboWarranty.Name = "CboWarranty"
-        Me.CboWarranty.Size = New System.Drawing.Size(90, 21)
+        Me.CboWarranty.Size = New System.Drawing.Size(76, 18)
         Me.CboWarranty.TabIndex = 12
         '
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(196, 254)
+        Me.Label13.Location = New System.Drawing.Point(167, 216)
         Me.Label13.Name = "Label13"
         Me.Label13.TabIndex = 51
         Me.Label13.Text = "BALANCE"
         '
         'TxtBalance
         '
-        Me.TxtBalance.Location = New System.Drawing.Point(270, 250)
+        Me.TxtBalance.Location = New System.Drawing.Point(230, 212)
         Me.TxtBalance.Name = "TxtBalance"
-        Me.TxtBalance.Size = New System.Drawing.Size(110, 20)
+        Me.TxtBalance.Size = New System.Drawing.Size(94, 17)
         Me.TxtBalance.TabIndex = 13
         '
         'Label1
@@ -726,7 +726,7 @@ Partial Class FrmJobCardDelivery
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.Color.Navy
         Me.Label1.ForeColor = System.Drawing.Color.White
-        Me.Label1.Location = New System.Drawing.Point(300, 385)
+        Me.Label1.Location = New System.Drawing.Point(255, 327)
         Me.Label1.Name = "Label1"
         Me.Label1.TabIndex = 12
         Me.Label1.Text = "FROM DATE"
@@ -735,9 +735,9 @@ Partial Class FrmJobCardDelivery
         '
         Me.DtpFrDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpFrDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpFrDate.Location = New System.Drawing.Point(370, 382)
+        Me.DtpFrDate.Location = New System.Drawing.Point(314, 325)
         Me.DtpFrDate.Name = "DtpFrDate"
-        Me.DtpFrDate.Size = New System.Drawing.Size(110, 20)
+        Me.DtpFrDate.Size = New System.Drawing.Size(94, 17)
         Me.DtpFrDate.TabIndex = 9
         '
         'Label5
@@ -745,7 +745,7 @@ Partial Class FrmJobCardDelivery
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.Color.Navy
         Me.Label5.ForeColor = System.Drawing.Color.White
-        Me.Label5.Location = New System.Drawing.Point(488, 385)
+        Me.Label5.Location = New System.Drawing.Point(415, 327)
         Me.Label5.Name = "Label5"
         Me.Label5.TabIndex = 13
         Me.Label5.Text = "TO DATE"
@@ -754,18 +754,18 @@ Partial Class FrmJobCardDelivery
         '
         Me.DtpToDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpToDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpToDate.Location = New System.Drawing.Point(546, 382)
+        Me.DtpToDate.Location = New System.Drawing.Point(464, 325)
         Me.DtpToDate.Name = "DtpToDate"
-        Me.DtpToDate.Size = New System.Drawing.Size(110, 20)
+        Me.DtpToDate.Size = New System.Drawing.Size(94, 17)
         Me.DtpToDate.TabIndex = 10
         '
         'ChkFilter
         '
         Me.ChkFilter.BackColor = System.Drawing.Color.Navy
         Me.ChkFilter.ForeColor = System.Drawing.Color.White
-        Me.ChkFilter.Location = New System.Drawing.Point(666, 384)
+        Me.ChkFilter.Location = New System.Drawing.Point(566, 326)
         Me.ChkFilter.Name = "ChkFilter"
-        Me.ChkFilter.Size = New System.Drawing.Size(110, 17)
+        Me.ChkFilter.Size = New System.Drawing.Size(94, 14)
         Me.ChkFilter.TabIndex = 11
         Me.ChkFilter.Text = "FILTER VIEW"
         '
@@ -774,9 +774,9 @@ Partial Class FrmJobCardDelivery
         Me.Label7.AutoSize = False
         Me.Label7.BackColor = System.Drawing.Color.Navy
         Me.Label7.ForeColor = System.Drawing.Color.White
-        Me.Label7.Location = New System.Drawing.Point(4, 380)
+        Me.Label7.Location = New System.Drawing.Point(3, 323)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(784, 24)
+        Me.Label7.Size = New System.Drawing.Size(666, 20)
         Me.Label7.TabIndex = 33
         Me.Label7.Text = "  JOB CARD DELIVERY VIEW DETAILS"
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -784,10 +784,10 @@ Partial Class FrmJobCardDelivery
         'Msf
         '
         Me.Msf.AllowEditing = False
-        Me.Msf.Location = New System.Drawing.Point(4, 408)
+        Me.Msf.Location = New System.Drawing.Point(3, 347)
         Me.Msf.Name = "Msf"
         Me.Msf.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
-        Me.Msf.Size = New System.Drawing.Size(784, 154)
+        Me.Msf.Size = New System.Drawing.Size(666, 148)
         Me.Msf.TabIndex = 8
         '
         'SkTimer
@@ -802,7 +802,7 @@ Partial Class FrmJobCardDelivery
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(792, 566)
+        Me.ClientSize = New System.Drawing.Size(673, 498)
         Me.Controls.Add(Me.cusflx)
         Me.Controls.Add(Me.GroupBox4)
         Me.Controls.Add(Me.LblTrans)
