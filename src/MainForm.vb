@@ -68,7 +68,7 @@ Public Class MainForm
         If Len(Trim(Node_Id)) < 4 Then MsgBox("Please Update SKID", MsgBoxStyle.Information, "Support") : End
         Me.Text = "LantaLor Accounts                                       " & TRANDB & "  Release   " & TimeCaption & "   [" & DefaultBranchName & "]"
         Me.Text = " NORTHWIND SOFTWARE SERVICES 0000000000 (" & TRANDB & " - " & server & ")    Release   " & TimeCaption & "   " & UserName & "   [" & DefaultBranchName & "]"
-        FileOpen(1, SKCurDir & "\YEAR.TXT")
+        FileOpen(1, SKCurDir & "\YEAR.TXT", OpenMode.Input)
         Coll = 0
         Do While Not EOF(1)
             Coll = Coll + 1
