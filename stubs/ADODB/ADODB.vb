@@ -13,7 +13,6 @@ Namespace ADODB
     End Enum
 
     Public Enum CursorLocationEnum
-        adUseServer = 2
         adUseClient = 3
     End Enum
 
@@ -81,7 +80,7 @@ Namespace ADODB
         Friend Rows As New List(Of Object())
         Friend Position As Integer
         Public ReadOnly Property Fields As New Fields(Me)
-        Public Property CursorLocation As CursorLocationEnum = CursorLocationEnum.adUseServer
+        Public Property CursorLocation As CursorLocationEnum
         Public Property CursorType As CursorTypeEnum
         Public Property LockType As LockTypeEnum
         Public ReadOnly Property State As Integer
