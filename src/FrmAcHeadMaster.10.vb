@@ -19,7 +19,7 @@ Partial Public Class FrmAcHeadMaster
             ' comma-separated list of codes. When it is blank, the numeric value of DefaultBranch
             ' is used, giving a one-branch list.
             If UCase(Trim(compcode)) = "SRR09" Or UCase(Trim(compcode)) = "SRR13" Or UCase(Trim(compcode)) = "SRR14" Or UCase(Trim(compcode)) = "SRR15" Or UCase(Trim(compcode)) = "SRR16" Or UCase(Trim(compcode)) = "SRR17" Or UCase(Trim(compcode)) = "SRR18" Or UCase(Trim(compcode)) = "SRR19" Or UCase(Trim(compcode)) = "SRR20" Then
-                LstBranch = FillListView(LstBranch, 550, "Select Branch Name,BranchCode Code from Branch where isnull(active,'')<>'N' and BranchCode in(" & IIf(Trim(GARRENEX("MULTYBRANCHCODE", "ParamText")) = "", Val(DefaultBranch), Trim(GARRENEX("MULTYBRANCHCODE", "ParamText"))) & ") ", MainCon, "ALL")
+                LstBranch = FillListView(LstBranch, 550, "Select Branch Name,BranchCode Code from Branch where isnull(active,'')<>'N' and BranchCode in(" & IIf(Trim(SKPARAMCONTROL("MULTYBRANCHCODE", "ParamText")) = "", Val(DefaultBranch), Trim(SKPARAMCONTROL("MULTYBRANCHCODE", "ParamText"))) & ") ", MainCon, "ALL")
             ElseIf UCase(Trim(compcode)) = "SRR18" Then
                 ' Quotes in the company code are doubled so it stays one SQL literal.
                 LstBranch = FillListView(LstBranch, 550, "select Branch Name,BranchCode Code from Branch where isnull(Active,'')<>'N' and branchcode=(select BranchCode from Branch where compcode='" & Replace(Trim(compcode), "'", "''") & "')", MainCon, "ALL")
@@ -34,7 +34,7 @@ Partial Public Class FrmAcHeadMaster
     End Sub
 
     Private Sub LstBranch_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LstBranch.Leave
-        RenteNor(sender, 0)
+        BackColorSk(sender, 0)
     End Sub
 
     Private Sub LstBranch_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LstBranch.SelectedIndexChanged
@@ -46,8 +46,8 @@ Partial Public Class FrmAcHeadMaster
     End Sub
 
     Private Sub TxtCreditAmtLimit_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCreditAmtLimit.Enter
-        ' Entry calls RenteNor with 1 and leaving calls it with 0; each field keeps this pair.
-        RenteNor(sender, 1)
+        ' Entry calls BackColorSk with 1 and leaving calls it with 0; each field keeps this pair.
+        BackColorSk(sender, 1)
     End Sub
 
     Private Sub TxtCreditAmtLimit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCreditAmtLimit.KeyDown
@@ -57,7 +57,7 @@ Partial Public Class FrmAcHeadMaster
     End Sub
 
     Private Sub TxtCreditAmtLimit_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCreditAmtLimit.Leave
-        RenteNor(sender, 0)
+        BackColorSk(sender, 0)
     End Sub
 
     Private Sub TxtLicenseNo1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtLicenseNo1.TextChanged
@@ -113,7 +113,7 @@ Partial Public Class FrmAcHeadMaster
     End Sub
 
     Private Sub TxtTamilName_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTamilName.Enter
-        RenteNor(sender, 1)
+        BackColorSk(sender, 1)
     End Sub
 
     Private Sub TxtTamilName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtTamilName.KeyDown
@@ -148,7 +148,7 @@ Partial Public Class FrmAcHeadMaster
     End Sub
 
     Private Sub TxtTamilName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTamilName.Leave
-        RenteNor(sender, 0)
+        BackColorSk(sender, 0)
     End Sub
 
     Private Sub TxtTamilName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtTamilName.TextChanged
@@ -167,7 +167,7 @@ Partial Public Class FrmAcHeadMaster
     End Sub
 
     Private Sub TxtAreaOrder_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtAreaOrder.Enter
-        RenteNor(sender, 1)
+        BackColorSk(sender, 1)
     End Sub
 
     Private Sub TxtAreaOrder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtAreaOrder.KeyDown
@@ -177,7 +177,7 @@ Partial Public Class FrmAcHeadMaster
     End Sub
 
     Private Sub TxtAreaOrder_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtAreaOrder.Leave
-        RenteNor(sender, 0)
+        BackColorSk(sender, 0)
     End Sub
 
 End Class

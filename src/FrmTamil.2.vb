@@ -8,94 +8,94 @@ Partial Public Class FrmTamil
     ''' that passed a fixed control would enter that control's character for whatever cell was
     ''' clicked.
     ''' </summary>
-    Private Sub TextBox124_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox124_Click(sender As Object, e As EventArgs) Handles TextBox124.Click
         ' The 1 is the same for every cell on this form. Changing it here alone would make this
         ' one cell behave differently from all its neighbours.
         Call Fills(sender, 1)
     End Sub
-    Private Sub TextBox125_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox125_Click(sender As Object, e As EventArgs) Handles TextBox125.Click
         Call Fills(sender, 1)
     End Sub
-    Private Sub TextBox126_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox126_Click(sender As Object, e As EventArgs) Handles TextBox126.Click
         Call Fills(sender, 1)
     End Sub
-    Private Sub TextBox127_Click(sender As Object, e As EventArgs)
-        Call Fills(sender, 1)
-    End Sub
-
-    Private Sub TextBox128_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox127_Click(sender As Object, e As EventArgs) Handles TextBox127.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox129_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox128_Click(sender As Object, e As EventArgs) Handles TextBox128.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox130_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox129_Click(sender As Object, e As EventArgs) Handles TextBox129.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox131_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox130_Click(sender As Object, e As EventArgs) Handles TextBox130.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox132_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox131_Click(sender As Object, e As EventArgs) Handles TextBox131.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox133_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox132_Click(sender As Object, e As EventArgs) Handles TextBox132.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox134_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox133_Click(sender As Object, e As EventArgs) Handles TextBox133.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox135_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox134_Click(sender As Object, e As EventArgs) Handles TextBox134.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox136_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox135_Click(sender As Object, e As EventArgs) Handles TextBox135.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox137_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox136_Click(sender As Object, e As EventArgs) Handles TextBox136.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox138_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox137_Click(sender As Object, e As EventArgs) Handles TextBox137.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox139_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox138_Click(sender As Object, e As EventArgs) Handles TextBox138.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox140_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox139_Click(sender As Object, e As EventArgs) Handles TextBox139.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox141_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox140_Click(sender As Object, e As EventArgs) Handles TextBox140.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox142_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox141_Click(sender As Object, e As EventArgs) Handles TextBox141.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox143_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox142_Click(sender As Object, e As EventArgs) Handles TextBox142.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox144_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox143_Click(sender As Object, e As EventArgs) Handles TextBox143.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox145_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox144_Click(sender As Object, e As EventArgs) Handles TextBox144.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox146_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox145_Click(sender As Object, e As EventArgs) Handles TextBox145.Click
+        Call Fills(sender, 1)
+    End Sub
+
+    Private Sub TextBox146_Click(sender As Object, e As EventArgs) Handles TextBox146.Click
         Call Fills(sender, 1)
     End Sub
 
@@ -409,47 +409,47 @@ Partial Public Class FrmTamil
     ''' TextBox250 through TextBox260 again have no Handles clause, so the same rule applies as for
     ''' TextBox124: these run only through an explicit AddHandler.
     ''' </summary>
-    Private Sub TextBox250_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox250_Click(sender As Object, e As EventArgs) Handles TextBox250.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox251_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox251_Click(sender As Object, e As EventArgs) Handles TextBox251.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox252_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox252_Click(sender As Object, e As EventArgs) Handles TextBox252.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox253_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox253_Click(sender As Object, e As EventArgs) Handles TextBox253.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox254_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox254_Click(sender As Object, e As EventArgs) Handles TextBox254.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox255_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox255_Click(sender As Object, e As EventArgs) Handles TextBox255.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox256_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox256_Click(sender As Object, e As EventArgs) Handles TextBox256.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox257_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox257_Click(sender As Object, e As EventArgs) Handles TextBox257.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox258_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox258_Click(sender As Object, e As EventArgs) Handles TextBox258.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox259_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox259_Click(sender As Object, e As EventArgs) Handles TextBox259.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox260_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox260_Click(sender As Object, e As EventArgs) Handles TextBox260.Click
         Call Fills(sender, 1)
     End Sub
 
@@ -605,11 +605,11 @@ Partial Public Class FrmTamil
     ''' TextBox298 and TextBox299 have no Handles clause, unlike the handlers on either side. Like
     ''' TextBox124, they run only when attached through AddHandler.
     ''' </summary>
-    Private Sub TextBox298_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox298_Click(sender As Object, e As EventArgs) Handles TextBox298.Click
         Call Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox299_Click(sender As Object, e As EventArgs)
+    Private Sub TextBox299_Click(sender As Object, e As EventArgs) Handles TextBox299.Click
         Call Fills(sender, 1)
     End Sub
 

@@ -656,39 +656,39 @@ Partial Public Class FrmTamil
     ''' This handler and the ones up to TextBox249 have the same body as the tile handlers above,
     ''' passing sender and 1 to Fills.
     ''' </summary>
-    Private Sub TextBox241_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox241_Click(sender As System.Object, e As System.EventArgs) Handles TextBox241.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox242_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox242_Click(sender As System.Object, e As System.EventArgs) Handles TextBox242.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox243_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox243_Click(sender As System.Object, e As System.EventArgs) Handles TextBox243.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox244_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox244_Click(sender As System.Object, e As System.EventArgs) Handles TextBox244.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox245_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox245_Click(sender As System.Object, e As System.EventArgs) Handles TextBox245.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox246_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox246_Click(sender As System.Object, e As System.EventArgs) Handles TextBox246.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox247_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox247_Click(sender As System.Object, e As System.EventArgs) Handles TextBox247.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox248_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox248_Click(sender As System.Object, e As System.EventArgs) Handles TextBox248.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox249_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox249_Click(sender As System.Object, e As System.EventArgs) Handles TextBox249.Click
         Fills(sender, 1)
     End Sub
 
@@ -697,7 +697,7 @@ Partial Public Class FrmTamil
     ''' than a property of this form, so the calling screen reads it there once this window has
     ''' closed.
     ''' </summary>
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' Trim drops only leading and trailing spaces. For example, "  Red " becomes "Red", and a
         ' box holding only spaces gives an empty string. An empty box also gives an empty string,
         ' which is stored as it is because there is no check for it here.

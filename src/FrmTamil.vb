@@ -66,7 +66,7 @@ Partial Public Class FrmTamil
     ''' This has no Handles clause, so clicks reach it only through an AddHandler call; declaring it
     ''' alone attaches it to nothing.
     ''' </summary>
-    Private Sub Txt0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Txt0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt0.Click
         Fills(sender, 1)
     End Sub
     ''' <summary>
@@ -521,15 +521,15 @@ Partial Public Class FrmTamil
     ''' Like Txt0_Click, this and the next two handlers carry no Handles clause and run only if
     ''' attached with AddHandler.
     ''' </summary>
-    Private Sub TextBox121_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox121_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox121.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox122_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox122_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox122.Click
         Fills(sender, 1)
     End Sub
 
-    Private Sub TextBox123_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox123_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox123.Click
         Fills(sender, 1)
     End Sub
 
