@@ -167,7 +167,7 @@ Partial Public Class FrmAcHeadMaster
             ' TranCon, then sends F4 to the focused control.
             strsql = "select distinct AcSubLedgroup Name from AcHeadMaster where isnull(de,'')<>'Y' "
             strsql = strsql + " ORDER BY AcSubLedgroup"
-            CboSubGroup = FillComboBoxNormal(CboSubGroup, strsql, TranCon, "")
+            CboSubLedger = FillComboBoxNormal(CboSubLedger, strsql, TranCon, "")
             SendKeys.Send("{f4}")
         End If
     End Sub
