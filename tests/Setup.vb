@@ -1,0 +1,53 @@
+Imports System.IO
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What every test stands on: a settings folder as a user writes it (jewellers.txt for company TEST1 on the SQL
+''' Server stand-in, year.txt), the company's databases loaded afresh from src/Database, and, behind MainForm's licence
+''' check (its Load handler is taken off before anything shows the form), what MainForm_Load does after that check.
+''' </summary>
+Public Module Setup
+    Public Const Company As String = "TEST1"
+    Public ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQLPORT"), "14330")
+    Public ReadOnly Root As String = FindRoot()
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "obvario-tests")
+    Private Started As Boolean
+
+    Private Function FindRoot() As String
+        Dim D = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(D, "src", "Database", "setup.sh")) : D = Path.GetDirectoryName(D.TrimEnd("/"c)) : End While
+        Return D
+    End Function
+
+    Public Function ConStr(ByVal Db As String) As String
+        Return "Data Source=127.0.0.1," & Port & ";Initial Catalog=" & Db & ";User ID=sa;Password=sa"
+    End Function
+
+    Public Sub Start()
+        If Started Then Return
+        Started = True
+        Directory.CreateDirectory(Folder)
+        Dim Lines = Enumerable.Repeat("", 23).ToArray()
+        Lines(0) = Company : Lines(1) = "TEST SERVICE SHOP" : Lines(11) = "127.0.0.1," & Port : Lines(12) = "sa"
+        Lines(16) = "1" : Lines(19) = "30" : Lines(20) = "0" : Lines(21) = "0"
+        File.WriteAllLines(Path.Combine(Folder, "jewellers.txt"), Lines.Select(Function(L) "Setting    :" & L))
+        File.WriteAllLines(Path.Combine(Folder, "year.txt"), {"From Date  :01/Apr/2026", "To Date    :31/Mar/2027", "Setup file :"})
+        Environment.CurrentDirectory = Folder
+        Environment.SetEnvironmentVariable("SKID", "TESTNODE0001")
+        Dim P = Process.Start(New ProcessStartInfo("bash", """" & Path.Combine(Root, "src", "Database", "setup.sh") & """ " & Company) With {.UseShellExecute = False})
+        P.WaitForExit()
+        If P.ExitCode <> 0 Then Throw New Exception("setup.sh failed")
+        Ui.Run(Sub()
+                   Dim Main = OBVARIO.My.MyProject.Forms.MainForm
+                   RemoveHandler Main.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), Main, GetType(OBVARIO.MainForm).GetMethod("mainform_Load", BindingFlags.NonPublic Or BindingFlags.Instance)), EventHandler)
+                   conset.SKCurDir = CurDir()
+                   conset.compcode = Company
+                   conset.Node_Id = Mid(Environ("SKID"), Len(Environ("SKID")) - 3)
+                   conset.consett(True)
+                   conset.MenuVisible(Val(conset.UserCode))
+                   Main.Show()
+               End Sub)
+    End Sub
+End Module
