@@ -318,6 +318,7 @@ Class Tds
             W.Write(CByte(&HD1))
             For i = 0 To count - 1
                 Dim v = reader.GetValue(i)
+                If types(i) = &H6F AndAlso Not IsDBNull(v) AndAlso CDate(v) < #1/1/1753# Then v = DBNull.Value ' zero dates: none in SQL Server
                 If types(i) = &HA5 OrElse types(i) = &HE7 Then
                     Dim b = If(IsDBNull(v), Nothing, If(types(i) = &HA5, CType(v, Byte()), Encoding.Unicode.GetBytes(Convert.ToString(v, Globalization.CultureInfo.InvariantCulture))))
                     If sizes(i) = &HFFFF Then ' PLP: total length, one chunk, terminator
