@@ -284,7 +284,7 @@ Class Tds
         W.Write(CByte(&H81)) : W.Write(CUShort(count))
         For i = 0 To count - 1
             Dim c = columns(i), size = If(c.ColumnSize, 0)
-            W.Write(0) : W.Write(CUShort(1))
+            W.Write(0) : W.Write(CUShort(If(c.AllowDBNull = False, 0, 1) Or If(c.IsAutoIncrement = True, &H10, &H4))) ' nullable; identity, else read/write
             Select Case Type.GetTypeCode(c.DataType)
                 Case TypeCode.Boolean : types(i) = &H68 : sizes(i) = 1
                 Case TypeCode.Byte : types(i) = &H26 : sizes(i) = 1
