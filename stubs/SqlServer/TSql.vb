@@ -215,14 +215,16 @@ Public Module TSql
                     Forget()
                     o.Add("CREATE TABLE " & Name(l(i + 1)) & " AS " & Xl(l.Take(i).Concat(l.Skip(i + 2)).ToList, cx)) : Return
                 End If
-            Case "insert"   ' literals take the type of their column, as SQL Server converts them
+            Case "insert"   ' literals (VALUES or SELECT items) take the type of their column, as SQL Server converts them
                 Dim i = If(IsW(l(1), "into"), 2, 1), v = l.FindIndex(Function(t) IsW(t, "values"))
-                If v > 0 AndAlso KindAt(l, i + 1) = "G"c Then
+                If KindAt(l, i + 1) = "G"c Then
                     Dim names = Items(l(i + 1).Kids).Select(Function(c) Parts(c(0)).Last).ToList
-                    For Each g In l.Skip(v + 1).Where(Function(t) t.Kind = "G"c)
-                        Dim vals = Items(g.Kids)
-                        For c = 0 To Math.Min(names.Count, vals.Count) - 1
-                            If vals(c).Count = 1 AndAlso vals(c)(0).Kind = "S"c Then Coerce(vals(c)(0), ColKind(names(c), cx))
+                    For k = i + 2 To l.Count - 1
+                        Dim row As List(Of List(Of Tok)) = Nothing, e = l.FindIndex(k, Function(t) IsW(t, "from", "union"))
+                        If l(k).Kind = "G"c AndAlso v > 0 AndAlso k > v Then row = Items(l(k).Kids)
+                        If IsW(l(k), "select") Then row = Items(l.GetRange(k + 1, If(e < 0, l.Count, e) - k - 1))
+                        For c = 0 To If(row Is Nothing, 0, Math.Min(names.Count, row.Count)) - 1
+                            If row(c).Count > 0 AndAlso row(c).Count <= 2 AndAlso row(c)(0).Kind = "S"c Then Coerce(row(c)(0), ColKind(names(c), cx))
                         Next
                     Next
                 End If
@@ -495,14 +497,17 @@ Public Module TSql
 
     ' A function call: T-SQL's functions in MariaDB's words, other calls as they are.
     Function Fn(t As Tok, kids As List(Of Tok), cx As Ctx) As String
-        Dim a = Items(kids), x = Function(i As Integer) Xl(a(i), cx)
-        Select Case If(t.Kind = "N"c, "", t.Text.ToLower)
-            Case "isnull"   ' isnull(date, '') is a date: '' stands for 1900-01-01
-                If a(1).Count = 1 AndAlso a(1)(0).Kind = "S"c AndAlso KindOf(a(0), 0, Span(a(0), 0, 1), cx) = "D"c Then
-                    Coerce(a(1)(0), "D"c)
-                    Return "IFNULL(" & x(0) & ",CAST(" & Str(a(1)(0).Text) & " AS DATETIME))"
-                End If
-                Return "IFNULL(" & x(0) & "," & x(1) & ")"
+        Dim a = Items(kids), x = Function(i As Integer) Xl(a(i), cx), nm = If(t.Kind = "N"c, "", t.Text.ToLower)
+        If nm.StartsWith("date") OrElse ((nm = "convert" OrElse nm = "cast") AndAlso KindOf(New List(Of Tok) From {t, New Tok("G"c, "") With {.Kids = kids}}, 0, 1, cx) = "D"c) Then
+            For Each z In a.Where(Function(y) y.Count > 0 AndAlso y(0).Kind = "S"c AndAlso (y.Count = 1 OrElse IsW(y(1), "as")))
+                Coerce(z(0), "D"c)   ' dates given as text to date functions
+            Next
+        End If
+        Select Case nm
+            Case "isnull"   ' the second value takes the type of the first: isnull(date, '') is 1900-01-01, isnull(int, '') 0
+                Dim k = KindOf(a(0), 0, Span(a(0), 0, 1), cx), lit = a(1).Count = 1 AndAlso a(1)(0).Kind = "S"c
+                If lit Then Coerce(a(1)(0), If(k = " "c, "S"c, k))
+                Return "IFNULL(" & x(0) & "," & If(lit AndAlso k = "D"c, "CAST(" & x(1) & " AS DATETIME)", x(1)) & ")"
             Case "getdate" : Return "NOW(3)"
             Case "len" : Return "CHAR_LENGTH(RTRIM(" & x(0) & "))"
             Case "isnumeric" : Return "IFNULL((" & x(0) & ") REGEXP '^ *[-+]?([0-9]+[.]?[0-9]*|[.][0-9]+) *$',0)"
