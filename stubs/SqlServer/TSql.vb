@@ -178,7 +178,7 @@ Public Module TSql
     End Function
 
     Function Name(t As Tok) As String
-        If t.Kind = "W"c Then Return If(Reserved.Contains(t.Text), Bq(t.Text), t.Text)
+        If t.Kind = "W"c Then Return If(Reserved.Contains(t.Text) OrElse t.Text.Contains("#"), Bq(t.Text), t.Text)
         Return String.Join(".", Parts(t).Select(AddressOf Bq))
     End Function
 
@@ -319,13 +319,15 @@ Public Module TSql
         End If
         si.ArgumentList.Add("--user=" & b.UserID)
         If b.Password <> "" Then si.Environment("MYSQL_PWD") = b.Password
-        For Each a In {"--single-transaction", "--routines", "--result-file=" & file, "--databases", db}
+        For Each a In {"--single-transaction", "--routines", "--result-file=" & file & ".part", "--databases", db}
             si.ArgumentList.Add(a)
         Next
         Using p = Process.Start(si)
             Dim err = p.StandardError.ReadToEnd()
             p.WaitForExit()
-            If p.ExitCode <> 0 Then Throw New Exception("Cannot open backup device '" & file & "'. BACKUP DATABASE is terminating abnormally. " & err.Trim)
+            If p.ExitCode = 0 Then IO.File.Move(file & ".part", file, True) : Return
+            IO.File.Delete(file & ".part")
+            Throw New Exception("Cannot open backup device '" & file & "'. BACKUP DATABASE is terminating abnormally. " & err.Trim)
         End Using
     End Sub
 
