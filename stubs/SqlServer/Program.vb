@@ -19,7 +19,7 @@ Module Program
     Function OpenSession(database As String) As Session
         Dim s As New Session With {.Connection = New MySqlConnection(MariaDb), .Database = database}
         s.Connection.Open()
-        Call New MySqlCommand("SET SESSION sql_mode='MSSQL,NO_BACKSLASH_ESCAPES,NO_ENGINE_SUBSTITUTION'; SET SESSION TRANSACTION ISOLATION LEVEL READ COMMITTED", s.Connection).ExecuteNonQuery()
+        Call New MySqlCommand("SET SESSION sql_mode='MSSQL,STRICT_TRANS_TABLES,ERROR_FOR_DIVISION_BY_ZERO,NO_BACKSLASH_ESCAPES,NO_ENGINE_SUBSTITUTION'; SET SESSION TRANSACTION ISOLATION LEVEL READ COMMITTED", s.Connection).ExecuteNonQuery()
         If database <> "" Then s.Connection.ChangeDatabase(database)
         Return s
     End Function

@@ -13,6 +13,7 @@ if ! mariadb-admin --no-defaults --socket="$D/mysqld.sock" ping >/dev/null 2>&1;
   [ -d "$D/data/mysql" ] || mariadb-install-db $OPTS --auth-root-authentication-method=socket >"$D/install.log" 2>&1
   nohup mariadbd $OPTS --pid-file="$D/mysqld.pid" --log-error="$D/mysqld.err" >/dev/null 2>&1 &
   for i in $(seq 60); do mariadb-admin --no-defaults --socket="$D/mysqld.sock" ping >/dev/null 2>&1 && break; sleep 1; done
+  mariadb --no-defaults --socket="$D/mysqld.sock" -e "CREATE DATABASE IF NOT EXISTS master"
 fi
 if ! (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null; then
   dotnet build "$HERE/SqlServer.vbproj" -c Release -nologo -v q >"$D/build.log" 2>&1 || { cat "$D/build.log"; exit 1; }
