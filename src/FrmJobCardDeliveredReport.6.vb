@@ -37,32 +37,32 @@ Partial Public Class FrmJobCardDeliveredReport
         ElseIf e.KeyCode = Keys.P Then
             ' Both dates use dd/MMM/yyyy: two-digit day, three-letter month and four-digit year.
             Dim footers As String = "JOB CARD DELIVERED " & Format(DtpFrDate.Value, "dd/MMM/yyyy") & " - " & Format(DtpToDate.Value, "dd/MMM/yyyy")
-            Msf.PrintGrid("JOBCARDDELIVERED", , footers)
+            Msf.PrintGrid("JOBCARDDELIVERED", CType(29, C1.Win.C1FlexGrid.PrintGridFlags), footers, " " & vbTab & "Page {0} of {1}")
         End If
     End Sub
     Private Sub CboBrand_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboBrand.SelectedIndexChanged
 
     End Sub
     Private Sub CboModel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboModel.Leave
-        BackColorSk(sender)
+        BackColorSk(sender, 0)
     End Sub
     Private Sub CboModel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboModel.SelectedIndexChanged
 
     End Sub
     Private Sub CboIMEINo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboIMEINo.Leave
-        BackColorSk(sender)
+        BackColorSk(sender, 0)
     End Sub
     Private Sub CboIMEINo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboIMEINo.SelectedIndexChanged
 
     End Sub
     Private Sub CboCompalaints_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboCompalaints.Leave
-        BackColorSk(sender)
+        BackColorSk(sender, 0)
     End Sub
     Private Sub CboCompalaints_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboCompalaints.SelectedIndexChanged
 
     End Sub
     Private Sub CboStaff_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboStaff.Leave
-        BackColorSk(sender)
+        BackColorSk(sender, 0)
     End Sub
     Private Sub CboJobCardNo_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboJobCardNo.Enter
         BackColorSk(sender, 1)
@@ -109,12 +109,12 @@ Partial Public Class FrmJobCardDeliveredReport
         ElseIf e.KeyCode = Windows.Forms.Keys.F1 Then
             ' F1 lists the branch's delivered job cards, sorted by JobCardRecIssno rather than by
             ' the number shown.
-            CboJobCardNo = FillComboBoxNormal(CboJobCardNo, "Select Distinct JobCardNo Name,JobCardRecIssno Code from JobWorks where isnull(de,'')<>'Y' and isnull(DeliveryDate,'')<>'' and Branch=" & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))) & " Order by Code", TranCon)
+            CboJobCardNo = FillComboBoxNormal(CboJobCardNo, "Select Distinct JobCardNo Name,JobCardRecIssno Code from JobWorks where isnull(de,'')<>'Y' and isnull(DeliveryDate,'')<>'' and Branch=" & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))) & " Order by Code", TranCon, "")
 
         End If
     End Sub
     Private Sub CboJobCardNo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboJobCardNo.Leave
-        BackColorSk(sender)
+        BackColorSk(sender, 0)
     End Sub
     ''' <summary>
     ''' This uses the same lookup as pressing Enter, except that it does not refresh the grid and
@@ -179,6 +179,6 @@ Partial Public Class FrmJobCardDeliveredReport
 
     End Sub
     Private Sub TxtFinalAmt_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFinalAmt.Leave
-        BackColorSk(sender)
+        BackColorSk(sender, 0)
     End Sub
 End Class

@@ -217,7 +217,7 @@ Partial Public Class FrmJobCardPendingReport
                 End If
             Else
                 ' An empty card number just moves focus on to the filter checkbox.
-                ChkFilter.Focus()
+                CheckBox1.Focus()
             End If
         ElseIf e.KeyCode = Keys.F1 Then
 

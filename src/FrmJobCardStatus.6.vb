@@ -292,8 +292,8 @@ proc_1:
                     MsgBox("Invalid JobCardNo")
                 End If
             Else
-                ' A blank number moves focus on to ChkFilter without a lookup.
-                ChkFilter.Focus()
+                ' A blank number moves focus on to CheckBox1 without a lookup.
+                CheckBox1.Focus()
             End If
         ElseIf e.KeyCode = Keys.F1 Then
             CboJobCardNo = FillComboBoxNormal(CboJobCardNo, "Select Distinct JobCardNo Name,JobCardRecIssno Code from JobWorks where isnull(de,'')<>'Y' and Branch=" & Val(Trim(Mid(CboBranch.Text, (InStr(Trim(CboBranch.Text), "`") + 1)))) & " Order by Code", TranCon, "")

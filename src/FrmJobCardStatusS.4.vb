@@ -2,7 +2,6 @@ Imports System.IO.Directory
 Imports System.IO.File
 Imports System.Data.SqlClient
 Imports C1.Win.C1FlexGrid
-Imports System.String
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FrmJobCardStatusS

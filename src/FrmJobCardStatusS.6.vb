@@ -264,7 +264,7 @@ Partial Public Class FrmJobCardStatusS
             Else
                 ' Enter on a blank job card number moves on to the filter checkbox without loading
                 ' anything.
-                ChkFilter.Focus()
+                CheckBox1.Focus()
             End If
         ElseIf e.KeyCode = Keys.F1 Then
             ' F1 reloads the job card list for the current branch, ordered by JobCardRecIssno.
