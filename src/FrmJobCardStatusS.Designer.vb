@@ -130,42 +130,42 @@ Partial Class FrmJobCardStatusS
         Me.GroupBox4.Controls.Add(Me.CmdSave)
         Me.GroupBox4.Location = New System.Drawing.Point(4, 0)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(290, 36)
+        Me.GroupBox4.Size = New System.Drawing.Size(250, 32)
         Me.GroupBox4.TabIndex = 0
         Me.GroupBox4.TabStop = False
         '
         'CmdAdd
         '
-        Me.CmdAdd.Location = New System.Drawing.Point(6, 9)
+        Me.CmdAdd.Location = New System.Drawing.Point(4, 8)
         Me.CmdAdd.Name = "CmdAdd"
-        Me.CmdAdd.Size = New System.Drawing.Size(90, 24)
+        Me.CmdAdd.Size = New System.Drawing.Size(80, 22)
         Me.CmdAdd.TabIndex = 1
         Me.CmdAdd.Text = "&Add"
         Me.CmdAdd.UseVisualStyleBackColor = True
         '
         'CmdView
         '
-        Me.CmdView.Location = New System.Drawing.Point(98, 9)
+        Me.CmdView.Location = New System.Drawing.Point(86, 8)
         Me.CmdView.Name = "CmdView"
-        Me.CmdView.Size = New System.Drawing.Size(90, 24)
+        Me.CmdView.Size = New System.Drawing.Size(80, 22)
         Me.CmdView.TabIndex = 2
         Me.CmdView.Text = "&View"
         Me.CmdView.UseVisualStyleBackColor = True
         '
         'CmdExit
         '
-        Me.CmdExit.Location = New System.Drawing.Point(190, 9)
+        Me.CmdExit.Location = New System.Drawing.Point(168, 8)
         Me.CmdExit.Name = "CmdExit"
-        Me.CmdExit.Size = New System.Drawing.Size(90, 24)
+        Me.CmdExit.Size = New System.Drawing.Size(80, 22)
         Me.CmdExit.TabIndex = 3
         Me.CmdExit.Text = "E&xit"
         Me.CmdExit.UseVisualStyleBackColor = True
         '
         'CmdSave
         '
-        Me.CmdSave.Location = New System.Drawing.Point(6, 9)
+        Me.CmdSave.Location = New System.Drawing.Point(4, 8)
         Me.CmdSave.Name = "CmdSave"
-        Me.CmdSave.Size = New System.Drawing.Size(90, 24)
+        Me.CmdSave.Size = New System.Drawing.Size(80, 22)
         Me.CmdSave.TabIndex = 4
         Me.CmdSave.Text = "&Save"
         Me.CmdSave.UseVisualStyleBackColor = True
@@ -175,9 +175,9 @@ Partial Class FrmJobCardStatusS
         '
         Me.LblTrans.BackColor = System.Drawing.Color.Navy
         Me.LblTrans.ForeColor = System.Drawing.Color.White
-        Me.LblTrans.Location = New System.Drawing.Point(300, 6)
+        Me.LblTrans.Location = New System.Drawing.Point(260, 6)
         Me.LblTrans.Name = "LblTrans"
-        Me.LblTrans.Size = New System.Drawing.Size(480, 24)
+        Me.LblTrans.Size = New System.Drawing.Size(416, 22)
         Me.LblTrans.TabIndex = 5
         Me.LblTrans.Text = "JOB CARD STATUS"
         Me.LblTrans.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -185,25 +185,25 @@ Partial Class FrmJobCardStatusS
         'cboProject
         '
         Me.cboProject.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboProject.Location = New System.Drawing.Point(4, 40)
+        Me.cboProject.Location = New System.Drawing.Point(4, 36)
         Me.cboProject.Name = "cboProject"
-        Me.cboProject.Size = New System.Drawing.Size(200, 21)
+        Me.cboProject.Size = New System.Drawing.Size(220, 21)
         Me.cboProject.TabIndex = 6
         '
         'CboCashCounter
         '
         Me.CboCashCounter.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.CboCashCounter.Location = New System.Drawing.Point(210, 40)
+        Me.CboCashCounter.Location = New System.Drawing.Point(228, 36)
         Me.CboCashCounter.Name = "CboCashCounter"
-        Me.CboCashCounter.Size = New System.Drawing.Size(200, 21)
+        Me.CboCashCounter.Size = New System.Drawing.Size(220, 21)
         Me.CboCashCounter.TabIndex = 7
         '
         'CboBranch
         '
         Me.CboBranch.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.CboBranch.Location = New System.Drawing.Point(416, 40)
+        Me.CboBranch.Location = New System.Drawing.Point(452, 36)
         Me.CboBranch.Name = "CboBranch"
-        Me.CboBranch.Size = New System.Drawing.Size(200, 21)
+        Me.CboBranch.Size = New System.Drawing.Size(224, 21)
         Me.CboBranch.TabIndex = 8
         '
         'GroupBox2
@@ -235,9 +235,9 @@ Partial Class FrmJobCardStatusS
         Me.GroupBox2.Controls.Add(Me.Label4)
         Me.GroupBox2.Controls.Add(Me.TxtFinalAmt)
         Me.GroupBox2.Controls.Add(Me.DtpRDate)
-        Me.GroupBox2.Location = New System.Drawing.Point(4, 64)
+        Me.GroupBox2.Location = New System.Drawing.Point(4, 60)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(776, 272)
+        Me.GroupBox2.Size = New System.Drawing.Size(672, 244)
         Me.GroupBox2.TabIndex = 9
         Me.GroupBox2.TabStop = False
         '
@@ -246,14 +246,14 @@ Partial Class FrmJobCardStatusS
         Me.cusflx.AllowEditing = False
         Me.cusflx.Location = New System.Drawing.Point(13, 83)
         Me.cusflx.Name = "cusflx"
-        Me.cusflx.Size = New System.Drawing.Size(600, 200)
+        Me.cusflx.Size = New System.Drawing.Size(600, 150)
         Me.cusflx.TabIndex = 10
         Me.cusflx.Visible = False
         '
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(6, 16)
+        Me.Label3.Location = New System.Drawing.Point(6, 13)
         Me.Label3.Name = "Label3"
         Me.Label3.Text = "DATE"
         '
@@ -262,24 +262,24 @@ Partial Class FrmJobCardStatusS
         Me.DtpTranDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpTranDate.Enabled = False
         Me.DtpTranDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpTranDate.Location = New System.Drawing.Point(50, 12)
+        Me.DtpTranDate.Location = New System.Drawing.Point(40, 10)
         Me.DtpTranDate.Name = "DtpTranDate"
-        Me.DtpTranDate.Size = New System.Drawing.Size(200, 20)
+        Me.DtpTranDate.Size = New System.Drawing.Size(170, 20)
         Me.DtpTranDate.TabIndex = 11
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(256, 16)
+        Me.Label2.Location = New System.Drawing.Point(216, 13)
         Me.Label2.Name = "Label2"
         Me.Label2.Text = "JOB NO"
         '
         'CboJobCardNo
         '
         Me.CboJobCardNo.Enabled = False
-        Me.CboJobCardNo.Location = New System.Drawing.Point(300, 12)
+        Me.CboJobCardNo.Location = New System.Drawing.Point(260, 10)
         Me.CboJobCardNo.Name = "CboJobCardNo"
-        Me.CboJobCardNo.Size = New System.Drawing.Size(90, 21)
+        Me.CboJobCardNo.Size = New System.Drawing.Size(74, 21)
         Me.CboJobCardNo.TabIndex = 12
         '
         'FrameCustomer
@@ -310,341 +310,341 @@ Partial Class FrmJobCardStatusS
         Me.FrameCustomer.Controls.Add(Me.TxtPhone)
         Me.FrameCustomer.Controls.Add(Me.Label11)
         Me.FrameCustomer.Controls.Add(Me.TxtPanNo)
-        Me.FrameCustomer.Location = New System.Drawing.Point(4, 34)
+        Me.FrameCustomer.Location = New System.Drawing.Point(4, 30)
         Me.FrameCustomer.Name = "FrameCustomer"
-        Me.FrameCustomer.Size = New System.Drawing.Size(388, 232)
+        Me.FrameCustomer.Size = New System.Drawing.Size(332, 210)
         Me.FrameCustomer.TabIndex = 13
         Me.FrameCustomer.TabStop = False
         '
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(4, 14)
+        Me.Label6.Location = New System.Drawing.Point(3, 11)
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "Name"
         '
         'TxtName
         '
-        Me.TxtName.Location = New System.Drawing.Point(62, 10)
+        Me.TxtName.Location = New System.Drawing.Point(58, 8)
         Me.TxtName.Name = "TxtName"
-        Me.TxtName.Size = New System.Drawing.Size(318, 20)
+        Me.TxtName.Size = New System.Drawing.Size(268, 20)
         Me.TxtName.TabIndex = 14
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(4, 38)
+        Me.Label8.Location = New System.Drawing.Point(3, 33)
         Me.Label8.Name = "Label8"
         Me.Label8.Text = "CusCode"
         '
         'TxtCusCode
         '
-        Me.TxtCusCode.Location = New System.Drawing.Point(62, 34)
+        Me.TxtCusCode.Location = New System.Drawing.Point(58, 30)
         Me.TxtCusCode.Name = "TxtCusCode"
-        Me.TxtCusCode.Size = New System.Drawing.Size(90, 20)
+        Me.TxtCusCode.Size = New System.Drawing.Size(80, 20)
         Me.TxtCusCode.TabIndex = 15
         '
         'LblCo
         '
         Me.LblCo.AutoSize = True
-        Me.LblCo.Location = New System.Drawing.Point(160, 38)
+        Me.LblCo.Location = New System.Drawing.Point(142, 33)
         Me.LblCo.Name = "LblCo"
         Me.LblCo.Text = "C/o"
         '
         'TxtCo
         '
-        Me.TxtCo.Location = New System.Drawing.Point(190, 34)
+        Me.TxtCo.Location = New System.Drawing.Point(166, 30)
         Me.TxtCo.Name = "TxtCo"
-        Me.TxtCo.Size = New System.Drawing.Size(190, 20)
+        Me.TxtCo.Size = New System.Drawing.Size(160, 20)
         Me.TxtCo.TabIndex = 16
         '
         'LblDoorNo
         '
         Me.LblDoorNo.AutoSize = True
-        Me.LblDoorNo.Location = New System.Drawing.Point(4, 62)
+        Me.LblDoorNo.Location = New System.Drawing.Point(3, 55)
         Me.LblDoorNo.Name = "LblDoorNo"
         Me.LblDoorNo.Text = "Door No"
         '
         'TxtDoorNo
         '
-        Me.TxtDoorNo.Location = New System.Drawing.Point(62, 58)
+        Me.TxtDoorNo.Location = New System.Drawing.Point(58, 52)
         Me.TxtDoorNo.Name = "TxtDoorNo"
-        Me.TxtDoorNo.Size = New System.Drawing.Size(90, 20)
+        Me.TxtDoorNo.Size = New System.Drawing.Size(80, 20)
         Me.TxtDoorNo.TabIndex = 17
         '
         'LblAddress
         '
         Me.LblAddress.AutoSize = True
-        Me.LblAddress.Location = New System.Drawing.Point(156, 62)
+        Me.LblAddress.Location = New System.Drawing.Point(142, 55)
         Me.LblAddress.Name = "LblAddress"
         Me.LblAddress.Text = "Address"
         '
         'TxtAddress1
         '
-        Me.TxtAddress1.Location = New System.Drawing.Point(210, 58)
+        Me.TxtAddress1.Location = New System.Drawing.Point(188, 52)
         Me.TxtAddress1.Name = "TxtAddress1"
-        Me.TxtAddress1.Size = New System.Drawing.Size(170, 20)
+        Me.TxtAddress1.Size = New System.Drawing.Size(138, 20)
         Me.TxtAddress1.TabIndex = 18
         '
         'Label52
         '
         Me.Label52.AutoSize = True
-        Me.Label52.Location = New System.Drawing.Point(4, 86)
+        Me.Label52.Location = New System.Drawing.Point(3, 77)
         Me.Label52.Name = "Label52"
         Me.Label52.Text = "Address1"
         '
         'TxtAddress2
         '
-        Me.TxtAddress2.Location = New System.Drawing.Point(62, 82)
+        Me.TxtAddress2.Location = New System.Drawing.Point(58, 74)
         Me.TxtAddress2.Name = "TxtAddress2"
-        Me.TxtAddress2.Size = New System.Drawing.Size(318, 20)
+        Me.TxtAddress2.Size = New System.Drawing.Size(268, 20)
         Me.TxtAddress2.TabIndex = 19
         '
         'Label53
         '
         Me.Label53.AutoSize = True
-        Me.Label53.Location = New System.Drawing.Point(4, 110)
+        Me.Label53.Location = New System.Drawing.Point(3, 99)
         Me.Label53.Name = "Label53"
         Me.Label53.Text = "Address2"
         '
         'TxtAddress3
         '
-        Me.TxtAddress3.Location = New System.Drawing.Point(62, 106)
+        Me.TxtAddress3.Location = New System.Drawing.Point(58, 96)
         Me.TxtAddress3.Name = "TxtAddress3"
-        Me.TxtAddress3.Size = New System.Drawing.Size(318, 20)
+        Me.TxtAddress3.Size = New System.Drawing.Size(268, 20)
         Me.TxtAddress3.TabIndex = 20
         '
         'LblArea
         '
         Me.LblArea.AutoSize = True
-        Me.LblArea.Location = New System.Drawing.Point(4, 134)
+        Me.LblArea.Location = New System.Drawing.Point(3, 121)
         Me.LblArea.Name = "LblArea"
         Me.LblArea.Text = "Area"
         '
         'CboArea
         '
-        Me.CboArea.Location = New System.Drawing.Point(62, 130)
+        Me.CboArea.Location = New System.Drawing.Point(58, 118)
         Me.CboArea.Name = "CboArea"
-        Me.CboArea.Size = New System.Drawing.Size(318, 21)
+        Me.CboArea.Size = New System.Drawing.Size(268, 21)
         Me.CboArea.TabIndex = 21
         '
         'LblCity
         '
         Me.LblCity.AutoSize = True
-        Me.LblCity.Location = New System.Drawing.Point(4, 158)
+        Me.LblCity.Location = New System.Drawing.Point(3, 143)
         Me.LblCity.Name = "LblCity"
         Me.LblCity.Text = "City"
         '
         'CboCity
         '
-        Me.CboCity.Location = New System.Drawing.Point(62, 154)
+        Me.CboCity.Location = New System.Drawing.Point(58, 140)
         Me.CboCity.Name = "CboCity"
-        Me.CboCity.Size = New System.Drawing.Size(150, 21)
+        Me.CboCity.Size = New System.Drawing.Size(120, 21)
         Me.CboCity.TabIndex = 22
         '
         'LblPincode
         '
         Me.LblPincode.AutoSize = True
-        Me.LblPincode.Location = New System.Drawing.Point(218, 158)
+        Me.LblPincode.Location = New System.Drawing.Point(182, 143)
         Me.LblPincode.Name = "LblPincode"
         Me.LblPincode.Text = "Pincode"
         '
         'TxtPincode
         '
-        Me.TxtPincode.Location = New System.Drawing.Point(270, 154)
+        Me.TxtPincode.Location = New System.Drawing.Point(226, 140)
         Me.TxtPincode.Name = "TxtPincode"
-        Me.TxtPincode.Size = New System.Drawing.Size(110, 20)
+        Me.TxtPincode.Size = New System.Drawing.Size(100, 20)
         Me.TxtPincode.TabIndex = 23
         '
         'LblCellNo
         '
         Me.LblCellNo.AutoSize = True
-        Me.LblCellNo.Location = New System.Drawing.Point(4, 182)
+        Me.LblCellNo.Location = New System.Drawing.Point(3, 165)
         Me.LblCellNo.Name = "LblCellNo"
         Me.LblCellNo.Text = "Cell No"
         '
         'TxtCellNo
         '
-        Me.TxtCellNo.Location = New System.Drawing.Point(62, 178)
+        Me.TxtCellNo.Location = New System.Drawing.Point(58, 162)
         Me.TxtCellNo.Name = "TxtCellNo"
-        Me.TxtCellNo.Size = New System.Drawing.Size(150, 20)
+        Me.TxtCellNo.Size = New System.Drawing.Size(120, 20)
         Me.TxtCellNo.TabIndex = 24
         '
         'Label54
         '
         Me.Label54.AutoSize = True
-        Me.Label54.Location = New System.Drawing.Point(218, 182)
+        Me.Label54.Location = New System.Drawing.Point(182, 165)
         Me.Label54.Name = "Label54"
         Me.Label54.Text = "Phone"
         '
         'TxtPhone
         '
-        Me.TxtPhone.Location = New System.Drawing.Point(270, 178)
+        Me.TxtPhone.Location = New System.Drawing.Point(226, 162)
         Me.TxtPhone.Name = "TxtPhone"
-        Me.TxtPhone.Size = New System.Drawing.Size(110, 20)
+        Me.TxtPhone.Size = New System.Drawing.Size(100, 20)
         Me.TxtPhone.TabIndex = 25
         '
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(4, 206)
+        Me.Label11.Location = New System.Drawing.Point(3, 187)
         Me.Label11.Name = "Label11"
         Me.Label11.Text = "PanNo"
         '
         'TxtPanNo
         '
-        Me.TxtPanNo.Location = New System.Drawing.Point(62, 202)
+        Me.TxtPanNo.Location = New System.Drawing.Point(58, 184)
         Me.TxtPanNo.Name = "TxtPanNo"
-        Me.TxtPanNo.Size = New System.Drawing.Size(150, 20)
+        Me.TxtPanNo.Size = New System.Drawing.Size(120, 20)
         Me.TxtPanNo.TabIndex = 26
         '
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(400, 16)
+        Me.Label9.Location = New System.Drawing.Point(340, 13)
         Me.Label9.Name = "Label9"
         Me.Label9.Text = "DUE DATE"
         '
         'DtpDeliveryDate
         '
         Me.DtpDeliveryDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpDeliveryDate.Location = New System.Drawing.Point(490, 12)
+        Me.DtpDeliveryDate.Location = New System.Drawing.Point(428, 10)
         Me.DtpDeliveryDate.Name = "DtpDeliveryDate"
         Me.DtpDeliveryDate.ShowCheckBox = True
-        Me.DtpDeliveryDate.Size = New System.Drawing.Size(220, 20)
+        Me.DtpDeliveryDate.Size = New System.Drawing.Size(200, 20)
         Me.DtpDeliveryDate.TabIndex = 27
         '
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.Location = New System.Drawing.Point(400, 40)
+        Me.Label20.Location = New System.Drawing.Point(340, 35)
         Me.Label20.Name = "Label20"
         Me.Label20.Text = "BRAND"
         '
         'CboBrand
         '
-        Me.CboBrand.Location = New System.Drawing.Point(490, 36)
+        Me.CboBrand.Location = New System.Drawing.Point(428, 32)
         Me.CboBrand.Name = "CboBrand"
-        Me.CboBrand.Size = New System.Drawing.Size(280, 21)
+        Me.CboBrand.Size = New System.Drawing.Size(238, 21)
         Me.CboBrand.TabIndex = 28
         '
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(400, 64)
+        Me.Label21.Location = New System.Drawing.Point(340, 57)
         Me.Label21.Name = "Label21"
         Me.Label21.Text = "MODEL"
         '
         'CboModel
         '
-        Me.CboModel.Location = New System.Drawing.Point(490, 60)
+        Me.CboModel.Location = New System.Drawing.Point(428, 54)
         Me.CboModel.Name = "CboModel"
-        Me.CboModel.Size = New System.Drawing.Size(280, 21)
+        Me.CboModel.Size = New System.Drawing.Size(238, 21)
         Me.CboModel.TabIndex = 29
         '
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(400, 88)
+        Me.Label10.Location = New System.Drawing.Point(340, 79)
         Me.Label10.Name = "Label10"
         Me.Label10.Text = "IMEI NO"
         '
         'CboIMEINo
         '
-        Me.CboIMEINo.Location = New System.Drawing.Point(490, 84)
+        Me.CboIMEINo.Location = New System.Drawing.Point(428, 76)
         Me.CboIMEINo.Name = "CboIMEINo"
-        Me.CboIMEINo.Size = New System.Drawing.Size(280, 21)
+        Me.CboIMEINo.Size = New System.Drawing.Size(238, 21)
         Me.CboIMEINo.TabIndex = 30
         '
         'Label45
         '
         Me.Label45.AutoSize = True
-        Me.Label45.Location = New System.Drawing.Point(400, 112)
+        Me.Label45.Location = New System.Drawing.Point(340, 101)
         Me.Label45.Name = "Label45"
         Me.Label45.Text = "COMPLAINTS"
         '
         'CboCompalaints
         '
-        Me.CboCompalaints.Location = New System.Drawing.Point(490, 108)
+        Me.CboCompalaints.Location = New System.Drawing.Point(428, 98)
         Me.CboCompalaints.Name = "CboCompalaints"
-        Me.CboCompalaints.Size = New System.Drawing.Size(280, 21)
+        Me.CboCompalaints.Size = New System.Drawing.Size(238, 21)
         Me.CboCompalaints.TabIndex = 31
         '
         'Label46
         '
         Me.Label46.AutoSize = True
-        Me.Label46.Location = New System.Drawing.Point(400, 136)
+        Me.Label46.Location = New System.Drawing.Point(340, 123)
         Me.Label46.Name = "Label46"
         Me.Label46.Text = "OTHERS"
         '
         'CboRemarks
         '
-        Me.CboRemarks.Location = New System.Drawing.Point(490, 132)
+        Me.CboRemarks.Location = New System.Drawing.Point(428, 120)
         Me.CboRemarks.Name = "CboRemarks"
-        Me.CboRemarks.Size = New System.Drawing.Size(280, 21)
+        Me.CboRemarks.Size = New System.Drawing.Size(238, 21)
         Me.CboRemarks.TabIndex = 32
         '
         'Label55
         '
         Me.Label55.AutoSize = True
-        Me.Label55.Location = New System.Drawing.Point(400, 160)
+        Me.Label55.Location = New System.Drawing.Point(340, 145)
         Me.Label55.Name = "Label55"
         Me.Label55.Text = "STAFF"
         '
         'CboStaff
         '
-        Me.CboStaff.Location = New System.Drawing.Point(490, 156)
+        Me.CboStaff.Location = New System.Drawing.Point(428, 142)
         Me.CboStaff.Name = "CboStaff"
-        Me.CboStaff.Size = New System.Drawing.Size(280, 21)
+        Me.CboStaff.Size = New System.Drawing.Size(238, 21)
         Me.CboStaff.TabIndex = 33
         '
         'Label40
         '
         Me.Label40.AutoSize = True
-        Me.Label40.Location = New System.Drawing.Point(400, 184)
+        Me.Label40.Location = New System.Drawing.Point(340, 167)
         Me.Label40.Name = "Label40"
         Me.Label40.Text = "EST AMOUNT"
         '
         'TxtEstAmount
         '
-        Me.TxtEstAmount.Location = New System.Drawing.Point(490, 180)
+        Me.TxtEstAmount.Location = New System.Drawing.Point(428, 164)
         Me.TxtEstAmount.Name = "TxtEstAmount"
-        Me.TxtEstAmount.Size = New System.Drawing.Size(90, 20)
+        Me.TxtEstAmount.Size = New System.Drawing.Size(80, 20)
         Me.TxtEstAmount.TabIndex = 34
         '
         'Label34
         '
         Me.Label34.AutoSize = True
-        Me.Label34.Location = New System.Drawing.Point(590, 184)
+        Me.Label34.Location = New System.Drawing.Point(512, 167)
         Me.Label34.Name = "Label34"
         Me.Label34.Text = "ADVANCE"
         '
         'TxtAdvance
         '
-        Me.TxtAdvance.Location = New System.Drawing.Point(660, 180)
+        Me.TxtAdvance.Location = New System.Drawing.Point(566, 164)
         Me.TxtAdvance.Name = "TxtAdvance"
-        Me.TxtAdvance.Size = New System.Drawing.Size(110, 20)
+        Me.TxtAdvance.Size = New System.Drawing.Size(100, 20)
         Me.TxtAdvance.TabIndex = 35
         '
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(400, 208)
+        Me.Label4.Location = New System.Drawing.Point(340, 189)
         Me.Label4.Name = "Label4"
         Me.Label4.Text = "FINAL AMOUNT"
         '
         'TxtFinalAmt
         '
-        Me.TxtFinalAmt.Location = New System.Drawing.Point(490, 204)
+        Me.TxtFinalAmt.Location = New System.Drawing.Point(428, 186)
         Me.TxtFinalAmt.Name = "TxtFinalAmt"
-        Me.TxtFinalAmt.Size = New System.Drawing.Size(90, 20)
+        Me.TxtFinalAmt.Size = New System.Drawing.Size(80, 20)
         Me.TxtFinalAmt.TabIndex = 36
         '
         'DtpRDate
         '
         Me.DtpRDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpRDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpRDate.Location = New System.Drawing.Point(590, 204)
+        Me.DtpRDate.Location = New System.Drawing.Point(600, 186)
         Me.DtpRDate.Name = "DtpRDate"
         Me.DtpRDate.Size = New System.Drawing.Size(20, 20)
         Me.DtpRDate.TabIndex = 37
@@ -653,7 +653,7 @@ Partial Class FrmJobCardStatusS
         'CheckBox1
         '
         Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Location = New System.Drawing.Point(8, 342)
+        Me.CheckBox1.Location = New System.Drawing.Point(6, 310)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.TabIndex = 38
         Me.CheckBox1.Text = "DATE FILTER"
@@ -663,15 +663,15 @@ Partial Class FrmJobCardStatusS
         '
         Me.DtpFrDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpFrDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpFrDate.Location = New System.Drawing.Point(120, 340)
+        Me.DtpFrDate.Location = New System.Drawing.Point(110, 308)
         Me.DtpFrDate.Name = "DtpFrDate"
-        Me.DtpFrDate.Size = New System.Drawing.Size(110, 20)
+        Me.DtpFrDate.Size = New System.Drawing.Size(100, 20)
         Me.DtpFrDate.TabIndex = 39
         '
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(236, 344)
+        Me.Label5.Location = New System.Drawing.Point(216, 311)
         Me.Label5.Name = "Label5"
         Me.Label5.Text = "TO"
         '
@@ -679,18 +679,18 @@ Partial Class FrmJobCardStatusS
         '
         Me.DtpToDate.CustomFormat = "dd/MMM/yyyy"
         Me.DtpToDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpToDate.Location = New System.Drawing.Point(262, 340)
+        Me.DtpToDate.Location = New System.Drawing.Point(240, 308)
         Me.DtpToDate.Name = "DtpToDate"
-        Me.DtpToDate.Size = New System.Drawing.Size(110, 20)
+        Me.DtpToDate.Size = New System.Drawing.Size(100, 20)
         Me.DtpToDate.TabIndex = 40
         '
         'Label7
         '
         Me.Label7.BackColor = System.Drawing.Color.Navy
         Me.Label7.ForeColor = System.Drawing.Color.White
-        Me.Label7.Location = New System.Drawing.Point(4, 366)
+        Me.Label7.Location = New System.Drawing.Point(4, 332)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(776, 20)
+        Me.Label7.Size = New System.Drawing.Size(672, 18)
         Me.Label7.TabIndex = 41
         Me.Label7.Text = "  JOB CARD STATUS VIEW DETAILS"
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -701,9 +701,9 @@ Partial Class FrmJobCardStatusS
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Msf.AllowEditing = False
-        Me.Msf.Location = New System.Drawing.Point(4, 388)
+        Me.Msf.Location = New System.Drawing.Point(4, 352)
         Me.Msf.Name = "Msf"
-        Me.Msf.Size = New System.Drawing.Size(776, 170)
+        Me.Msf.Size = New System.Drawing.Size(672, 128)
         Me.Msf.TabIndex = 42
         '
         'SkTimer
@@ -714,7 +714,7 @@ Partial Class FrmJobCardStatusS
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(784, 561)
+        Me.ClientSize = New System.Drawing.Size(680, 484)
         Me.Controls.Add(Me.GroupBox4)
         Me.Controls.Add(Me.LblTrans)
         Me.Controls.Add(Me.cboProject)
