@@ -238,13 +238,13 @@ Partial Class FrmJobCardDelivery
         Me.DtpTranDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DtpTranDate.Location = New System.Drawing.Point(374, 61)
         Me.DtpTranDate.Name = "DtpTranDate"
-        Me.DtpTranDate.Size = New System.Drawing.Size(144, 17)
+        Me.DtpTranDate.Size = New System.Drawing.Size(162, 17)
         Me.DtpTranDate.TabIndex = 3
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(525, 65)
+        Me.Label2.Location = New System.Drawing.Point(541, 65)
         Me.Label2.Name = "Label2"
         Me.Label2.TabIndex = 32
         Me.Label2.Text = "JOB NO"
@@ -252,9 +252,9 @@ Partial Class FrmJobCardDelivery
         'CboJobCardNo
         '
         Me.CboJobCardNo.Enabled = False
-        Me.CboJobCardNo.Location = New System.Drawing.Point(564, 61)
+        Me.CboJobCardNo.Location = New System.Drawing.Point(580, 61)
         Me.CboJobCardNo.Name = "CboJobCardNo"
-        Me.CboJobCardNo.Size = New System.Drawing.Size(105, 18)
+        Me.CboJobCardNo.Size = New System.Drawing.Size(90, 18)
         Me.CboJobCardNo.TabIndex = 4
         '
         'DtpRDate

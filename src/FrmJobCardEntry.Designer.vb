@@ -232,22 +232,22 @@ Partial Class FrmJobCardEntry
         Me.DtpTranDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DtpTranDate.Location = New System.Drawing.Point(374, 61)
         Me.DtpTranDate.Name = "DtpTranDate"
-        Me.DtpTranDate.Size = New System.Drawing.Size(144, 17)
+        Me.DtpTranDate.Size = New System.Drawing.Size(162, 17)
         Me.DtpTranDate.TabIndex = 3
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(525, 65)
+        Me.Label2.Location = New System.Drawing.Point(541, 65)
         Me.Label2.Name = "Label2"
         Me.Label2.TabIndex = 32
         Me.Label2.Text = "JOB NO"
         '
         'TxtJobCardNo
         '
-        Me.TxtJobCardNo.Location = New System.Drawing.Point(564, 61)
+        Me.TxtJobCardNo.Location = New System.Drawing.Point(580, 61)
         Me.TxtJobCardNo.Name = "TxtJobCardNo"
-        Me.TxtJobCardNo.Size = New System.Drawing.Size(105, 17)
+        Me.TxtJobCardNo.Size = New System.Drawing.Size(90, 17)
         Me.TxtJobCardNo.TabIndex = 4
         '
         'DtpRDate
