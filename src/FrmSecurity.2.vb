@@ -94,4 +94,108 @@ Partial Public Class FrmSecurity
             .Focus()
         End With
     End Sub
+
+    Sub BackColorSk(ByVal Str As Object, ByVal Pattern As Integer)
+        If Pattern = 1 Then
+            Str.backcolor = Color.Aqua
+        Else
+            Str.backcolor = Color.White
+        End If
+    End Sub
+
+    Private Sub TxtOper_Pass_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtOper_Pass.Enter
+        BackColorSk(sender, 1)
+    End Sub
+
+    Private Sub TxtOper_Pass_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtOper_Pass.GotFocus
+        b = ""
+    End Sub
+
+    Private Sub TxtOper_Pass_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtOper_Pass.Leave
+        BackColorSk(sender, 0)
+    End Sub
+
+    ''' <summary>
+    ''' Keys are encoded as at login. Enter accepts the password of an active authoriser (AUser or
+    ''' OperLevel 'Y'), names him in lblUserName/lblUserCode, opens the rights panel and lists the
+    ''' operators.
+    ''' </summary>
+    Private Sub TxtOper_Pass_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtOper_Pass.KeyDown
+        Dim p As String
+        If e.KeyCode = Keys.Enter Then
+            TxtOper_Pass.Text = b
+            b = Nothing
+            MainForm.StrSql = New SqlClient.SqlCommand("SELECT * FROM operator WHERE isnull(active,'')<>'N' and operpass=@operpass and (isnull(AUser,'')='Y' or isnull(OperLevel,'')='Y')", MainCon)
+            MainForm.StrSql.Parameters.AddWithValue("@operpass", Trim(TxtOper_Pass.Text))
+            If MainForm.StrSql.Connection.State <> ConnectionState.Closed Then MainForm.StrSql.Connection.Close()
+            MainForm.StrSql.Connection.Open()
+            MainForm.RSS = MainForm.StrSql.ExecuteReader
+            If MainForm.RSS.Read Then
+                lblUserName.Text = MainForm.RSS("OperName") & ""
+                lblUserCode.Text = Val(MainForm.RSS("Oper_Code") & "")
+                PanelSavMast.Enabled = True
+                CboOperator_KeyDown(CboOperator, New KeyEventArgs(Keys.F1))
+            Else
+                MsgBox("Sorry Invalid Password")
+                TxtOper_Pass.Text = ""
+                TxtOper_Pass.Focus()
+            End If
+        Else
+            If e.KeyCode > 47 And e.KeyCode < 58 Then
+                p = e.KeyCode + 138 + 48
+            Else
+                p = e.KeyCode + 138
+            End If
+            b = b + Chr(p)
+        End If
+    End Sub
+
+    Private Sub CboOperator_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboOperator.Enter
+        BackColorSk(sender, 1)
+    End Sub
+
+    ''' <summary>F1 lists the active operators as "Name`Code"; Enter shows the chosen one's rights.</summary>
+    Private Sub CboOperator_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CboOperator.KeyDown
+        If e.KeyCode = Keys.F1 Then
+            FillComboBox1(CboOperator, "select OperName Name,Oper_Code Code from Operator where isnull(active,'')<>'N' order by OperName", MainCon, "", 1)
+            CboOperator.Focus()
+        ElseIf e.KeyCode = Keys.Enter Then
+            CmdView_Click(CmdView, e)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the chosen operator's missing rows (SK codes, features and one per menu item, all
+    ''' hidden), then shows his rights.
+    ''' </summary>
+    Private Sub CmdGenerate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdGenerate.Click
+        EntMode = 0
+        CmdView_Click(CmdView, e)
+        If EntMode <> 3 Then Exit Sub
+        EntMode = 1
+        GenerateSecurity()
+        CmdView_Click(CmdView, e)
+    End Sub
+
+    ''' <summary>Clears the stored password of the operator in CboOperator, for an authoriser only.</summary>
+    Private Sub cmdPwdClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPwdClear.Click
+        If Val(lblUserCode.Text) <= 0 Then
+            MsgBox("Invalid User")
+            TxtOper_Pass.Focus()
+            Exit Sub
+        End If
+        If Val(Trim(Mid(CboOperator.Text, InStr(Trim(CboOperator.Text), "`") + 1))) = 0 Then
+            MsgBox("Operator Name Invalid")
+            CboOperator.Focus()
+            Exit Sub
+        End If
+        If MsgBox("Do You Want Clear Password of " & CboOperator.Text, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            Dim Cmd As New SqlClient.SqlCommand("Update Operator set OperPass='' where Oper_Code=@Code", MainCon)
+            Cmd.Parameters.AddWithValue("@Code", Val(Trim(Mid(CboOperator.Text, InStr(Trim(CboOperator.Text), "`") + 1))))
+            If MainCon.State <> ConnectionState.Closed Then MainCon.Close()
+            MainCon.Open()
+            Cmd.ExecuteNonQuery()
+            MsgBox("Password Cleared")
+        End If
+    End Sub
 End Class

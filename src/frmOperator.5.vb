@@ -23,10 +23,6 @@ Partial Public Class frmOperator
 
     End Sub
 
-    Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click
-        CmdBack_Click(CmdBack, e)
-    End Sub
-
     Public Function GetEmbeddedImage(ByVal strName As String) As Drawing.Image
         Try
             Dim objAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
