@@ -282,12 +282,12 @@ Partial Public Class FrmAcHeadMaster
                     End If
                 End If
             End If
-        ElseIf e.KeyCode = Keys.Down Then
+        ElseIf e.KeyCode = Keys.Down And cusflx.Items.Count > 0 Then
             ' Down and F1 both jump to the first entry of cusflx. Items(0) needs at least one row,
             ' or it throws.
             cusflx.Items(0).Selected = True
             cusflx.Focus()
-        ElseIf e.KeyCode = Keys.F1 Then
+        ElseIf e.KeyCode = Keys.F1 And cusflx.Items.Count > 0 Then
             cusflx.Items(0).Selected = True
             cusflx.Focus()
         End If
