@@ -215,6 +215,15 @@ Public Module TSql
                     Forget()
                     o.Add("CREATE TABLE " & Name(l(i + 1)) & " AS " & Xl(l.Take(i).Concat(l.Skip(i + 2)).ToList, cx)) : Return
                 End If
+                ' ORDER BY after a UNION may name a column of the first SELECT that has an alias: MariaDB knows the alias only
+                Dim u = l.FindIndex(Function(t) IsW(t, "union")), ob = l.FindLastIndex(Function(t) IsW(t, "order")), b = If(IsW(l(1), "distinct"), 2, 1)
+                If u > 0 AndAlso ob > u Then
+                    For Each c In Items(l.GetRange(b, l.FindIndex(Function(t) IsW(t, "from", "union")) - b)).Where(Function(x) x.Count = 2 AndAlso x.All(Function(t) t.Kind = "W"c))
+                        For k = ob + 2 To l.Count - 1
+                            If IsW(l(k), c(0).Text) Then l(k) = c(1)
+                        Next
+                    Next
+                End If
             Case "insert"   ' literals (VALUES or SELECT items) take the type of their column, as SQL Server converts them
                 Dim i = If(IsW(l(1), "into"), 2, 1), v = l.FindIndex(Function(t) IsW(t, "values"))
                 If KindAt(l, i + 1) = "G"c Then
