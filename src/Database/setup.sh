@@ -13,7 +13,7 @@ for f in "$HERE"/*.sql; do
   sed -e "s/\$(COMPCODE)/$CODE/g; s/\$(FROMYEAR)/$Y/g; s/\$(TOYEAR)/$((Y+1))/g; s/\$(NODEID)/$NODE/g; s/\$(YEARCONTROL)/$YC/g" "$f" >"$T/${f##*/}"
 done
 load() { mariadb --no-defaults --socket="$D/mysqld.sock" -e "DROP DATABASE IF EXISTS \`$1\`"
-         dotnet "$HERE/../../stubs/SqlServer/bin/Release/net10.0/SqlServer.dll" load "$@"; }
+         MARIADB_SOCKET="$D/mysqld.sock" dotnet "$HERE/../../stubs/SqlServer/bin/Release/net10.0/SqlServer.dll" load "$@"; }
 load "${CODE}MAIN" "$T/Main.sql" "$T/MainRows.sql"
 load "$CODE$YC" "$T/Year.sql" "$T/YearRows.sql"
 load "${CODE}BK$YC" "$T/Year.sql" "$T/YearRows.sql"
