@@ -34,7 +34,7 @@ Public Module Ui
             Dim Text = F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Messages.Add(If(Text Is Nothing, F.Text, CStr(Text.GetValue(F))))
             Dim Buttons = F.Controls.OfType(Of Button)().ToList()
-            Dim B = Buttons.FirstOrDefault(Function(x) x.DialogResult = Reply OrElse (Reply = DialogResult.Yes AndAlso x.DialogResult = DialogResult.OK))
+            Dim B = Buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = Reply.ToString() OrElse x.DialogResult = Reply OrElse (Reply = DialogResult.Yes AndAlso x.DialogResult = DialogResult.OK))
             If B Is Nothing Then B = Buttons.First()
             B.PerformClick()
         Next

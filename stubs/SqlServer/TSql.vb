@@ -577,7 +577,7 @@ Public Module TSql
             Case "sysobjects" : Return "SELECT TABLE_NAME name, CRC32(CONCAT(TABLE_SCHEMA,'.',TABLE_NAME)) id, IF(TABLE_TYPE='VIEW','V','U') xtype, IF(TABLE_TYPE='VIEW','V','U') type, " &
                 "1 uid, CREATE_TIME crdate FROM information_schema.TABLES WHERE TABLE_SCHEMA=" & db
             Case "sysindexes" : Return "SELECT DISTINCT INDEX_NAME name, CRC32(CONCAT(TABLE_SCHEMA,'.',TABLE_NAME)) id FROM information_schema.STATISTICS WHERE TABLE_SCHEMA=" & db
-            Case "sysdatabases" : Return "SELECT SCHEMA_NAME name, " & String.Format(dbid, "d.SCHEMA_NAME") & " dbid, CONCAT(@@datadir,SCHEMA_NAME) filename, 0 status, 100 cmptlevel FROM information_schema.SCHEMATA d"
+            Case "sysdatabases" : Return "SELECT SCHEMA_NAME name, " & String.Format(dbid, "d.SCHEMA_NAME") & " dbid, CONCAT(@@datadir,SCHEMA_NAME) filename, 0 status, 100 cmptlevel FROM information_schema.SCHEMATA d WHERE SCHEMA_NAME NOT IN ('information_schema','performance_schema')"
             Case "sysprocesses" : Return "SELECT ID spid, " & String.Format(dbid, "p.DB") & " dbid, SUBSTRING_INDEX(HOST,':',1) hostname, USER loginame, COMMAND cmd, IFNULL(STATE,'') status, '' program_name FROM information_schema.PROCESSLIST p"
             Case "sysfiles" : Return "SELECT 1 fileid, 1 groupid, CAST(CEIL(IFNULL((SELECT SUM(DATA_LENGTH+INDEX_LENGTH) FROM information_schema.TABLES WHERE TABLE_SCHEMA=" & db & "),0)/8192) AS SIGNED) size, " &
                 "-1 maxsize, 10 growth, 2 status, " & db & " name, CONCAT(@@datadir," & db & ") filename UNION ALL SELECT 2, 0, @@innodb_log_file_size DIV 8192, -1, 10, 66, CONCAT(" & db & ",'_log'), CONCAT(@@datadir,'ib_logfile0')"
