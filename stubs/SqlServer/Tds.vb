@@ -280,7 +280,7 @@ Class Tds
 
     ' A result set: COLMETADATA in the TDS type SqlClient reads back as the value's .NET type, then its ROWs.
     Function Rows(reader As MySqlDataReader) As Long
-        Dim columns = reader.GetColumnSchema(), count = columns.Count, types(count - 1) As Byte, sizes(count - 1) As Integer, scales(count - 1) As Byte, rowCount = 0L
+        Dim columns = reader.GetColumnSchema(), count = columns.Count, types(count - 1) As Byte, sizes(count - 1) As Integer, scales(count - 1) As Byte, fixedSize(count - 1) As Boolean, rowCount = 0L
         W.Write(CByte(&H81)) : W.Write(CUShort(count))
         For i = 0 To count - 1
             Dim c = columns(i), size = If(c.ColumnSize, 0)
@@ -304,6 +304,8 @@ Class Tds
                         If sizes(i) <= 0 OrElse sizes(i) > 8000 Then sizes(i) = &HFFFF
                     End If
             End Select
+            ' SqlClient reads a NOT NULL int, float, datetime or bit as its fixed-length type: no length byte in ROW.
+            fixedSize(i) = c.AllowDBNull = False AndAlso Array.IndexOf(New Byte() {&H26, &H68, &H6D, &H6F}, types(i)) >= 0
             W.Write(types(i))
             Select Case types(i)
                 Case &H6A : W.Write(CByte(17)) : W.Write(CByte(38)) : W.Write(scales(i))
@@ -332,7 +334,7 @@ Class Tds
                 ElseIf IsDBNull(v) Then
                     W.Write(CByte(0))
                 Else
-                    W.Write(CByte(If(types(i) = &H29, 5, sizes(i))))
+                    If Not fixedSize(i) Then W.Write(CByte(If(types(i) = &H29, 5, sizes(i))))
                     Select Case types(i)
                         Case &H68 : W.Write(CBool(v))
                         Case &H6D : If sizes(i) = 4 Then W.Write(CSng(v)) Else W.Write(CDbl(v))
