@@ -99,6 +99,7 @@ Public Class DbUtilTests
                    F.SKBar.Maximum = 86 : F.SKBar.Value = 0
                    Ui.Reply = DialogResult.No
                    GetType(FrmDataBaseUtilities).GetMethod("createtable", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, Nothing)
+                   Ui.Reply = DialogResult.Yes
                    Assert.Empty(Ui.Messages.Skip(1))
                End Sub)
         Assert.NotNull(Ui.Row(Setup.Company & "MAIN", "select * from INFORMATION_SCHEMA.COLUMNS where TABLE_NAME='TagType' and COLUMN_NAME='TagTypeCode'"))
