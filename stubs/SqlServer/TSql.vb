@@ -215,6 +215,15 @@ Public Module TSql
                     Forget()
                     o.Add("CREATE TABLE " & Name(l(i + 1)) & " AS " & Xl(l.Take(i).Concat(l.Skip(i + 2)).ToList, cx)) : Return
                 End If
+                ' ORDER BY after a UNION may name a column of the first SELECT that has an alias: MariaDB knows the alias only
+                Dim u = l.FindIndex(Function(t) IsW(t, "union")), ob = l.FindLastIndex(Function(t) IsW(t, "order")), b = If(IsW(l(1), "distinct"), 2, 1)
+                If u > 0 AndAlso ob > u Then
+                    For Each c In Items(l.GetRange(b, l.FindIndex(Function(t) IsW(t, "from", "union")) - b)).Where(Function(x) x.Count = 2 AndAlso x.All(Function(t) t.Kind = "W"c))
+                        For k = ob + 2 To l.Count - 1
+                            If IsW(l(k), c(0).Text) Then l(k) = c(1)
+                        Next
+                    Next
+                End If
             Case "insert"   ' literals (VALUES or SELECT items) take the type of their column, as SQL Server converts them
                 Dim i = If(IsW(l(1), "into"), 2, 1), v = l.FindIndex(Function(t) IsW(t, "values"))
                 If KindAt(l, i + 1) = "G"c Then
@@ -577,7 +586,7 @@ Public Module TSql
             Case "sysobjects" : Return "SELECT TABLE_NAME name, CRC32(CONCAT(TABLE_SCHEMA,'.',TABLE_NAME)) id, IF(TABLE_TYPE='VIEW','V','U') xtype, IF(TABLE_TYPE='VIEW','V','U') type, " &
                 "1 uid, CREATE_TIME crdate FROM information_schema.TABLES WHERE TABLE_SCHEMA=" & db
             Case "sysindexes" : Return "SELECT DISTINCT INDEX_NAME name, CRC32(CONCAT(TABLE_SCHEMA,'.',TABLE_NAME)) id FROM information_schema.STATISTICS WHERE TABLE_SCHEMA=" & db
-            Case "sysdatabases" : Return "SELECT SCHEMA_NAME name, " & String.Format(dbid, "d.SCHEMA_NAME") & " dbid, CONCAT(@@datadir,SCHEMA_NAME) filename, 0 status, 100 cmptlevel FROM information_schema.SCHEMATA d"
+            Case "sysdatabases" : Return "SELECT SCHEMA_NAME name, " & String.Format(dbid, "d.SCHEMA_NAME") & " dbid, CONCAT(@@datadir,SCHEMA_NAME) filename, 0 status, 100 cmptlevel FROM information_schema.SCHEMATA d WHERE SCHEMA_NAME NOT IN ('information_schema','performance_schema')"
             Case "sysprocesses" : Return "SELECT ID spid, " & String.Format(dbid, "p.DB") & " dbid, SUBSTRING_INDEX(HOST,':',1) hostname, USER loginame, COMMAND cmd, IFNULL(STATE,'') status, '' program_name FROM information_schema.PROCESSLIST p"
             Case "sysfiles" : Return "SELECT 1 fileid, 1 groupid, CAST(CEIL(IFNULL((SELECT SUM(DATA_LENGTH+INDEX_LENGTH) FROM information_schema.TABLES WHERE TABLE_SCHEMA=" & db & "),0)/8192) AS SIGNED) size, " &
                 "-1 maxsize, 10 growth, 2 status, " & db & " name, CONCAT(@@datadir," & db & ") filename UNION ALL SELECT 2, 0, @@innodb_log_file_size DIV 8192, -1, 10, 66, CONCAT(" & db & ",'_log'), CONCAT(@@datadir,'ib_logfile0')"
