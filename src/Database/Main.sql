@@ -264,7 +264,7 @@ CREATE TABLE Customer (
   CusCode decimal(20,5),
   CusName varchar(100),
   Salutation varchar(10),
-  NameT varchar(100),
+  NameT nvarchar(100),
   cof varchar(50),
   sof varchar(50),
   doorno varchar(50),
