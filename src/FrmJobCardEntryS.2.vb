@@ -35,7 +35,7 @@ Partial Public Class FrmJobCardEntryS
         End With
 
         ' Job card photos go in a JobCard subfolder of the PICTUREPATH parameter.
-        TxtPictPath.Text = SKPARAMCONTROL("PICTUREPATH", "PARAMTEXT") + "\JobCard"
+        TxtPictPath.Text = SKPARAMCONTROL("PICTUREPATH", "PARAMTEXT") + "/JobCard"
 
 
         CboCashCounter = FillComboBox(CboCashCounter, "select CashCounter Name,CashcounterCode Code from CashCounter where isnull(Active,'')<>'N' ", MainCon, "")

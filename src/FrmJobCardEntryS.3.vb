@@ -100,7 +100,6 @@ Partial Public Class FrmJobCardEntryS
             CmdSave.Enabled = False
             On Error GoTo ErrHand
             ErrFlag = False
-            On Error GoTo 0
             RecNo = 1
             RefNo = 1
             YearNo = ""
@@ -475,7 +474,7 @@ Partial Public Class FrmJobCardEntryS
                             PictSavname = PICTPATH & "\" & Trim(OldBillNo) & "Jobcopy" & Now.ToString("dd-MMM-yyyy") & "-" & Now.Hour & "-" & Now.Minute & "-" & Now.Second & "-" & Now.Millisecond & ".jpg"
                             FileCopy(PICTPATH & "\" & Trim(OldBillNo) & "Job.jpg", PictSavname)
                             FileCopy(PhotoPicture.ImageLocation, PICTPATH & "\tmp" & Node_Id & ".jpg")
-                            PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                            PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                             Kill(PICTPATH & "\" & Trim(OldBillNo) & "Job.jpg")
                             FileCopy(PICTPATH & "\tmp" & Node_Id & ".jpg", PICTPATH & "\" & Trim(OldBillNo) & "Job.jpg")
                             Kill(PICTPATH & "\tmp" & Node_Id & ".jpg")
@@ -484,10 +483,10 @@ Partial Public Class FrmJobCardEntryS
                         FileCopy(PhotoPicture.ImageLocation, PICTPATH & "\" & Trim(OldBillNo) & "Job.jpg")
                     End If
                 Else
-                    PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                    PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                 End If
             Else
-                PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
             End If
 ' Normal flow falls through into this label as well, so an empty Err.Description means no error
 ' and both transactions commit; any text in it sends control to ErrOut to roll back.

@@ -43,8 +43,8 @@ Partial Public Class FrmJobCardEntryS
     End Sub
     Private Sub CmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAdd.Click
         CurRow = 0
-        GroupBox2.Visible = True
-        TxtPictPath.Text = SKParamControl("PICTUREPATH", "PARAMTEXT") & "\JobCard"
+        GroupBox2.Visible = True : GroupBox2.BringToFront()
+        TxtPictPath.Text = SKParamControl("PICTUREPATH", "PARAMTEXT") & "/JobCard"
         CboBrand.Items.Clear()
         CboBrand.Items.Add("SILVER")
         CboBrand.Text = CboBrand.Items(0)
@@ -54,7 +54,7 @@ Partial Public Class FrmJobCardEntryS
         EntMode = 1 : TxtSNo.Enabled = True
         TxtJobCardNo.Text = "1"
         TxtSNo.Text = 1
-        PhotoPicture.Load(SKCurDir & "\sksun.jpg")
+        PhotoPicture.Load(SKCurDir & "/sksun.jpg")
         DtpTranDate.Value = Now.ToString("dd/MMM/yyyy   hh : mm tt")
         DtpDueDate.Value = Now.ToString("dd/MMM/yyyy   hh : mm tt")
         Dim RsSKCounter As SqlDataReader

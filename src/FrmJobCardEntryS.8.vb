@@ -14,27 +14,27 @@ Partial Public Class FrmJobCardEntryS
         Dim AXCAP As SKWEBCAMARA.SKWEBCAM = New SKWEBCAMARA.SKWEBCAM
         SendMessage(hCap, 1074, 0&, 0&)
         ' The file name carries Node_Id, so each node keeps its own photo in SKCurDir.
-        AXCAP.SKWeb(hCap, 1049, 0, (SKCurDir & "\" & Node_Id & "JOB.JPG"))
+        AXCAP.SKWeb(hCap, 1049, 0, (SKCurDir & "\" & Node_Id & "JOB.jpg"))
         SendMessage(hCap, 1074, -1, 0&)
-        PhotoPicture.Load((SKCurDir & "\" & Node_Id & "JOB.jpg"))
+        PhotoPicture.Load((SKCurDir & "/" & Node_Id & "JOB.jpg"))
         ' Shares the close routine so the captured photo box replaces the live preview.
         Call cmdCloseCamara_Click(cmdCloseCamara, e)
         TxtModel.Focus()
     End Sub
     Private Sub cmdphotoclear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdphotoclear.Click
-        PhotoPicture.Load((SKCurDir & "\sksun.jpg"))
+        PhotoPicture.Load((SKCurDir & "/sksun.jpg"))
     End Sub
     Private Sub cmdFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFile.Click
         SKOpenFileDialog.ShowDialog()
         ' An empty name, or a path Dir cannot find, falls back to the placeholder image.
         If Trim(SKOpenFileDialog.FileName) = "" Or Dir(SKOpenFileDialog.FileName) = "" Then
-            PhotoPicture.Load((SKCurDir & "\sksun.jpg"))
+            PhotoPicture.Load((SKCurDir & "/sksun.jpg"))
         Else
             ' The placeholder goes in first, so a failed copy leaves it showing rather than the
             ' previous photo.
-            PhotoPicture.Load((SKCurDir & "\sksun.jpg"))
+            PhotoPicture.Load((SKCurDir & "/sksun.jpg"))
             FileCopy(SKOpenFileDialog.FileName, (SKCurDir & "\" & Node_Id & "JOB.jpg"))
-            PhotoPicture.Load((SKCurDir & "\" & Node_Id & "JOB.jpg"))
+            PhotoPicture.Load((SKCurDir & "/" & Node_Id & "JOB.jpg"))
         End If
         PhotoPicture.Visible = True
         PhotoPicture1.Visible = False

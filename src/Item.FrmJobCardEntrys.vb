@@ -46,7 +46,7 @@ Partial Public Class FrmJobCardEntryS
                 EBillNo = Trim(RH.Item("JobCardNo") & "")
                 TxtModel.Text = Trim(RH.Item("Complaints") & "")
                 CboBrand.Text = Trim(RH.Item("Brand") & "")
-                DtpTranDate.Text = Format(RH.Item("RDate"), "dd/MMM/yyyy")
+                DtpTranDate.Value = Format(RH.Item("RDate"), "dd/MMM/yyyy")
                 TxtBookNo.Text = Trim(RH.Item("BookNo") & "")
                 TxtSNo.Text = Trim(RH.Item("IMEINO") & "")
                 TxtFiness.Text = Trim(RH.Item("OthRemarks") & "")
@@ -56,12 +56,12 @@ Partial Public Class FrmJobCardEntryS
                 EntMode = 2
                 Call TxtCusCode_KeyDown(TxtCusCode, E1)
 
-                PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                 PictSavname = Trim(RH.Item("JobCardNo") & "") & "Job.jpg"
                 If Dir(Trim(TxtPictPath.Text) & "\" & PictSavname) <> "" Then
-                    PhotoPicture.Load(Trim(TxtPictPath.Text) & "\" & PictSavname)
+                    PhotoPicture.Load(Trim(TxtPictPath.Text) & "/" & PictSavname)
                 Else
-                    PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                    PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                 End If
                 DtpTranDate.Focus()
             Else
@@ -89,7 +89,6 @@ Partial Public Class FrmJobCardEntryS
                         TRefNo = 0
                         On Error GoTo ProcErr
                         Tmp = 0
-                        On Error GoTo 0
                         ICNo = 1
                         IRefNo = 1
                         YearNo = ""
@@ -276,7 +275,7 @@ ProcErr:
     End Sub
 
     Private Sub CmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdEdit.Click
-        GroupBox2.Visible = True
+        GroupBox2.Visible = True : GroupBox2.BringToFront()
         With Msf
             If .Row > 0 Then
                 Call cls()
@@ -286,7 +285,7 @@ ProcErr:
                 EBillNo = Trim(.Item(.Row, "JobCardNo") & "")
                 TxtModel.Text = Trim(.Item(.Row, "Models") & "")
                 CboBrand.Text = Trim(.Item(.Row, "Metal") & "")
-                DtpTranDate.Text = Format(.Item(.Row, "RDate"), "dd/MMM/yyyy")
+                DtpTranDate.Value = Format(.Item(.Row, "RDate"), "dd/MMM/yyyy")
                 TxtBookNo.Text = Trim(.Item(.Row, "BookNo") & "")
                 TxtSNo.Text = Val(.Item(.Row, "SNo") & "")
                 TxtFineness.Text = Format(Val(.Item(.Row, "FineNess") & ""), "0.00")
@@ -296,12 +295,12 @@ ProcErr:
                 EntMode = 2
                 Call TxtCusCode_KeyDown(TxtCusCode, E1)
 
-                PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                 PictSavname = Trim(.Item(.Row, "JobCardNo") & "") & "Job.jpg"
                 If Dir(Trim(TxtPictPath.Text) & "\" & PictSavname) <> "" Then
-                    PhotoPicture.Load(Trim(TxtPictPath.Text) & "\" & PictSavname)
+                    PhotoPicture.Load(Trim(TxtPictPath.Text) & "/" & PictSavname)
                 Else
-                    PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                    PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
 
                 End If
                 DtpTranDate.Focus()
