@@ -281,10 +281,10 @@ Public Class FrmDepartMent
                 ' lblDepartmentCode keeps the code the row was loaded with. The delete in save()
                 ' and the duplicate checks that exclude the edited row both read it.
                 lblDepartmentCode.Text = Val(TxtDepartmentCode.Text)
-                TxtEmail.Text = Trim(.Item("Email", j).Value)
-                TxtEmail1.Text = Trim(.Item("Email1", j).Value)
-                TxtEmail2.Text = Trim(.Item("Email2", j).Value)
-                TxtCell.Text = Trim(.Item("Cell", j).Value)
+                TxtEmail.Text = Trim(.Item("Email", j).Value & "")
+                TxtEmail1.Text = Trim(.Item("Email1", j).Value & "")
+                TxtEmail2.Text = Trim(.Item("Email2", j).Value & "")
+                TxtCell.Text = Trim(.Item("Cell", j).Value & "")
                 ' The combo is set to YES first and switched to NO only when the stored value is
                 ' exactly "N". Any other stored value shows as YES.
                 CboActive.Text = CboActive.Items.Item(0)

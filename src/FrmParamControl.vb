@@ -196,12 +196,12 @@ Err1:
                     ' routine reads back, and only the matching editor is enabled.
                     If Trim(.Item("ParamType", Select_row).Value) = "T" Then
                         TxtParamType.Text = "TEXT"
-                        TxtParamText.Text = .Item("ParamText", Select_row).Value
+                        TxtParamText.Text = .Item("ParamText", Select_row).Value & ""
                         TxtParamText.Enabled = True
                         TxtParamText.Focus()
                     ElseIf Trim(.Item("ParamType", Select_row).Value) = "L" Then
                         TxtParamType.Text = "LONG"
-                        TxtParamLong.Text = .Item("ParamLong", Select_row).Value
+                        TxtParamLong.Text = .Item("ParamLong", Select_row).Value & ""
                         TxtParamLong.Enabled = True
                         TxtParamLong.Focus()
                     ElseIf Trim(.Item("ParamType", Select_row).Value) = "D" Then
