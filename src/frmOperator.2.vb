@@ -58,7 +58,7 @@ Partial Public Class frmOperator
             Me.Close()
             Exit Sub
         End If
-        PhotoPicture.Load(SKCurDir & "\sksun.jpg")
+        PhotoPicture.Load(SKCurDir & "/sksun.jpg")
         JDate = ""
         EndDate = ""
         CusCode = 0

@@ -174,7 +174,7 @@ ADD:
                 PICTPATH = TxtPictPath.Text
                 If Trim(PICTPATH) <> "" Then
                     If Dir(PICTPATH & "\tmp.jpg") = "" Then Directory.CreateDirectory(PICTPATH)
-                    If UCase(Trim(PhotoPicture.ImageLocation)) <> UCase(Trim(SKCurDir & "\lantalor.jpg")) Then
+                    If UCase(Trim(PhotoPicture.ImageLocation)) <> UCase(Trim(SKCurDir & "/lantalor.jpg")) Then
                         PICTPATH = TxtPictPath.Text
                         PictSavname = ""
                         If Dir(PhotoPicture.ImageLocation) <> "" Then
@@ -191,11 +191,11 @@ ADD:
                                 FileCopy(PhotoPicture.ImageLocation, PICTPATH & "\" & Val(TxtOper_Code.Text) & "OpDr" & ".jpg")
                             End If
                         Else
-                            PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                            PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                         End If
                     End If
                 Else
-                    PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                    PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                 End If
 
                 StrInsert = StrInsert & "'" & Val(TxtOper_Code.Text) & "OpDr" & ".jpg',"
@@ -585,7 +585,7 @@ ADD:
                 PICTPATH = TxtPictPath.Text
                 If Trim(PICTPATH) <> "" Then
                     If Dir(PICTPATH & "\tmp.jpg") = "" Then Directory.CreateDirectory(PICTPATH)
-                    If UCase(Trim(PhotoPicture.ImageLocation)) <> UCase(Trim(SKCurDir & "\lantalor.jpg")) Then
+                    If UCase(Trim(PhotoPicture.ImageLocation)) <> UCase(Trim(SKCurDir & "/lantalor.jpg")) Then
                         PICTPATH = TxtPictPath.Text
                         PictSavname = ""
                         If Dir(PhotoPicture.ImageLocation) <> "" Then
@@ -602,11 +602,11 @@ ADD:
                                 FileCopy(PhotoPicture.ImageLocation, PICTPATH & "\" & Val(TxtOper_Code.Text) & "OpDr" & ".jpg")
                             End If
                         Else
-                            PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                            PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                         End If
                     End If
                 Else
-                    PhotoPicture.Load(SKCurDir & "\lantalor.jpg")
+                    PhotoPicture.Load(SKCurDir & "/lantalor.jpg")
                 End If
                 StrColumn = StrColumn & "'" & Val(TxtOper_Code.Text) & "OpDr" & ".jpg',"
                 StrColumn = StrColumn & "edistaff="

@@ -37,7 +37,7 @@ Partial Public Class frmOperator
         Dim Dcode, DesigCode As Double
         Dim Branch As Double
         If e.KeyCode = Keys.Enter Then
-            PhotoPicture.Load(SKCurDir & "\sksun.jpg")
+            PhotoPicture.Load(SKCurDir & "/sksun.jpg")
             If Trim(TxtPictPath.Text) = "" Then
                 MsgBox("Operator Picture Path Set in Controls")
                 VfrmOperator = False
@@ -95,16 +95,16 @@ Partial Public Class frmOperator
                         TxtBankAcNo.Text = MainForm.RSS("BankAcNo") & ""
                         CboBank.Text = MainForm.RSS("BankName") & ""
                         TxtIFSCCode.Text = MainForm.RSS("IFSCCode") & ""
-                        PhotoPicture.Load(SKCurDir & "\sksun.jpg")
+                        PhotoPicture.Load(SKCurDir & "/sksun.jpg")
                         If MainForm.RSS("pictpath") IsNot DBNull.Value Then
                             PictSavname = MainForm.RSS("pictpath")
                             If Dir(Trim(TxtPictPath.Text) & "\" & PictSavname) <> "" Then
-                                PhotoPicture.Load(Trim(TxtPictPath.Text) & "\" & PictSavname)
+                                PhotoPicture.Load(Trim(TxtPictPath.Text) & "/" & PictSavname)
                             Else
-                                PhotoPicture.Load(SKCurDir & "\sksun.jpg")
+                                PhotoPicture.Load(SKCurDir & "/sksun.jpg")
                             End If
                         Else
-                            PhotoPicture.Load(SKCurDir & "\sksun.jpg")
+                            PhotoPicture.Load(SKCurDir & "/sksun.jpg")
                         End If
 
                         If MainForm.RSS("qualy") IsNot DBNull.Value Then TxtQualify.Text = MainForm.RSS("Qualy")

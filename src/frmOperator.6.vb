@@ -388,7 +388,7 @@ Partial Public Class frmOperator
         ' from either source replaces the earlier one.
         SKweb.SKWeb(hCap, WM_CAP_FILE_SAVEDIB, 0, SKCurDir + "\" + Node_Id & "OpDr.JPG")
         SendMessage(hCap, WM_CAP_SET_PREVIEW, True, 0)
-        PhotoPicture.Load(SKCurDir + "\" + Node_Id & "OpDr.jpg")
+        PhotoPicture.Load(SKCurDir + "/" + Node_Id & "OpDr.jpg")
 
         ' Reuses the close handler to disconnect the driver and put the still picture box back in
         ' front.
@@ -397,19 +397,19 @@ Partial Public Class frmOperator
     End Sub
     Private Sub cmdphotoclear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdphotoclear.Click
         ' sksun.jpg is the picture shown when no photo is set.
-        PhotoPicture.Load(SKCurDir & "\sksun.jpg")
+        PhotoPicture.Load(SKCurDir & "/sksun.jpg")
     End Sub
     Private Sub cmdFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFile.Click
         SKOpenFileDialog.ShowDialog()
         ' A cancelled dialog and a file that no longer exists both fall back to the placeholder
         ' picture.
         If Trim(SKOpenFileDialog.FileName) = "" Or Dir(SKOpenFileDialog.FileName) = "" Then
-            PhotoPicture.Load(SKCurDir & "\sksun.jpg")
+            PhotoPicture.Load(SKCurDir & "/sksun.jpg")
         Else
             ' The chosen file is copied to the node's photo path, so later loads do not depend on
             ' where the original was.
             FileCopy(SKOpenFileDialog.FileName, SKCurDir & "\" + Node_Id & "OpDr.jpg")
-            PhotoPicture.Load(SKCurDir & "\" + Node_Id & "OpDr.jpg")
+            PhotoPicture.Load(SKCurDir & "/" + Node_Id & "OpDr.jpg")
         End If
         PhotoPicture.Visible = True
         PhotoPicture1.Visible = False
