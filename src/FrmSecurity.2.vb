@@ -177,9 +177,9 @@ Partial Public Class FrmSecurity
         CmdView_Click(CmdView, e)
     End Sub
 
-    ''' <summary>Clears the stored password of the operator in CboOperator, for an authoriser only.</summary>
+    ''' <summary>Clears the stored password of the operator in CboOperator, once an authoriser has opened the rights panel.</summary>
     Private Sub cmdPwdClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPwdClear.Click
-        If Val(lblUserCode.Text) <= 0 Then
+        If PanelSavMast.Enabled = False Then
             MsgBox("Invalid User")
             TxtOper_Pass.Focus()
             Exit Sub
