@@ -23,7 +23,7 @@ Partial Public Class FrmDataBaseUtilities
         For Each StrCol In New String() {"CusCode decimal(20,5)", "Rdate smalldatetime", "Billno Varchar(20)", "Procode int", "SubCode int", "Pieces Decimal(15,3)", "Rate Decimal(9,2)", "Amount Decimal(15,2)", "Tax Decimal(9,2)", _
             "UpDated smalldatetime", "UpTime DateTime", "Edi varchar(1)", "EdiDated smalldatetime", "EdiTime DateTime", "De Varchar(1)", "DeDated smalldatetime", "DeTime DateTime", "RefNo decimal(20,5)", "RecIssNo int", _
             "YearControl Varchar(4)", "Branch int", "RecIss varchar(1)", "upStaff varchar(50)", "ediStaff varchar(50)", "deStaff varchar(50)", "Remarks Varchar(100)", "AdjFlag Varchar(4)", "Node_Id Varchar(4)", _
-            "CashCountercode Varchar(5)", "ProjectCode int", "EanCode varchar(40)", "IntLineSet int", "InvoiceNo Varchar(20)", "InvDate smalldatetime", "Bckup Char(1)", "AuditStaff varchar(50)", "AuditDate smalldatetime", _
+            "CashCountercode Varchar(5)", "ProjectCode int", "EanCode varchar(40)", "IntLineSet int", "InvoiceNo Varchar(20)", "InvDate smalldatetime", "Bckup Char(1)", "AuditStaff varchar(50)", "AuditDate smalldatetime", "AuditTime DateTime", _
             "OthRemarks Varchar(100)", "Metal char(1)", "EntryPoint Varchar(50)", "TmpRno BigInt", "Transfered char(1)", "TransferedDate smalldatetime", "TransferedTime DateTime"}
             SKCREATE1("Alter table " & StrDb & ".Dbo.PORDER Add " & StrCol, Maincon)
         Next
