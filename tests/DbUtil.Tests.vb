@@ -34,6 +34,7 @@ Public Class DbUtilTests
                    Ui.Key(F.CboDatabase, Keys.F1)
                    Assert.Contains("master", Names(F), StringComparer.OrdinalIgnoreCase)
                    Assert.Contains(Db, Names(F), StringComparer.OrdinalIgnoreCase)
+                   Ui.Reply = DialogResult.Yes
                End Sub)
     End Sub
 
@@ -101,6 +102,7 @@ Public Class DbUtilTests
                    GetType(FrmDataBaseUtilities).GetMethod("createtable", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, Nothing)
                    Ui.Reply = DialogResult.Yes
                    Assert.Empty(Ui.Messages.Skip(1))
+                   Assert.Equal(85, F.SKBar.Value)
                End Sub)
         Assert.NotNull(Ui.Row(Setup.Company & "MAIN", "select * from INFORMATION_SCHEMA.COLUMNS where TABLE_NAME='TagType' and COLUMN_NAME='TagTypeCode'"))
         Assert.NotNull(Ui.Row(conset.TRANDB, "select * from INFORMATION_SCHEMA.COLUMNS where TABLE_NAME='StockHand' and COLUMN_NAME='Procode'"))
