@@ -12,7 +12,7 @@ Public Module Setup
     Public Const Company As String = "TEST1"
     Public ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQLPORT"), "14330")
     Public ReadOnly Root As String = FindRoot()
-    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "obvario-tests")
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "obvario-tests-" & Port)
     Private Started As Boolean
 
     Private Function FindRoot() As String

@@ -4,7 +4,7 @@ Imports System.Threading
 ''' <summary>
 ''' Runs the program's forms on one thread with a message loop (VB's default form instances belong to
 ''' the thread that makes them), types keys and clicks through the controls' own events, and answers
-''' the message boxes the code shows, keeping their text.
+''' the message boxes the code shows (MsgBox and its own FrmMsgBox), keeping their text.
 ''' </summary>
 Public Module Ui
     Private Host As Control
@@ -30,6 +30,8 @@ Public Module Ui
 
     Private Sub Answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answerer.Tick
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Dim M = TryCast(F, OBVARIO.FrmMsgBox)
+            If M IsNot Nothing AndAlso M.Visible AndAlso Not M.PanelInpuBox.Visible Then Messages.Add(conset.MsgMessage) : Click(If(Not M.PanelYesNo.Visible, M.cmdOk, If(Reply = DialogResult.No, M.CmdNo, M.CmdYes)))
             If F.GetType().Name <> "MessageBoxForm" Then Continue For
             Dim Text = F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Messages.Add(If(Text Is Nothing, F.Text, CStr(Text.GetValue(F))))

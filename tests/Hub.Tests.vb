@@ -1,0 +1,181 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' Login, year selection and the menu hub (frmSKSUNMAIN, MainForm), behind MainForm's licence check. The operator
+''' is ADMIN; his password is typed as the keys 1 2 3 4, as the login screen keeps key codes, not text.
+''' </summary>
+Public Class HubTests
+    Private ReadOnly Login As OBVARIO.frmSKSUNMAIN
+    Private ReadOnly Main As OBVARIO.MainForm
+
+    Public Sub New()
+        Setup.Start()
+        Login = OBVARIO.My.MyProject.Forms.frmSKSUNMAIN : Main = OBVARIO.My.MyProject.Forms.MainForm
+        Ui.Run(Sub() Login.Show())
+    End Sub
+
+    ''' <summary>Types the keys into the box and then Enter, as the user does.</summary>
+    Private Sub TypeKeys(ByVal Box As Control, ByVal ParamArray Pressed() As Keys)
+        For Each K In Pressed : Ui.Key(Box, K) : Next
+        Ui.Key(Box, Keys.Enter)
+    End Sub
+
+    Private Sub SignIn(ByVal ParamArray Pressed() As Keys)
+        Login.cbouser.Text = "ADMIN"
+        Ui.Key(Login.cbouser, Keys.Enter)
+        TypeKeys(Login.txtpassword, Pressed)
+    End Sub
+
+    Private Function Logs(ByVal InOut As String) As Integer
+        Return CInt(Ui.Row("TEST1MAIN", "select count(*) N from OperatorLog where OperName='ADMIN' and INOUT='" & InOut & "'")("N"))
+    End Function
+
+    <Fact>
+    Public Sub ConsettOpensMainConReadsServerDateAndFindsHeadOffice()
+        Assert.Equal(ConnectionState.Open, conset.MainCon.State)
+        Assert.Contains("Data Source=127.0.0.1," & Setup.Port, conset.MainStr)
+        Assert.Equal(CDate(Ui.Row("TEST1MAIN", "select getdate() D")("D")).Date, conset.ServerDate)
+        Assert.True(conset.HeadOffice)
+        Assert.Equal("TEST1MAIN", conset.HeadMainDB)
+        Assert.DoesNotContain("Head Office Not Exist", Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub LoginScreenListsOperators()
+        Assert.Contains("ADMIN", Login.cbouser.Items.Cast(Of Object).Select(Function(x) CStr(x)))
+    End Sub
+
+    <Fact>
+    Public Sub NameIsCheckedOnEnterAndTab()
+        Ui.Run(Sub()
+                   Login.cbouser.Text = "NOBODY"
+                   Ui.Key(Login.cbouser, Keys.Tab)
+                   Assert.Equal("Invalid UserName", Ui.Messages.Last())
+                   Dim Count = Ui.Messages.Count
+                   Login.cbouser.Text = "ADMIN"
+                   Ui.Key(Login.cbouser, Keys.Enter)
+                   Assert.Equal(Count, Ui.Messages.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OperatorLogsInWithTheKeys1234()
+        Dim Before = Logs("I")
+        Ui.Run(Sub() SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4))
+        Assert.Equal(Before + 1, Logs("I"))
+        Assert.Equal("Y", Ui.Row("TEST1MAIN", "select Lok from Operator where OperName='ADMIN'")("Lok"))
+        Assert.Equal(1, CInt(Val(conset.UserCode)))
+        Assert.False(Login.panellogin.Visible)
+        Assert.True(Main.Picture1.Visible)
+        Assert.True(Main.MnuJobCardEntry.Visible AndAlso Main.MnuJobCardEntry.Enabled)
+        Assert.Equal("Name", Main.DataProduct.Columns(0).Name)
+    End Sub
+
+    <Fact>
+    Public Sub WrongPasswordIsRefused()
+        Dim Before = Logs("I")
+        Ui.Run(Sub() SignIn(Keys.D9, Keys.D9))
+        Assert.Equal("Sorry Invalid Password", Ui.Messages.Last())
+        Assert.Equal(Before, Logs("I"))
+    End Sub
+
+    ''' <summary>Old password typed in the password box, the new one in the change box; then back again.</summary>
+    <Fact>
+    Public Sub PasswordIsChangedAndTheNewOneWorks()
+        Ui.Run(Sub()
+                   Login.cbouser.Text = "ADMIN"
+                   For Each K In {Keys.D1, Keys.D2, Keys.D3, Keys.D4} : Ui.Key(Login.txtpassword, K) : Next
+                   Ui.Raise(Login.txtpassword1, "OnEnter", EventArgs.Empty)
+                   TypeKeys(Login.txtpassword1, Keys.D5, Keys.D6, Keys.D7, Keys.D8)
+                   Assert.Equal("Sucessfully Change Your Password", Ui.Messages.Last())
+               End Sub)
+        Assert.Equal(String.Concat({"5"c, "6"c, "7"c, "8"c}.Select(Function(c) ChrW(AscW(c) + 186))), Ui.Row("TEST1MAIN", "select OperPass from Operator where OperName='ADMIN'")("OperPass"))
+        Dim Before = Logs("I")
+        Ui.Run(Sub() SignIn(Keys.D5, Keys.D6, Keys.D7, Keys.D8))
+        Assert.Equal(Before + 1, Logs("I"))
+        Ui.Run(Sub()
+                   For Each K In {Keys.D5, Keys.D6, Keys.D7, Keys.D8} : Ui.Key(Login.txtpassword, K) : Next
+                   Ui.Raise(Login.txtpassword1, "OnEnter", EventArgs.Empty)
+                   TypeKeys(Login.txtpassword1, Keys.D1, Keys.D2, Keys.D3, Keys.D4)
+                   Assert.Equal("Sucessfully Change Your Password", Ui.Messages.Last())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub YearIsSelectedFromSksunyear()
+        Ui.Run(Sub()
+                   SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4)
+                   Ui.Click(Main.MnuYearSelect)
+                   Assert.True(Login.YearFrame.Visible)
+                   Login.LSTYEAR.Items(0).Selected = True
+                   Ui.Click(Login.cmdyearselect)
+               End Sub)
+        Assert.Equal("Year Selection Success", Ui.Messages.Last())
+        Dim Lines = File.ReadAllLines(Path.Combine(Setup.Folder, "year.txt"))
+        Assert.Equal("From Date  :" & conset.FrDate.ToString("dd/MMM/yyyy"), Lines(0))
+        Assert.Equal(Setup.Company & conset.FrDate.ToString("yy") & conset.ToDate.ToString("yy"), conset.TRANDB)
+        Assert.Equal(ConnectionState.Open, conset.TranCon.State)
+        Assert.False(Login.YearFrame.Visible)
+    End Sub
+
+    ''' <summary>Each menu item opens its screen and writes its ViewMaster row (SECURITY MASTER writes none).</summary>
+    <Theory>
+    <InlineData("MnuDataBaseUtility", "FrmDataBaseUtilities")>
+    <InlineData("MnuSecurityMaster", "FrmSecurity")>
+    <InlineData("MnuParamControl", "FrmParamControl")>
+    <InlineData("MnuCashCounter", "frmCashCounter")>
+    <InlineData("MnuHeadCreation", "FrmAcHeadMaster")>
+    <InlineData("MnuRemarks", "frmarea")>
+    <InlineData("MnuOperator", "frmOperator")>
+    <InlineData("MnuDepartment", "FrmDepartMent")>
+    <InlineData("MnuDesignation", "FrmDesignation")>
+    <InlineData("MnuYearEnd", "frmYearEnd")>
+    <InlineData("MnuJobCardEntry", "FrmJobCardEntry")>
+    <InlineData("MnuJobCardReady", "FrmJobCardReady")>
+    <InlineData("MnuJobCardDelivery", "FrmJobCardDelivery")>
+    <InlineData("MnuJobCardReturn", "FrmJobCardReturnEntry")>
+    <InlineData("MnuJobCardPending", "FrmJobCardPendingReport")>
+    <InlineData("MnuJobCardReadys", "FrmJobCardReadyReport")>
+    <InlineData("MnuJobCardDelivered", "FrmJobCardDeliveredReport")>
+    <InlineData("MnuJobCardStatus", "FrmJobCardStatus")>
+    <InlineData("MnuJobCardReturnReport", "FrmJobCardReturnReport")>
+    <InlineData("MnuGeneralSms", "FrmGeneralSms")>
+    Public Sub MenuItemOpensItsScreen(ByVal Item As String, ByVal Screen As String)
+        Dim Mnu As MenuItem = Nothing
+        Ui.Run(Sub()
+                   If Val(conset.UserCode) = 0 Then SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4)
+                   Mnu = GetType(OBVARIO.MainForm).GetProperty(Item, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(Main)
+                   Ui.Click(Mnu)
+               End Sub)
+        Assert.Contains(Application.OpenForms.Cast(Of Form), Function(F) F.GetType().Name = Screen AndAlso F.Visible AndAlso F.WindowState = FormWindowState.Normal)
+        Dim Row = Ui.Row("TEST1MAIN", "select ViewName1 from ViewMaster where Node_Id='" & conset.Node_Id & "' and ViewName='" & CStr(Mnu.Tag) & "'")
+        If Item = "MnuSecurityMaster" Then Assert.Null(Row) Else Assert.Equal(Mnu.Text, Row("ViewName1"))
+    End Sub
+
+    <Fact>
+    Public Sub ViewSetListsTheOpenedScreens()
+        Ui.Run(Sub()
+                   If Val(conset.UserCode) = 0 Then SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4)
+                   Ui.Click(Main.MnuDepartment)
+                   Ui.Click(Main.MnuDesignation)
+                   Main.ViewSet()
+               End Sub)
+        Dim Names = Main.DataProduct.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells(0).Value)).ToList()
+        Assert.Contains(Main.MnuDepartment.Text, Names)
+        Assert.Contains(Main.MnuDesignation.Text, Names)
+    End Sub
+
+    <Fact>
+    Public Sub ClearReconnects()
+        Ui.Run(Sub()
+                   conset.MainCon.Close() : conset.TranCon.Close() : conset.BackCon.Close()
+                   Ui.Click(Main.MnuClear)
+               End Sub)
+        Assert.Equal("Are Confirm Clear", Ui.Messages.Last())
+        Assert.True(conset.DbAttach)
+        Assert.Equal(ConnectionState.Open, conset.MainCon.State)
+        Assert.Equal(ConnectionState.Open, conset.TranCon.State)
+        Assert.Equal(ConnectionState.Open, conset.BackCon.State)
+    End Sub
+End Class
