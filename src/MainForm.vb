@@ -170,9 +170,9 @@ Public Class MainForm
             .Top = 150
             .Height = 550
             .Columns(0).Width = 325
-            ' A width of zero hides ViewName and ViewCode, leaving only the display name visible.
-            .Columns(1).Width = 0
-            .Columns(2).Width = 0
+            ' Hiding ViewName and ViewCode leaves only the display name visible (Mono refuses a zero width).
+            .Columns(1).Visible = False
+            .Columns(2).Visible = False
             ' Guarded because an empty grid has no row to scroll to.
             If .RowCount > 0 Then .FirstDisplayedScrollingRowIndex = .RowCount - 1
             .Focus()

@@ -6,13 +6,15 @@ Imports System.Reflection
 ''' is ADMIN; his password is typed as the keys 1 2 3 4, as the login screen keeps key codes, not text.
 ''' </summary>
 Public Class HubTests
-    Private ReadOnly Login As OBVARIO.frmSKSUNMAIN
-    Private ReadOnly Main As OBVARIO.MainForm
+    Private Login As OBVARIO.frmSKSUNMAIN
+    Private Main As OBVARIO.MainForm
 
     Public Sub New()
         Setup.Start()
-        Login = OBVARIO.My.MyProject.Forms.frmSKSUNMAIN : Main = OBVARIO.My.MyProject.Forms.MainForm
-        Ui.Run(Sub() Login.Show())
+        Ui.Run(Sub()
+                   Login = OBVARIO.My.MyProject.Forms.frmSKSUNMAIN : Main = OBVARIO.My.MyProject.Forms.MainForm
+                   Login.Show()
+               End Sub)
     End Sub
 
     ''' <summary>Types the keys into the box and then Enter, as the user does.</summary>
@@ -153,17 +155,17 @@ Public Class HubTests
         If Item = "MnuSecurityMaster" Then Assert.Null(Row) Else Assert.Equal(Mnu.Text, Row("ViewName1"))
     End Sub
 
+    ''' <summary>REMARKS has no open flag, so each click writes its row again, even after a login emptied the list.</summary>
     <Fact>
     Public Sub ViewSetListsTheOpenedScreens()
         Ui.Run(Sub()
                    If Val(conset.UserCode) = 0 Then SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4)
-                   Ui.Click(Main.MnuDepartment)
-                   Ui.Click(Main.MnuDesignation)
+                   Ui.Click(Main.MnuRemarks)
                    Main.ViewSet()
                End Sub)
-        Dim Names = Main.DataProduct.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells(0).Value)).ToList()
-        Assert.Contains(Main.MnuDepartment.Text, Names)
-        Assert.Contains(Main.MnuDesignation.Text, Names)
+        Dim Names = Main.DataProduct.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not R.IsNewRow).Select(Function(R) CStr(R.Cells(0).Value)).ToList()
+        Assert.Contains(Main.MnuRemarks.Text, Names)
+        Assert.Equal(CInt(Ui.Row("TEST1MAIN", "select count(*) N from ViewMaster where Node_Id='" & conset.Node_Id & "'")("N")), Names.Count)
     End Sub
 
     <Fact>
