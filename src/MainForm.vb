@@ -111,6 +111,9 @@ Public Class MainForm
     ''' here.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        ' No server date before consett: the picker refuses year 1, and that error, raised inside the start's
+        ' message boxes, skipped their End (an unlicensed copy stayed open).
+        If ServerDate = Date.MinValue Then Exit Sub
         lblUserCode.Text = Val(UserCode)
         lblUserName.Text = UserName
         lblUserName.Text = UserName

@@ -47,6 +47,7 @@ Public Module Setup
                    conset.Node_Id = Mid(Environ("SKID"), Len(Environ("SKID")) - 3)
                    conset.consett(True)
                    conset.MenuVisible(Val(conset.UserCode))
+                   Main.Picture1.Visible = False
                    Main.Show()
                End Sub)
     End Sub
