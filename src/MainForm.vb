@@ -111,6 +111,9 @@ Public Class MainForm
     ''' here.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        ' No server date before consett: the picker refuses year 1, and that error, raised inside the start's
+        ' message boxes, skipped their End (an unlicensed copy stayed open).
+        If ServerDate = Date.MinValue Then Exit Sub
         lblUserCode.Text = Val(UserCode)
         lblUserName.Text = UserName
         lblUserName.Text = UserName
@@ -170,9 +173,9 @@ Public Class MainForm
             .Top = 150
             .Height = 550
             .Columns(0).Width = 325
-            ' A width of zero hides ViewName and ViewCode, leaving only the display name visible.
-            .Columns(1).Width = 0
-            .Columns(2).Width = 0
+            ' Hiding ViewName and ViewCode leaves only the display name visible (Mono refuses a zero width).
+            .Columns(1).Visible = False
+            .Columns(2).Visible = False
             ' Guarded because an empty grid has no row to scroll to.
             If .RowCount > 0 Then .FirstDisplayedScrollingRowIndex = .RowCount - 1
             .Focus()
