@@ -75,6 +75,18 @@ Public Class HubTests
     End Sub
 
     <Fact>
+    Public Sub OperatorLogsInWithTheLoginButton()
+        Dim Before = Logs("I")
+        Ui.Run(Sub()
+                   Login.cbouser.Text = "ADMIN"
+                   For Each K In {Keys.D1, Keys.D2, Keys.D3, Keys.D4} : Ui.Key(Login.txtpassword, K) : Next
+                   Ui.Click(Login.cmdlogin)
+               End Sub)
+        Assert.Equal(Before + 1, Logs("I"))
+        Assert.IsType(Of KeyEventArgs)(conset.E1)
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordIsRefused()
         Dim Before = Logs("I")
         Ui.Run(Sub() SignIn(Keys.D9, Keys.D9))
@@ -121,7 +133,7 @@ Public Class HubTests
         Assert.False(Login.YearFrame.Visible)
     End Sub
 
-    ''' <summary>Each menu item opens its screen and writes its ViewMaster row (SECURITY MASTER writes none).</summary>
+    ''' <summary>Each menu item opens its screen and, at its first open, writes its ViewMaster row (SECURITY MASTER writes none).</summary>
     <Theory>
     <InlineData("MnuDataBaseUtility", "FrmDataBaseUtilities")>
     <InlineData("MnuSecurityMaster", "FrmSecurity")>
@@ -144,15 +156,16 @@ Public Class HubTests
     <InlineData("MnuJobCardReturnReport", "FrmJobCardReturnReport")>
     <InlineData("MnuGeneralSms", "FrmGeneralSms")>
     Public Sub MenuItemOpensItsScreen(ByVal Item As String, ByVal Screen As String)
-        Dim Mnu As MenuItem = Nothing
+        Dim Mnu As MenuItem = Nothing, WasOpen As Boolean
         Ui.Run(Sub()
                    If Val(conset.UserCode) = 0 Then SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4)
+                   WasOpen = Application.OpenForms.Cast(Of Form).Any(Function(F) F.GetType().Name = Screen)
                    Mnu = GetType(OBVARIO.MainForm).GetProperty(Item, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(Main)
                    Ui.Click(Mnu)
                End Sub)
         Assert.Contains(Application.OpenForms.Cast(Of Form), Function(F) F.GetType().Name = Screen AndAlso F.Visible AndAlso F.WindowState = FormWindowState.Normal)
         Dim Row = Ui.Row("TEST1MAIN", "select ViewName1 from ViewMaster where Node_Id='" & conset.Node_Id & "' and ViewName='" & CStr(Mnu.Tag) & "'")
-        If Item = "MnuSecurityMaster" Then Assert.Null(Row) Else Assert.Equal(Mnu.Text, Row("ViewName1"))
+        If Item = "MnuSecurityMaster" Then Assert.Null(Row) Else If Not WasOpen Then Assert.Equal(Mnu.Text, Row("ViewName1"))
     End Sub
 
     ''' <summary>REMARKS has no open flag, so each click writes its row again, even after a login emptied the list.</summary>
