@@ -30,14 +30,14 @@ Public Class HubTests
     End Sub
 
     Private Function Logs(ByVal InOut As String) As Integer
-        Return CInt(Ui.Row("TEST1MAIN", "select count(*) N from OperatorLog where OperName='ADMIN' and INOUT='" & InOut & "'")("N"))
+        Return CInt(Ui.Row(conset.MAINDB, "select count(*) N from OperatorLog where OperName='ADMIN' and INOUT='" & InOut & "'")("N"))
     End Function
 
     <Fact>
     Public Sub ConsettOpensMainConReadsServerDateAndFindsHeadOffice()
         Assert.Equal(ConnectionState.Open, conset.MainCon.State)
         Assert.Contains("Data Source=127.0.0.1," & Setup.Port, conset.MainStr)
-        Assert.Equal(CDate(Ui.Row("TEST1MAIN", "select getdate() D")("D")).Date, conset.ServerDate)
+        Assert.Equal(CDate(Ui.Row(conset.MAINDB, "select getdate() D")("D")).Date, conset.ServerDate)
         Assert.True(conset.HeadOffice)
         Assert.Equal("TEST1MAIN", conset.HeadMainDB)
         Assert.DoesNotContain("Head Office Not Exist", Ui.Messages)
@@ -66,7 +66,7 @@ Public Class HubTests
         Dim Before = Logs("I")
         Ui.Run(Sub() SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4))
         Assert.Equal(Before + 1, Logs("I"))
-        Assert.Equal("Y", Ui.Row("TEST1MAIN", "select Lok from Operator where OperName='ADMIN'")("Lok"))
+        Assert.Equal("Y", Ui.Row(conset.MAINDB, "select Lok from Operator where OperName='ADMIN'")("Lok"))
         Assert.Equal(1, CInt(Val(conset.UserCode)))
         Assert.False(Login.panellogin.Visible)
         Assert.True(Main.Picture1.Visible)
@@ -104,7 +104,7 @@ Public Class HubTests
                    TypeKeys(Login.txtpassword1, Keys.D5, Keys.D6, Keys.D7, Keys.D8)
                    Assert.Equal("Sucessfully Change Your Password", Ui.Messages.Last())
                End Sub)
-        Assert.Equal(String.Concat({"5"c, "6"c, "7"c, "8"c}.Select(Function(c) ChrW(AscW(c) + 186))), Ui.Row("TEST1MAIN", "select OperPass from Operator where OperName='ADMIN'")("OperPass"))
+        Assert.Equal(String.Concat({"5"c, "6"c, "7"c, "8"c}.Select(Function(c) ChrW(AscW(c) + 186))), Ui.Row(conset.MAINDB, "select OperPass from Operator where OperName='ADMIN'")("OperPass"))
         Dim Before = Logs("I")
         Ui.Run(Sub() SignIn(Keys.D5, Keys.D6, Keys.D7, Keys.D8))
         Assert.Equal(Before + 1, Logs("I"))
@@ -164,7 +164,7 @@ Public Class HubTests
                    Ui.Click(Mnu)
                End Sub)
         Assert.Contains(Application.OpenForms.Cast(Of Form), Function(F) F.GetType().Name = Screen AndAlso F.Visible AndAlso F.WindowState = FormWindowState.Normal)
-        Dim Row = Ui.Row("TEST1MAIN", "select ViewName1 from ViewMaster where Node_Id='" & conset.Node_Id & "' and ViewName='" & CStr(Mnu.Tag) & "'")
+        Dim Row = Ui.Row(conset.MAINDB, "select ViewName1 from ViewMaster where Node_Id='" & conset.Node_Id & "' and ViewName='" & CStr(Mnu.Tag) & "'")
         If Item = "MnuSecurityMaster" Then Assert.Null(Row) Else If Not WasOpen Then Assert.Equal(Mnu.Text, Row("ViewName1"))
     End Sub
 
@@ -178,7 +178,7 @@ Public Class HubTests
                End Sub)
         Dim Names = Main.DataProduct.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not R.IsNewRow).Select(Function(R) CStr(R.Cells(0).Value)).ToList()
         Assert.Contains(Main.MnuRemarks.Text, Names)
-        Assert.Equal(CInt(Ui.Row("TEST1MAIN", "select count(*) N from ViewMaster where Node_Id='" & conset.Node_Id & "'")("N")), Names.Count)
+        Assert.Equal(CInt(Ui.Row(conset.MAINDB, "select count(*) N from ViewMaster where Node_Id='" & conset.Node_Id & "'")("N")), Names.Count)
     End Sub
 
     <Fact>
