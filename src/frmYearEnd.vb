@@ -29,9 +29,9 @@ Public Class frmYearEnd
     End Sub
     Dim R As Integer
     Dim CurPrint As Integer
-    Public Con As New OleDbConnection
-    Public Ada1 As New OleDbDataAdapter
-    Public cmd1 As New OleDbCommandBuilder
+    Public Con As OleDbConnection
+    Public Ada1 As OleDbDataAdapter
+    Public cmd1 As OleDbCommandBuilder
     Public Dt1 As New DataTable
     Public Row As DataRow
     Shared R1 As Integer
@@ -711,12 +711,13 @@ Public Class frmYearEnd
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 ProgressBar1.Refresh()
 
-                DynRs = conset.SKDATA("SELECT * FROM " & Trim(SKNEXTCon) & ".Dbo.SysObjects WHERE name ='JobWork'", SKConMast)
+                ' The job cards live in JobWorks; a card stays open until it is delivered.
+                DynRs = conset.SKDATA("SELECT * FROM " & Trim(SKNEXTCon) & ".Dbo.SysObjects WHERE name ='JobWorks'", SKConMast)
                 If DynRs.Read Then
-                    StrCheck = FetchCol("JobWork", "", TranCon, 1)
-                    conset.SKCREATE("Truncate Table " & Trim(SKNEXTCon) & ".dbo.JobWork", SKConMast)
-                    conset.SKCREATE("insert into " & Trim(SKNEXTCon) & ".dbo.JobWork(" & StrCheck & ")" & _
-                                   " select " & StrCheck & " from " & yearstr & ".dbo.JobWork where isnull(de,'')<>'Y' and isnull(Recd,'')<>'Y' ", SKConMast)
+                    StrCheck = FetchCol("JobWorks", "", TranCon, 1)
+                    conset.SKCREATE("Truncate Table " & Trim(SKNEXTCon) & ".dbo.JobWorks", SKConMast)
+                    conset.SKCREATE("insert into " & Trim(SKNEXTCon) & ".dbo.JobWorks(" & StrCheck & ")" & _
+                                   " select " & StrCheck & " from " & yearstr & ".dbo.JobWorks where isnull(de,'')<>'Y' and isnull(DeliveryDate,'')='' ", SKConMast)
                 End If
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 ProgressBar1.Refresh()

@@ -9,7 +9,7 @@ Imports System.Reflection
 ''' check (its Load handler is taken off before anything shows the form), what MainForm_Load does after that check.
 ''' </summary>
 Public Module Setup
-    Public Const Company As String = "TEST1"
+    Public ReadOnly Company As String = If(Environment.GetEnvironmentVariable("OBVARIO_COMPANY"), "TEST1")
     Public ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQLPORT"), "14330")
     Public ReadOnly Root As String = FindRoot()
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "obvario-tests")
