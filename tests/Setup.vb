@@ -12,7 +12,7 @@ Public Module Setup
     Public ReadOnly Company As String = If(Environment.GetEnvironmentVariable("OBVARIO_COMPANY"), "TEST1")
     Public ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQLPORT"), "14330")
     Public ReadOnly Root As String = FindRoot()
-    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "obvario-tests")
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "obvario-tests-" & Port)
     Private Started As Boolean
 
     Private Function FindRoot() As String
@@ -47,6 +47,7 @@ Public Module Setup
                    conset.Node_Id = Mid(Environ("SKID"), Len(Environ("SKID")) - 3)
                    conset.consett(True)
                    conset.MenuVisible(Val(conset.UserCode))
+                   Main.Picture1.Visible = False
                    Main.Show()
                End Sub)
     End Sub
