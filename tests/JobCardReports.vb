@@ -101,11 +101,17 @@ Public Class JobCardReportTests
                                               End Function, "statuss.xls", Sub(F) CType(F, FrmJobCardStatusS).CboBrand.Text = "NOKIA"))
     End Sub
 
-    <Fact> Public Sub PendingListsPendingCards()
+    <Fact> Public Sub PendingListsPendingCardsInTheDates()
         Assert.Equal({"P1"}, List(Function()
                                       Forms.MainForm.MnuJobCardPending.PerformClick()
                                       Return Forms.FrmJobCardPendingReport
-                                  End Function, "pending.xls"))
+                                  End Function, "pending.xls", Sub(F)
+                                                                   ' Enter on a blank job card goes to the date filter.
+                                                                   Dim P = CType(F, FrmJobCardPendingReport)
+                                                                   Ui.Key(P.CboJobCardNo, Keys.Enter)
+                                                                   Assert.Same(P.CheckBox1, P.ActiveControl)
+                                                                   P.CheckBox1.Checked = True
+                                                               End Sub))
     End Sub
 
     <Fact> Public Sub ReadyListsReadyCardsNotDeliveredInTheDates()
