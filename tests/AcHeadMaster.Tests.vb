@@ -5,6 +5,7 @@
 ''' </summary>
 Public Class AcHeadMasterTests
     Private Shared Function Screen() As FrmAcHeadMaster
+        Ui.Reply = DialogResult.Yes
         Ui.Click(OBVARIO.My.MyProject.Forms.MainForm.MnuHeadCreation)
         Return OBVARIO.My.MyProject.Forms.FrmAcHeadMaster
     End Function
@@ -56,7 +57,7 @@ Public Class AcHeadMasterTests
                End Sub)
         Assert.Equal("ராமன்", Typed)
         Dim C = Code("RAMAN ADD")
-        Assert.Contains("Saved Customer Code " & CLng(C), Ui.Messages)
+        Assert.Contains("Saved Customer Code " & CDbl(C), Ui.Messages)
         Assert.Equal("ராமன்", Ui.Row(conset.MAINDB, "select NameT from Customer where CusCode=" & C)("NameT"))
         Assert.Equal(C, CDec(Ui.Row(conset.MAINDB, "select CusCode from Code")("CusCode")))
         Assert.Equal(2L, CLng(Ui.Row(conset.MAINDB, "select count(*) N from LinkAcHead where CusCode=" & C)("N")))
