@@ -405,10 +405,6 @@ Partial Public Class FrmTamil
         Call Fills(sender, 1)
     End Sub
 
-    ''' <summary>
-    ''' TextBox250 through TextBox260 again have no Handles clause, so the same rule applies as for
-    ''' TextBox124: these run only through an explicit AddHandler.
-    ''' </summary>
     Private Sub TextBox250_Click(sender As Object, e As EventArgs) Handles TextBox250.Click
         Call Fills(sender, 1)
     End Sub
@@ -601,10 +597,6 @@ Partial Public Class FrmTamil
         Call Fills(sender, 1)
     End Sub
 
-    ''' <summary>
-    ''' TextBox298 and TextBox299 have no Handles clause, unlike the handlers on either side. Like
-    ''' TextBox124, they run only when attached through AddHandler.
-    ''' </summary>
     Private Sub TextBox298_Click(sender As Object, e As EventArgs) Handles TextBox298.Click
         Call Fills(sender, 1)
     End Sub

@@ -62,10 +62,6 @@ Partial Public Class FrmTamil
 
     End Sub
 
-    ''' <summary>
-    ''' This has no Handles clause, so clicks reach it only through an AddHandler call; declaring it
-    ''' alone attaches it to nothing.
-    ''' </summary>
     Private Sub Txt0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt0.Click
         Fills(sender, 1)
     End Sub
@@ -517,10 +513,6 @@ Partial Public Class FrmTamil
         Fills(sender, 1)
     End Sub
 
-    ''' <summary>
-    ''' Like Txt0_Click, this and the next two handlers carry no Handles clause and run only if
-    ''' attached with AddHandler.
-    ''' </summary>
     Private Sub TextBox121_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox121.Click
         Fills(sender, 1)
     End Sub
