@@ -37,10 +37,11 @@ Public Class JobCardReportTests
     End Sub
 
     ''' <summary>
-    ''' Opens a screen (Open, on the UI thread), sets staff RAVI and the filters Filter sets, clicks View and gives the
-    ''' JobCardNo of each grid row; F4 in the grid then saves it as the file Saved, which must hold those cards.
+    ''' Opens a screen (Open, on the UI thread), sets staff RAVI and the filters Filter sets, clicks View, hands the grid
+    ''' to Look and gives the JobCardNo of each row; F4 in the grid then saves it as the file Saved, which must hold
+    ''' those cards.
     ''' </summary>
-    Private Shared Function List(ByVal Open As Func(Of Form), ByVal Saved As String, Optional ByVal Filter As Action(Of Form) = Nothing, Optional ByRef Grid As DataGridView = Nothing) As String()
+    Private Shared Function List(ByVal Open As Func(Of Form), ByVal Saved As String, Optional ByVal Filter As Action(Of Form) = Nothing, Optional ByVal Look As Action(Of DataGridView) = Nothing) As String()
         Seed()
         Saved = Path.Combine(Setup.Folder, Saved)
         File.Delete(Saved)
@@ -55,12 +56,14 @@ Public Class JobCardReportTests
                    Ui.Click(F.Controls.Find("CmdView", True)(0))
                    G = F.Controls.Find("Msf", True)(0)
                    Got = G.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells("JobCardNo").Value)).ToArray()
+                   If Look IsNot Nothing Then Look(G)
                    Dim T As New System.Windows.Forms.Timer With {.Interval = 300, .Enabled = True}
                    AddHandler T.Tick, Sub() SaveAs(T, Saved)
                    Ui.Key(G, Keys.F4)
                    T.Dispose()
+                   ' Closed, as its close box does, so the screen's open flag is down again for other tests.
+                   F.Close()
                End Sub)
-        Grid = G
         Dim Sheet = File.ReadAllText(Saved)
         Assert.All(Got, Sub(No) Assert.Contains(">" & No & "<", Sheet))
         Return Got
@@ -83,15 +86,17 @@ Public Class JobCardReportTests
     End Function
 
     <Fact> Public Sub StatusListsEveryCardColouredByState()
-        Dim G As DataGridView = Nothing
+        Dim States As String() = Nothing, Colours As Drawing.Color() = Nothing
         Dim Got = List(Function()
                            Forms.MainForm.MnuJobCardStatus.PerformClick()
                            Return Forms.FrmJobCardStatus
-                       End Function, "status.xls", Grid:=G)
+                       End Function, "status.xls", Look:=Sub(G)
+                                                            States = G.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells("Status").Value)).ToArray()
+                                                            Colours = G.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(0).Style.BackColor).ToArray()
+                                                        End Sub)
         Assert.Equal({"P1", "R1", "T1", "D1", "D2"}, Got)
-        Assert.Equal({"PENDING", "READY", "RETURN", "DELIVERED", "DELIVERED"}, G.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells("Status").Value)))
-        Assert.Equal({Drawing.Color.LightPink, Drawing.Color.Yellow, Drawing.Color.Cyan, Drawing.Color.LightGreen, Drawing.Color.LightGreen},
-                     G.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(0).Style.BackColor))
+        Assert.Equal({"PENDING", "READY", "RETURN", "DELIVERED", "DELIVERED"}, States)
+        Assert.Equal({Drawing.Color.LightPink, Drawing.Color.Yellow, Drawing.Color.Cyan, Drawing.Color.LightGreen, Drawing.Color.LightGreen}, Colours)
     End Sub
 
     <Fact> Public Sub StatusOfOneCompanyListsTheBrandAsked()
