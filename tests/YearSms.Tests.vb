@@ -18,8 +18,9 @@ Public Class YearSmsTests
         For I = 1 To 3
             Exec(conset.MAINDB, "delete from Customer where CusCode=@p0; insert into Customer(CusCode,CusName,Cell,Email,Edi,De) values(@p0,@p1,@p2,@p3,'N','N')", 900 + I, "SMS CUSTOMER " & I, "987650000" & I, "c" & I & "@example.test")
         Next
-        Ui.Click(OBVARIO.My.MyProject.Forms.MainForm.MnuGeneralSms)
+        ' Shown as such, not through the menu: the menu would keep its "open" flag set for the hub tests.
         Dim F = OBVARIO.My.MyProject.Forms.FrmGeneralSms
+        F.Show()
         F.CboProject.Items(0).Checked = True
         Ui.Key(F.CboProject, Keys.Enter)
         Return F
@@ -81,7 +82,7 @@ Public Class YearSmsTests
             Run.EnvironmentVariables("OBVARIO_COMPANY") = "TEST2" : Run.EnvironmentVariables("TMPDIR") = Tmp
             Dim P = Process.Start(Run), Output = P.StandardOutput.ReadToEndAsync(), Errors = P.StandardError.ReadToEndAsync()
             If Not P.WaitForExit(300000) Then P.Kill()
-            Assert.True(File.ReadAllLines(Path.Combine(Tmp, "obvario-tests", "year.txt")).SequenceEqual({"From Date  :01/Apr/" & Closing, "To Date    :31/Mar/" & Closing + 1}), Output.Result & Errors.Result)
+            Assert.True(File.ReadAllLines(Path.Combine(Tmp, Path.GetFileName(Setup.Folder), "year.txt")).SequenceEqual({"From Date  :01/Apr/" & Closing, "To Date    :31/Mar/" & Closing + 1}), Output.Result & Errors.Result)
             Assert.Equal({"1", "YE-OPEN"}, Ui.Row(Db, "select count(*) N, min(JobCardNo) C from JobWorks").Values.Select(Function(V) CStr(V)))
             Assert.Equal({"1", "YE-B1"}, Ui.Row(Db, "select count(distinct BillNo) N, min(BillNo) C from OutStanding").Values.Select(Function(V) CStr(V)))
             Assert.Equal(Right(Db, 4), Ui.Row(Db, "select YearControl from BControl")("YearControl"))
