@@ -44,7 +44,7 @@ Public Class JobCardSilverTests
         Ctl.Text = Text : Ui.Key(Ctl, Keys.Enter)
     End Sub
 
-    ''' <summary>Add, then the book and S.No (when given); the photo is taken by the action given.</summary>
+    ''' <summary>Add, then Enter in the book and in the S.No (when given).</summary>
     Private Shared Sub Begin(ByVal Book As String, ByVal SNo As String)
         Ui.Click(F.CmdAdd)
         Type(F.TxtBookNo, Book)
