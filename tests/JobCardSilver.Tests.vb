@@ -192,7 +192,7 @@ Public Class JobCardSilverTests
         Ui.Run(Sub()
                    Open()
                    Begin("62", "1")
-                   Ui.Click(F.cmdSnap)
+                   Ui.Click(F.cmdCamara) : Ui.Click(F.cmdSnap)
                    Dim Snap = File.ReadAllBytes(Path.Combine(Setup.Folder, conset.Node_Id & "JOB.jpg"))
                    Finish("SILVER CAMERA", "91.6")
                    Assert.Equal(Snap, Photo("62"))
