@@ -58,6 +58,15 @@ Public Class SecurityTests
         Return Ui.Row(Db, "select * from Operator where OperName='" & Name & "'")
     End Function
 
+    ''' <summary>Logs in on the login screen: the name and Enter, then the password keys and Enter.</summary>
+    Private Sub SignIn(ByVal Name As String, ByVal Pass As Keys())
+        Dim L = OBVARIO.My.MyProject.Forms.frmSKSUNMAIN
+        L.Show()
+        L.cbouser.Text = Name
+        Ui.Key(L.cbouser, Keys.Enter)
+        Type(L.txtpassword, Pass)
+    End Sub
+
     ''' <summary>Opens SECURITY MASTER, types ADMIN's password and picks the operator.</summary>
     Private Function Security(ByVal Name As String) As FrmSecurity
         Dim F = OBVARIO.My.MyProject.Forms.FrmSecurity
@@ -114,14 +123,15 @@ Public Class SecurityTests
                        Row.Cells("Visible").Value = Given : Row.Cells("Access").Value = Given
                    Next
                    Ui.Click(F.CmdSave)
-                   conset.MenuVisible(Op("Oper_Code"))
+                   SignIn("RIGHTS TEST", {Keys.D7, Keys.D8, Keys.D9, Keys.D0})
                    For Each M In {Main.MnuFile, Main.MnuGeneralMaster, Main.MnuTransaction, Main.MnuJobCardEntry, Main.MnuJobCardReady, Main.MnuReport}
                        If M.Visible Then Shown.Add(M.Text)
                    Next
-                   conset.MenuVisible(Val(conset.UserCode))
+                   SignIn("ADMIN", Admin)
                End Sub)
         Assert.Contains("Success", Ui.Messages) : Assert.Contains("UpDate Over", Ui.Messages)
         Assert.Equal({"TRANSACTION", "JOB CARD ENTRY"}, Shown)
+        Assert.NotNull(Ui.Row(Db, "select * from OperatorLog where OperName='RIGHTS TEST' and INOUT='I'"))
     End Sub
 
     <Fact>
