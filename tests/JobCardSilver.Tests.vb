@@ -25,14 +25,9 @@ Public Class JobCardSilverTests
         End Get
     End Property
 
-    ''' <summary>The settings folder's art (blank placeholders) and the screen, shown once.</summary>
+    ''' <summary>The screen, shown once.</summary>
     Private Shared Sub Open()
         Setup.Start()
-        For Each Name In {"sksun.jpg", "lantalor.jpg", "Bill.jpg"}
-            If Not File.Exists(Path.Combine(Setup.Folder, Name)) Then
-                Using B As New Drawing.Bitmap(40, 40) : Drawing.Graphics.FromImage(B).Clear(Drawing.Color.White) : B.Save(Path.Combine(Setup.Folder, Name), Drawing.Imaging.ImageFormat.Jpeg) : End Using
-            End If
-        Next
         If Answerer Is Nothing Then Answerer = New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
         Ui.Reply = DialogResult.Yes : Ui.Messages.Clear()
         If F.Visible Then Return

@@ -17,10 +17,8 @@ Public Class SecurityTests
         Setup.Start()
         Ui.Messages.Clear()
         Ui.Run(Sub()
-                   ' The art the screens load (sksun.jpg), as a blank placeholder, and a photo to give.
-                   For Each Name In {"sksun.jpg", "photo.jpg"}
-                       If Not File.Exists(Name) Then Call New Drawing.Bitmap(8, 8).Save(Name, Drawing.Imaging.ImageFormat.Jpeg)
-                   Next
+                   ' A photo to give.
+                   If Not File.Exists("photo.jpg") Then Call New Drawing.Bitmap(8, 8).Save("photo.jpg", Drawing.Imaging.ImageFormat.Jpeg)
                End Sub)
         If Ui.Row(Db, "select * from Department") Is Nothing Then Exec("insert into Department (Department,DepartmentCode,Active) values ('SERVICE',1,'Y')")
         If Ui.Row(Db, "select * from Designation") Is Nothing Then Exec("insert into Designation (Designation,DesignationCode,Active) values ('TECHNICIAN',1,'Y')")

@@ -5,7 +5,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' What every test stands on: a settings folder as a user writes it (jewellers.txt for company TEST1 on the SQL
-''' Server stand-in, year.txt), the company's databases loaded afresh from src/Database, and, behind MainForm's licence
+''' Server stand-in, year.txt, src/Art's pictures), the company's databases loaded afresh from src/Database, and, behind MainForm's licence
 ''' check (its Load handler is taken off before anything shows the form), what MainForm_Load does after that check.
 ''' </summary>
 Public Module Setup
@@ -29,6 +29,7 @@ Public Module Setup
         If Started Then Return
         Started = True
         Directory.CreateDirectory(Folder)
+        For Each Art In Directory.GetFiles(Path.Combine(Root, "src", "Art")) : File.Copy(Art, Path.Combine(Folder, Path.GetFileName(Art)), True) : Next
         Dim Lines = Enumerable.Repeat("", 23).ToArray()
         Lines(0) = Company : Lines(1) = "TEST SERVICE SHOP" : Lines(11) = "127.0.0.1," & Port : Lines(12) = "sa"
         Lines(16) = "1" : Lines(19) = "30" : Lines(20) = "0" : Lines(21) = "0"
