@@ -193,4 +193,28 @@ Public Class HubTests
         Assert.Equal(ConnectionState.Open, conset.TranCon.State)
         Assert.Equal(ConnectionState.Open, conset.BackCon.State)
     End Sub
+
+    ''' <summary>
+    ''' FILE > LOGIN logs the operator out, starts SKCurDir\OBVARIO.EXE again and ends (End): so it runs in a child run of
+    ''' this test (company TEST3). The new program, unlicensed, waits on "License Agreement Not Set"; it is ended here.
+    ''' </summary>
+    <Fact>
+    Public Sub FileLoginLogsOutAndRestartsTheProgram()
+        If Setup.Company <> "TEST3" Then
+            Dim Tmp = Path.Combine(Path.GetTempPath(), "obvario-login")
+            Dim Output = Setup.Child("HubTests.FileLoginLogsOutAndRestartsTheProgram", "TEST3", Tmp)
+            Dim Restarted = Directory.GetDirectories("/proc").Where(Function(D) File.Exists(D & "/cmdline") AndAlso File.ReadAllText(D & "/cmdline").Contains(Tmp & "/" & Path.GetFileName(Setup.Folder) & "\OBVARIO.EXE")).Select(Function(D) Process.GetProcessById(CInt(Path.GetFileName(D)))).ToList()
+            Restarted.ForEach(Sub(P) P.Kill())
+            Assert.True(Restarted.Count = 1, Output)
+            Assert.DoesNotContain("still running", Output)
+            Assert.Equal(1, CInt(Ui.Row("TEST3MAIN", "select count(*) N from OperatorLog where OperName='ADMIN' and INOUT='O' and Remarks='LOGOUT'")("N")))
+            Assert.Equal("", Ui.Row("TEST3MAIN", "select Lok from Operator where OperName='ADMIN'")("Lok"))
+            Return
+        End If
+        Ui.Run(Sub()
+                   SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4)
+                   Ui.Click(Main.MnuLogin)
+               End Sub)
+        Throw New Exception("FILE > LOGIN left the program still running")
+    End Sub
 End Class

@@ -25,11 +25,25 @@ Public Module Setup
         Return "Data Source=127.0.0.1," & Port & ";Initial Catalog=" & Db & ";User ID=sa;Password=sa"
     End Function
 
+    ''' <summary>Runs one test of this project again in a child test run with company Code and its own temp folder Tmp
+    ''' (so its own settings folder), for a job that ends the program (End); returns what the run printed.</summary>
+    Public Function Child(ByVal Test As String, ByVal Code As String, ByVal Tmp As String) As String
+        If Directory.Exists(Tmp) Then Directory.Delete(Tmp, True)
+        Directory.CreateDirectory(Tmp)
+        Dim Run As New ProcessStartInfo("dotnet", "test """ & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OBVARIO.Tests.dll") & """ --filter FullyQualifiedName=OBVARIO.Tests." & Test) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Run.EnvironmentVariables("OBVARIO_COMPANY") = Code : Run.EnvironmentVariables("TMPDIR") = Tmp
+        Dim P = Process.Start(Run), Output = P.StandardOutput.ReadToEndAsync(), Errors = P.StandardError.ReadToEndAsync()
+        If Not P.WaitForExit(300000) Then P.Kill()
+        Return Output.Result & Errors.Result
+    End Function
+
     Public Sub Start()
         If Started Then Return
         Started = True
         Directory.CreateDirectory(Folder)
         For Each Art In Directory.GetFiles(Path.Combine(Root, "src", "Art")) : File.Copy(Art, Path.Combine(Folder, Path.GetFileName(Art)), True) : Next
+        ' The program keeps itself in its settings folder too (FILE > LOGIN restarts SKCurDir\OBVARIO.EXE): the build output.
+        For Each F In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory) : File.Copy(F, Path.Combine(Folder, Path.GetFileName(F)), True) : Next
         Dim Lines = Enumerable.Repeat("", 23).ToArray()
         Lines(0) = Company : Lines(1) = "TEST SERVICE SHOP" : Lines(11) = "127.0.0.1," & Port : Lines(12) = "sa"
         Lines(16) = "1" : Lines(19) = "30" : Lines(20) = "0" : Lines(21) = "0"
@@ -37,6 +51,8 @@ Public Module Setup
         File.WriteAllLines(Path.Combine(Folder, "year.txt"), {"From Date  :01/Apr/2026", "To Date    :31/Mar/2027", "Setup file :"})
         Environment.CurrentDirectory = Folder
         Environment.SetEnvironmentVariable("SKID", "TESTNODE0001")
+        ' As the README's start: Mono takes the folder of a program Shell starts as "<dir>\OBVARIO.EXE" to be <dir>'s parent.
+        Environment.SetEnvironmentVariable("MONO_PATH", Folder)
         Dim P = Process.Start(New ProcessStartInfo("bash", """" & Path.Combine(Root, "src", "Database", "setup.sh") & """ " & Company) With {.UseShellExecute = False})
         P.WaitForExit()
         If P.ExitCode <> 0 Then Throw New Exception("setup.sh failed")

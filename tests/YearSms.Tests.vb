@@ -76,13 +76,8 @@ Public Class YearSmsTests
         Dim Old = conset.TRANDB, Closing = 2000 + CInt(Right(Old, 2)), NewDb = Setup.Company & Right(Old, 2) & Right(Closing + 1, 2)
         If Setup.Company <> "TEST2" Then
             Dim Tmp = Path.Combine(Path.GetTempPath(), "obvario-yearend"), Db = NewDb.Replace(Setup.Company, "TEST2")
-            If Directory.Exists(Tmp) Then Directory.Delete(Tmp, True)
-            Directory.CreateDirectory(Tmp)
-            Dim Run As New ProcessStartInfo("dotnet", "test """ & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OBVARIO.Tests.dll") & """ --filter FullyQualifiedName=OBVARIO.Tests.YearSmsTests.YearEndCarriesOpenJobCardsAndBillsIntoNewYear") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
-            Run.EnvironmentVariables("OBVARIO_COMPANY") = "TEST2" : Run.EnvironmentVariables("TMPDIR") = Tmp
-            Dim P = Process.Start(Run), Output = P.StandardOutput.ReadToEndAsync(), Errors = P.StandardError.ReadToEndAsync()
-            If Not P.WaitForExit(300000) Then P.Kill()
-            Assert.True(File.ReadAllLines(Path.Combine(Tmp, Path.GetFileName(Setup.Folder), "year.txt")).SequenceEqual({"From Date  :01/Apr/" & Closing, "To Date    :31/Mar/" & Closing + 1}), Output.Result & Errors.Result)
+            Dim Output = Setup.Child("YearSmsTests.YearEndCarriesOpenJobCardsAndBillsIntoNewYear", "TEST2", Tmp)
+            Assert.True(File.ReadAllLines(Path.Combine(Tmp, Path.GetFileName(Setup.Folder), "year.txt")).SequenceEqual({"From Date  :01/Apr/" & Closing, "To Date    :31/Mar/" & Closing + 1}), Output)
             Assert.Equal({"1", "YE-OPEN"}, Ui.Row(Db, "select count(*) N, min(JobCardNo) C from JobWorks").Values.Select(Function(V) CStr(V)))
             Assert.Equal({"1", "YE-B1"}, Ui.Row(Db, "select count(distinct BillNo) N, min(BillNo) C from OutStanding").Values.Select(Function(V) CStr(V)))
             Assert.Equal(Right(Db, 4), Ui.Row(Db, "select YearControl from BControl")("YearControl"))
