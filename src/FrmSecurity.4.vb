@@ -219,6 +219,9 @@ MyErrorHandler:
     Private Sub Label15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label15.Click
     End Sub
 
+    Private Sub Label12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label12.Click
+    End Sub
+
     Private Sub CboAccess_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboAccess.Leave
         BackColorSk(sender, 0)
     End Sub

@@ -386,7 +386,7 @@ Partial Public Class frmOperator
         SendMessage(hCap, WM_CAP_SET_PREVIEW, 0, 0)
         ' The photo path is keyed by Node_Id. cmdFile writes the same path, so the latest photo
         ' from either source replaces the earlier one.
-        SKweb.SKWeb(hCap, WM_CAP_FILE_SAVEDIB, 0, SKCurDir + "\" + Node_Id & "OpDr.JPG")
+        SKweb.SKWeb(hCap, WM_CAP_FILE_SAVEDIB, 0, SKCurDir + "\" + Node_Id & "OpDr.jpg")
         SendMessage(hCap, WM_CAP_SET_PREVIEW, True, 0)
         PhotoPicture.Load(SKCurDir + "/" + Node_Id & "OpDr.jpg")
 

@@ -40,8 +40,8 @@ Public Class SecurityTests
         For Each K In Ks.Concat({Keys.Enter}) : Ui.Key(Ctl, K) : Next
     End Sub
 
-    ''' <summary>Adds an operator on OPERATOR / STAFF with a password typed as keys and a photo, ADMIN authorising.</summary>
-    Private Function AddOperator(ByVal Name As String, ByVal Pass As Keys()) As Dictionary(Of String, Object)
+    ''' <summary>Adds an operator on OPERATOR / STAFF with a password typed as keys and a photo (a file, or CAMARA and SNAP), ADMIN authorising.</summary>
+    Private Function AddOperator(ByVal Name As String, ByVal Pass As Keys(), Optional ByVal Snap As Boolean = False) As Dictionary(Of String, Object)
         Ui.Run(Sub()
                    Ui.Click(Main.MnuOperator)
                    Dim F = OBVARIO.My.MyProject.Forms.frmOperator
@@ -50,7 +50,7 @@ Public Class SecurityTests
                    F.CboBranch.SelectedIndex = 0 : F.CboDepartment.SelectedIndex = 0 : F.CboDesignation.SelectedIndex = 0
                    F.CboSuperUser.Text = "NO" : F.CboActive.Text = "YES" : F.CboRetd.Text = "NO"
                    Type(F.TxtOper_Pass, Pass)
-                   F.PhotoPicture.Load(Path.GetFullPath("photo.jpg"))
+                   If Snap Then Ui.Click(F.cmdCamara) : Ui.Click(F.cmdSnap) Else F.PhotoPicture.Load(Path.GetFullPath("photo.jpg"))
                    Type(F.TxtUser_Pass, Admin)
                End Sub)
         Return Ui.Row(Db, "select * from Operator where OperName='" & Name & "'")
@@ -84,6 +84,13 @@ Public Class SecurityTests
         Assert.Equal("STAFF", Ui.Row(Db, "select * from Customer where CusCode=" & Op("CusCode"))("Category"))
         Assert.Equal(Op("Oper_Code"), Ui.Row(Db, "select * from Code")("Operator"))
         Assert.True(File.Exists(Path.Combine("PHOTOS", Op("Pictpath"))))
+    End Sub
+
+    <Fact>
+    Public Sub CameraSnapIsSavedAsTheOperatorsPhoto()
+        Dim Op = AddOperator("SNAP TEST", {Keys.D9, Keys.D0, Keys.D1, Keys.D2}, True)
+        Dim Snap = File.ReadAllBytes(conset.Node_Id & "OpDr.jpg")
+        Assert.Equal(Snap, File.ReadAllBytes(Path.Combine("PHOTOS", Op("Pictpath"))))
     End Sub
 
     <Fact>
