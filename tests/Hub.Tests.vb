@@ -194,6 +194,39 @@ Public Class HubTests
         Assert.Equal(ConnectionState.Open, conset.BackCon.State)
     End Sub
 
+    ''' <summary>FILE > SETUP; its Shell does not wait for the setup tool, so this waits for the tool's sksunyear row.</summary>
+    Friend Shared Sub FileSetup()
+        Dim Years = CInt(Ui.Row(conset.MAINDB, "select count(*) N from sksunyear")("N")), Until = Now.AddSeconds(60)
+        Ui.Click(OBVARIO.My.MyProject.Forms.MainForm.MnuSetup)
+        While CInt(Ui.Row(conset.MAINDB, "select count(*) N from sksunyear")("N")) = Years AndAlso Now < Until : Threading.Thread.Sleep(100) : End While
+    End Sub
+
+    ''' <summary>
+    ''' FILE > SETUP sets up the year after the last one, which YEAR SELECTION then lists and opens. Selecting it moves
+    ''' the program to that year, so this runs in a child run of this test (company TEST7).
+    ''' </summary>
+    <Fact>
+    Public Sub FileSetupAddsTheNextYearToYearSelection()
+        If Setup.Company <> "TEST7" Then
+            Dim Output = Setup.Child("HubTests.FileSetupAddsTheNextYearToYearSelection", "TEST7", Path.Combine(Path.GetTempPath(), "obvario-setup"))
+            Assert.True(Output.Contains("Passed!"), Output)
+            Return
+        End If
+        Dim Y = conset.FrDate.Year, Years As String() = Nothing
+        Ui.Run(Sub()
+                   SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4)
+                   FileSetup()
+                   Ui.Click(Main.MnuYearSelect)
+                   Years = Login.LSTYEAR.Items.Cast(Of ListViewItem).Select(Function(I) I.SubItems(1).Text & "-" & I.SubItems(2).Text).ToArray()
+                   Login.LSTYEAR.Items(0).Selected = True
+                   Ui.Click(Login.cmdyearselect)
+               End Sub)
+        Assert.Equal({"01/Apr/" & Y + 1 & "-31/Mar/" & Y + 2, "01/Apr/" & Y & "-31/Mar/" & Y + 1}, Years)
+        Assert.Equal("Year Selection Success", Ui.Messages.Last())
+        Assert.Equal(Setup.Company & Right(Y + 1, 2) & Right(Y + 2, 2), conset.TranCon.Database)
+        Assert.Equal(Right(conset.TRANDB, 4), Ui.Row(conset.BACKDB, "select YearControl from BControl")("YearControl"))
+    End Sub
+
     ''' <summary>
     ''' FILE > LOGIN logs the operator out, starts SKCurDir\OBVARIO.EXE again and ends (End): so it runs in a child run of
     ''' this test (company TEST3). The new program, unlicensed, waits on "License Agreement Not Set"; it is ended here.

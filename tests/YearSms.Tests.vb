@@ -70,7 +70,7 @@ Public Class YearSmsTests
     ' The year end ends the program (End), so it runs in a child run of this test (its own company TEST2 and settings
     ' folder); this run then reads what it left. The child types the authoriser's password, takes the closing date of
     ' its year and answers every box Yes/OK; while the boxes after CREATE DATABASE wait for Setup.Exe to be run for the
-    ' new year, it loads the year tables (src/Database/Year*.sql) into the new database, as that step does.
+    ' new year, it runs it through FILE > SETUP, as the user does.
     <Fact> Public Sub YearEndCarriesOpenJobCardsAndBillsIntoNewYear()
         Setup.Start()
         Dim Old = conset.TRANDB, Closing = 2000 + CInt(Right(Old, 2)), NewDb = Setup.Company & Right(Old, 2) & Right(Closing + 1, 2)
@@ -90,11 +90,7 @@ Public Class YearSmsTests
         AddHandler T.Tick, Sub()
                                If Installed OrElse Not Ui.Messages.Contains("Wait Minimize me First Run Setup.Exe Date 01/Apr/" & Closing & " After Click Me") Then Return
                                Installed = True
-                               For Each Script In {"Year.sql", "YearRows.sql"}
-                                   For Each Batch In Text.RegularExpressions.Regex.Split(File.ReadAllText(Path.Combine(Setup.Root, "src", "Database", Script)).Replace("$(YEARCONTROL)", Right(NewDb, 4)), "^GO\r?$", Text.RegularExpressions.RegexOptions.Multiline)
-                                       If Batch.Trim() <> "" Then Exec(NewDb, Batch)
-                                   Next
-                               Next
+                               HubTests.FileSetup()
                            End Sub
         Ui.Run(Sub()
                    T.Start()

@@ -1,12 +1,10 @@
--- First rows of the <compcode>MAIN database. The loader replaces $(COMPCODE) (company code, upper case),
--- $(FROMYEAR) and $(TOYEAR) (the financial year, 01/Apr/$(FROMYEAR) to 31/Mar/$(TOYEAR)) and $(NODEID) (last 4 characters of SKID).
+-- First rows of the <compcode>MAIN database. The loader replaces $(COMPCODE) (company code, upper case) and $(NODEID)
+-- (last 4 characters of SKID). A year's sksunyear row comes from the setup tool (stubs/SKDATASETUP).
 -- Operator ADMIN types 1234 then Enter: the login screen stores each digit key as Chr(KeyCode+186), so 1234 is kept as ëìíî.
 -- Customers 1-4 are the account heads that the ParamControl rows CASHCODE, CREDITCODE, JOBCARDACCODE and JOBCARDADVANCEACCODE name.
 INSERT INTO Code (CusCode, Operator, ParamCode, AgentCode) VALUES (4, 1, 0, 0)
 GO
 INSERT INTO Branch (Branch, BranchCode, CompCode, Flag, ServerName, Active) VALUES ('HEAD OFFICE', 1, '$(COMPCODE)', 'H', '127.0.0.1', 'Y')
-GO
-INSERT INTO sksunyear (FromDate, ToDate, Active) VALUES ('01/Apr/$(FROMYEAR)', '31/Mar/$(TOYEAR)', 'Y')
 GO
 INSERT INTO Operator (Oper_Code, OperName, OperPass, OperLevel, AUser, Active, Lok, Branch, Retd, Edi, De) VALUES (1, 'ADMIN', 'ëìíî', 'Y', 'Y', 'Y', 'N', 1, 'N', 'N', 'N')
 GO
