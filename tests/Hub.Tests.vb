@@ -217,4 +217,27 @@ Public Class HubTests
                End Sub)
         Throw New Exception("FILE > LOGIN left the program still running")
     End Sub
+
+    ''' <summary>
+    ''' The update links run SKCurDir/SKUPDATE.Exe (the stand-in: nothing to update here) with "" and "ONLINE", then start
+    ''' SKCurDir\OBVARIO.EXE again and end (End): each in a child run of this test (TEST5 offline, TEST6 online).
+    ''' </summary>
+    <Fact>
+    Public Sub UpdateLinksRunTheUpdaterAndRestartTheProgram()
+        Dim Codes = {"TEST5", "TEST6"}, Args = {"", "ONLINE"}, Links = {Main.LinkLabel1, Main.LinkLabel2}
+        If Codes.Contains(Setup.Company) Then
+            Dim Link = Links(Array.IndexOf(Codes, Setup.Company))
+            Ui.Run(Sub() Ui.Raise(Link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Link.Links(0))))
+            Throw New Exception("The update link left the program still running")
+        End If
+        For I = 0 To 1
+            Dim Tmp = Path.Combine(Path.GetTempPath(), "obvario-update")
+            Dim Output = Setup.Child("HubTests.UpdateLinksRunTheUpdaterAndRestartTheProgram", Codes(I), Tmp)
+            Dim Restarted = Directory.GetDirectories("/proc").Where(Function(D) File.Exists(D & "/cmdline") AndAlso File.ReadAllText(D & "/cmdline").Contains(Tmp & "/" & Path.GetFileName(Setup.Folder) & "\OBVARIO.EXE")).Select(Function(D) Process.GetProcessById(CInt(Path.GetFileName(D)))).ToList()
+            Restarted.ForEach(Sub(P) P.Kill())
+            Assert.True(Restarted.Count = 1, Output)
+            Assert.Contains("SKUPDATE stand-in: argument """ & Args(I) & """", Output)
+            Assert.DoesNotContain("still running", Output)
+        Next
+    End Sub
 End Class
