@@ -236,9 +236,7 @@ Public Class HubTests
         If Setup.Company <> "TEST3" Then
             Dim Tmp = Path.Combine(Path.GetTempPath(), "obvario-login")
             Dim Output = Setup.Child("HubTests.FileLoginLogsOutAndRestartsTheProgram", "TEST3", Tmp)
-            Dim Restarted = Directory.GetDirectories("/proc").Where(Function(D) File.Exists(D & "/cmdline") AndAlso File.ReadAllText(D & "/cmdline").Contains(Tmp & "/" & Path.GetFileName(Setup.Folder) & "\OBVARIO.EXE")).Select(Function(D) Process.GetProcessById(CInt(Path.GetFileName(D)))).ToList()
-            Restarted.ForEach(Sub(P) P.Kill())
-            Assert.True(Restarted.Count = 1, Output)
+            Assert.True(Setup.EndRestarted(Tmp) = 1, Output)
             Assert.DoesNotContain("still running", Output)
             Assert.Equal(1, CInt(Ui.Row("TEST3MAIN", "select count(*) N from OperatorLog where OperName='ADMIN' and INOUT='O' and Remarks='LOGOUT'")("N")))
             Assert.Equal("", Ui.Row("TEST3MAIN", "select Lok from Operator where OperName='ADMIN'")("Lok"))
@@ -266,9 +264,7 @@ Public Class HubTests
         For I = 0 To 1
             Dim Tmp = Path.Combine(Path.GetTempPath(), "obvario-update")
             Dim Output = Setup.Child("HubTests.UpdateLinksRunTheUpdaterAndRestartTheProgram", Codes(I), Tmp)
-            Dim Restarted = Directory.GetDirectories("/proc").Where(Function(D) File.Exists(D & "/cmdline") AndAlso File.ReadAllText(D & "/cmdline").Contains(Tmp & "/" & Path.GetFileName(Setup.Folder) & "\OBVARIO.EXE")).Select(Function(D) Process.GetProcessById(CInt(Path.GetFileName(D)))).ToList()
-            Restarted.ForEach(Sub(P) P.Kill())
-            Assert.True(Restarted.Count = 1, Output)
+            Assert.True(Setup.EndRestarted(Tmp) = 1, Output)
             Assert.Contains("SKUPDATE stand-in: argument """ & Args(I) & """", Output)
             Assert.DoesNotContain("still running", Output)
         Next

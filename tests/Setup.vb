@@ -37,6 +37,13 @@ Public Module Setup
         Return Output.Result & Errors.Result
     End Function
 
+    ''' <summary>Ends the programs a child run in Tmp started again as SKCurDir\OBVARIO.EXE; returns how many there were.</summary>
+    Public Function EndRestarted(ByVal Tmp As String) As Integer
+        Dim Restarted = Directory.GetDirectories("/proc").Where(Function(D) File.Exists(D & "/cmdline") AndAlso File.ReadAllText(D & "/cmdline").Contains(Tmp & "/" & Path.GetFileName(Folder) & "\OBVARIO.EXE")).Select(Function(D) Process.GetProcessById(CInt(Path.GetFileName(D)))).ToList()
+        Restarted.ForEach(Sub(P) P.Kill())
+        Return Restarted.Count
+    End Function
+
     Public Sub Start()
         If Started Then Return
         Started = True
