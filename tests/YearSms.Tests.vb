@@ -69,8 +69,9 @@ Public Class YearSmsTests
 
     ' The year end ends the program (End), so it runs in a child run of this test (its own company TEST2 and settings
     ' folder); this run then reads what it left. The child types the authoriser's password, takes the closing date of
-    ' its year and answers every box Yes/OK; while the boxes after CREATE DATABASE wait for Setup.Exe to be run for the
-    ' new year, it runs it through FILE > SETUP, as the user does.
+    ' its year and answers every box Yes/OK; while the first boxes wait for Setup.Exe to be run for the closing year, it
+    ' runs SKDATASETUP.EXE with that year from the program's folder, and while the boxes after CREATE DATABASE wait for
+    ' it for the new year, it runs it through FILE > SETUP, as the user does.
     <Fact> Public Sub YearEndCarriesOpenJobCardsAndBillsIntoNewYear()
         Setup.Start()
         Dim Old = conset.TRANDB, Closing = 2000 + CInt(Right(Old, 2)), NewDb = Setup.Company & Right(Old, 2) & Right(Closing + 1, 2)
@@ -81,13 +82,18 @@ Public Class YearSmsTests
             Assert.Equal({"1", "YE-OPEN"}, Ui.Row(Db, "select count(*) N, min(JobCardNo) C from JobWorks").Values.Select(Function(V) CStr(V)))
             Assert.Equal({"1", "YE-B1"}, Ui.Row(Db, "select count(distinct BillNo) N, min(BillNo) C from OutStanding").Values.Select(Function(V) CStr(V)))
             Assert.Equal(Right(Db, 4), Ui.Row(Db, "select YearControl from BControl")("YearControl"))
+            Assert.Equal({"2", "2"}, Ui.Row("TEST2MAIN", "select count(*) N, count(distinct FromDate) D from sksunyear").Values.Select(Function(V) CStr(V)))
             Return
         End If
         Exec(Old, "insert into JobWorks(CusCode,CusName,JobCardNo,RDate,Branch,DeliveryDate,De) values(901,@p0,'YE-OPEN',@p1,1,null,'N'),(902,@p2,'YE-DONE',@p1,1,@p1,'N')", "OPEN CARD", New Date(Closing - 1, 12, 1), "DELIVERED CARD")
         Exec(Old, "insert into OutStanding(CusCode,BillNo,Amount,RecIss,De) values(901,'YE-B1',1000,'R','N'),(901,'YE-B1',600,'I','N'),(902,'YE-B2',500,'R','N'),(902,'YE-B2',500,'I','N')")
-        Dim Installed = False
+        Dim Installed = False, Closed = False
         Dim T As New Timer With {.Interval = 30}
         AddHandler T.Tick, Sub()
+                               If Not Closed AndAlso Ui.Messages.Contains("Wait Minimize me First Run Setup.Exe Date 01/Apr/" & Closing - 1 & " After Click Me") Then
+                                   Closed = True
+                                   Process.Start(New ProcessStartInfo("mono", "SKDATASETUP.EXE " & Closing - 1) With {.WorkingDirectory = Setup.Folder, .UseShellExecute = False}).WaitForExit()
+                               End If
                                If Installed OrElse Not Ui.Messages.Contains("Wait Minimize me First Run Setup.Exe Date 01/Apr/" & Closing & " After Click Me") Then Return
                                Installed = True
                                HubTests.FileSetup()

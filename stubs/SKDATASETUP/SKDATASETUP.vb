@@ -2,8 +2,9 @@
 ' asks for. Run in that folder, for the company of jewellers.txt (line 1; server line 12, sa password line 13), it sets
 ' up one April-March year: the year database <CODE><yy><yy> and its copy <CODE>BK<yy><yy> are made if missing and, if
 ' they have no BControl table yet, get the tables and rows of Year.sql and YearRows.sql (in that folder, $(YEARCONTROL)
-' filled in); then <CODE>MAIN gets the year's sksunyear row. The year starts 01/Apr after the last sksunyear row, or in
-' the year given on the command line (SKDATASETUP.EXE 2027 for 01/Apr/2027 - 31/Mar/2028).
+' filled in); then <CODE>MAIN gets the year's sksunyear row if it has none for that year yet. The year starts 01/Apr
+' after the last sksunyear row, or in the year given on the command line (SKDATASETUP.EXE 2027 for 01/Apr/2027 -
+' 31/Mar/2028).
 Module SKDATASETUP
     Sub Main(ByVal Args As String())
         Dim S = File.ReadAllLines("jewellers.txt").Select(Function(L) Mid(Trim(L), 13)).ToArray()
@@ -19,7 +20,7 @@ Module SKDATASETUP
                 Next
             Next
         Next
-        Sql(Con & Code & "MAIN", "insert into sksunyear(FromDate,ToDate,Active) values(@p0,@p1,'Y')", New Date(Y, 4, 1), New Date(Y + 1, 3, 31))
+        If Sql(Con & Code & "MAIN", "select count(*) from sksunyear where FromDate=@p0", New Date(Y, 4, 1)) = 0 Then Sql(Con & Code & "MAIN", "insert into sksunyear(FromDate,ToDate,Active) values(@p0,@p1,'Y')", New Date(Y, 4, 1), New Date(Y + 1, 3, 31))
         Console.WriteLine("Year 01/Apr/" & Y & " set up: " & Code & YC & ", " & Code & "BK" & YC)
     End Sub
 
