@@ -209,6 +209,12 @@ L0:
 
                 CmdAdd.Focus()
             End If
+            If Not Trancon Is Nothing Then
+                Trancon.Dispose()
+            End If
+            If Not MainCon Is Nothing Then
+                MainCon.Dispose()
+            End If
         End If
     End Sub
     Private Sub CmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdExit.Click
