@@ -91,6 +91,7 @@ Partial Public Class FrmAcHeadMaster
             MainForm.StrSql.Connection.Open()
             MainForm.StrSql.ExecuteNonQuery()
             MainForm.RSS = MainForm.StrSql.ExecuteReader
+            Try
             ' R indexes the item just added. It must start at 0 because the list was cleared.
             R = 0
 
@@ -162,6 +163,10 @@ Partial Public Class FrmAcHeadMaster
                     LstAlpha.Items.Add("X")
                 End If
             End While
+            Finally
+                MainForm.RSS.Close()
+                MainForm.StrSql.Connection.Close()
+            End Try
         End If
         Lvw = Nothing
     End Sub
