@@ -90,8 +90,9 @@ Partial Public Class FrmAcHeadMaster
                 ' stays inside the SQL literal.
                 DtChk = SKDATA("select * from Params where isnull(area,'')='" & Replace(Trim(CboArea.Text), "'", "''") & "' and isnull(Active,'')<>'N' ", MainCon)
                 If DtChk.Read Then
-
+                    DtChk.Close()
                 Else
+                    DtChk.Close()
                     ' Exit Sub here leaves focus on the area box. Enter never reaches the city box
                     ' until the area is found.
                     MsgBox("Please Create Area in Area Master")
