@@ -123,13 +123,13 @@ Partial Public Class FrmAcHeadMaster
                 StrInsert = StrInsert & "'" & SqlSafe(UCase(Trim(TxtBankAcNo.Text))) & "',"
                 StrColumn = StrColumn & "Cuscode"
 
-                On Error GoTo 0
+                On Error GoTo L1
                 ' The first row of Code holds the last issued customer code, and the candidate is
                 ' that value plus one. A missing row, or a null or empty cuscode, gives 1.
                 RS = SKDATA("Select * from code", MainCon)
                 cuscode = 1
                 If RS.Read Then
-                    cuscode = IIf(RS("cuscode") & "" = "", 1, RS("cuscode") + 1)
+                    cuscode = If(RS("cuscode") & "" = "", 1, RS("cuscode") + 1)
                 End If
                 If RS.IsClosed = False Then RS.Close()
 
@@ -157,6 +157,7 @@ Partial Public Class FrmAcHeadMaster
                 While True
                     RS = SKDATA("Select * from Customer with (nolock) where CusCode=" & cuscode, MainCon)
                     If RS.Read Then
+                        RS.Close()
                         cuscode = cuscode + 1
                     Else
                         Exit While
@@ -364,13 +365,14 @@ Partial Public Class FrmAcHeadMaster
                     Tcmd.CommandText = "insert into OpeningBal(" & StrColumn & ") values (" & StrInsert & ")"
                     Tcmd.ExecuteNonQuery()
                 End If
+L1:
 0:
                 ' Both connections commit only when no error text is set. TTRAN (AcHeadMaster,
                 ' OpeningBal) is committed before MTRAN (Code, Customer, LinkAcHead).
                 If Trim(Err.Description & "") <> "" Then
                     MsgBox(Err.Description)
-                    TTRAN.Rollback()
-                    MTRAN.Rollback()
+                    If TTRAN IsNot Nothing Then TTRAN.Rollback()
+                    If MTRAN IsNot Nothing Then MTRAN.Rollback()
 
                 Else
                     TTRAN.Commit()
@@ -379,6 +381,8 @@ Partial Public Class FrmAcHeadMaster
                     ReturnText = cuscode
                     MsgBox("Saved Customer Code " & cuscode, MsgBoxStyle.MsgBoxSetForeground + MsgBoxStyle.Information, "K.Raman")
                 End If
+                If Mcon IsNot Nothing Then Mcon.Close()
+                If Tcon IsNot Nothing Then Tcon.Close()
                 CmdAdd.Focus()
             ElseIf ad = 2 Then
                 Dim ib As Integer
@@ -511,6 +515,7 @@ Partial Public Class FrmAcHeadMaster
                     StrColumn = StrColumn & "edi='Y',"
                     StrColumn = StrColumn & "Transfered='',BckUp='',"
                     StrColumn = StrColumn & "de='N'"
+                    Tcon.Close()
                     Tcon = New SqlConnection(TranStr)
                     Tcon.Open()
                     Tcmd = New SqlCommand("select * from sysobjects", Tcon)
@@ -597,6 +602,7 @@ Partial Public Class FrmAcHeadMaster
                     StrColumn = StrColumn & "Cuscode"
                     StrInsert = StrInsert & Ecuscode
 
+                    Tcon.Close()
                     Tcon = New SqlConnection(TranStr)
                     Tcon.Open()
                     Tcmd = New SqlCommand("select * from sysobjects", Tcon)
@@ -711,15 +717,18 @@ Partial Public Class FrmAcHeadMaster
 ' commit.
 L0:
 1:
+                If RS2 IsNot Nothing AndAlso RS2.IsClosed = False Then RS2.Close()
                 If Trim(Err.Description & "") <> "" Then
                     MsgBox(Err.Description)
-                    TTRAN.Rollback()
-                    MTRAN.Rollback()
+                    If TTRAN IsNot Nothing Then TTRAN.Rollback()
+                    If MTRAN IsNot Nothing Then MTRAN.Rollback()
                 Else
                     TTRAN.Commit()
                     MTRAN.Commit()
                     MsgBox("Edit Sucess", MsgBoxStyle.MsgBoxSetForeground + MsgBoxStyle.Information, "K.Raman")
                 End If
+                If Mcon IsNot Nothing Then Mcon.Close()
+                If Tcon IsNot Nothing Then Tcon.Close()
                 CmdAdd.Focus()
             End If
         End If
