@@ -87,9 +87,9 @@ Partial Public Class FrmAcHeadMaster
     Private Sub cusflx_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cusflx.KeyDown
         Dim Index As Integer
         Dim K As Integer
-        ' From here on, a statement that raises an error is skipped and the handler carries on. A
-        ' field that fails to load keeps whatever the control showed before.
-        On Error Resume Next
+        ' From here on, a statement that raises an error ends the handler at ErrExit, so the edit
+        ' step does not start from a partly loaded customer.
+        On Error GoTo ErrExit
         If e.KeyCode = Keys.Enter Then
             ad = 7
 
@@ -168,15 +168,14 @@ Partial Public Class FrmAcHeadMaster
 
                         TxtCreditDays.Text = Val(MainForm.RSS.Item("CreditDays") & "")
                         TxtCreditAmtLimit.Text = Val(MainForm.RSS.Item("CreditAmtLimit") & "")
-                        ' Unlike the fields above, a null here leaves the box's existing text, so
-                        ' values from an earlier customer can remain.
-                        If MainForm.RSS.Item("PanNo") IsNot DBNull.Value Then TxtPanNo.Text = MainForm.RSS.Item("PanNo")
-                        If MainForm.RSS.Item("TinNo") IsNot DBNull.Value Then TxtTinNo.Text = MainForm.RSS.Item("TinNo")
-                        If MainForm.RSS.Item("ServiceTaxNo") IsNot DBNull.Value Then TxtServiceTaxNo.Text = MainForm.RSS.Item("ServiceTaxNo")
-                        If MainForm.RSS.Item("CSTNo") IsNot DBNull.Value Then TxtCSTNo.Text = MainForm.RSS.Item("CSTNo")
-                        If MainForm.RSS.Item("BankName") IsNot DBNull.Value Then CboBank.Text = MainForm.RSS.Item("BankName")
-                        If MainForm.RSS.Item("IFSCCode") IsNot DBNull.Value Then TxtIFSCCode.Text = MainForm.RSS.Item("IFSCCode")
-                        If MainForm.RSS.Item("BankAcNo") IsNot DBNull.Value Then TxtBankAcNo.Text = MainForm.RSS.Item("BankAcNo")
+                        ' As with the fields above, a null here clears the box.
+                        TxtPanNo.Text = MainForm.RSS.Item("PanNo") & ""
+                        TxtTinNo.Text = MainForm.RSS.Item("TinNo") & ""
+                        TxtServiceTaxNo.Text = MainForm.RSS.Item("ServiceTaxNo") & ""
+                        TxtCSTNo.Text = MainForm.RSS.Item("CSTNo") & ""
+                        CboBank.Text = MainForm.RSS.Item("BankName") & ""
+                        TxtIFSCCode.Text = MainForm.RSS.Item("IFSCCode") & ""
+                        TxtBankAcNo.Text = MainForm.RSS.Item("BankAcNo") & ""
 
                         ' The box is cleared first so a tick from an earlier customer does not
                         ' carry over.
@@ -228,6 +227,7 @@ Partial Public Class FrmAcHeadMaster
 L0:
             End If
         End If
+ErrExit:
     End Sub
 
 End Class
