@@ -44,6 +44,8 @@ Partial Public Class FrmAcHeadMaster
                 ' The date cell is taken from chkdate after SKDate succeeds and is shown in
                 ' dd/MMM/yyyy form, for example 05/Mar/2001.
                 LstViewBirthDayDetails.Items(LstViewBirthDayDetails.Items.Count - 1).SubItems.Add(1).Text = chkdate.ToString("dd/MMM/yyyy")
+            Else
+                LstViewBirthDayDetails.Items(LstViewBirthDayDetails.Items.Count - 1).SubItems.Add(1).Text = ""
             End If
         Else
             LstViewBirthDayDetails.Items(LstViewBirthDayDetails.Items.Count - 1).SubItems.Add(1).Text = ""
