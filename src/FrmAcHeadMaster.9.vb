@@ -389,6 +389,8 @@ Partial Public Class FrmAcHeadMaster
                             LstAlpha.Items.Add("X")
                         End If
                     Loop
+                    MainForm.RSS.Close()
+                    MainForm.StrSql.Connection.Close()
                 End If
             End With
         End If
