@@ -41,6 +41,7 @@ Public Class frmCashCounter
         Da = New SqlClient.SqlDataAdapter("Select * from CashCounter order by CashCounter", Con)
         Ds = New DataSet
         Da.Fill(Ds, "SKCashCounter" + Node_Id)
+        Con.Close()
         With DataProduct
             .Visible = True
             .Left = 0
@@ -111,7 +112,7 @@ Public Class frmCashCounter
                 StrInsert = StrInsert + "'" & Now.Hour() & ":" & Now.Minute() & ":" & Now.Second & "'"
 
 
-                On Error GoTo 0
+                On Error GoTo L1
                 Dim Con As SqlClient.SqlConnection
                 Dim Trans As SqlClient.SqlTransaction
                 Dim Myread As SqlClient.SqlDataReader
@@ -126,13 +127,15 @@ Public Class frmCashCounter
                 Mycmd.CommandText = "insert into CashCounter(" + StrColumn + ") values (" + StrInsert + ")"
                 Mycmd.ExecuteNonQuery()
 
-0:
+L1:
                 If Trim(Err.Description) <> "" Then
                     MsgBox(Err.Description)
-                    Trans.Rollback()
+                    If Trans IsNot Nothing Then Trans.Rollback()
+                    If Con IsNot Nothing Then Con.Close()
                     Exit Sub
                 Else
                     Trans.Commit()
+                    Con.Close()
                     MsgBox("Saved", MsgBoxStyle.MsgBoxSetForeground + MsgBoxStyle.Information, "S.Solsatro")
                     CmdAdd.Focus()
                     Exit Sub
@@ -153,6 +156,7 @@ Public Class frmCashCounter
                 myDataAdapter = New SqlClient.SqlDataAdapter("Select * from branch Order by BranchCode", cn)
                 mycmdBuilder = New SqlClient.SqlCommandBuilder(myDataAdapter)
                 myDataAdapter.Fill(MyTable)
+                cn.Close()
                 For R = 0 To MyTable.Rows.Count - 1
                     If Val(MyTable.Rows(R)("BranchCode") & "") <> 0 Then
                         Str = Str + "BR" & Val(MyTable.Rows(R)("BranchCode") & "") & "=''" & ","
@@ -202,10 +206,12 @@ L0:
 1:
                 If Trim(Err.Description) <> "" Then
                     MsgBox(Err.Description)
-                    Trans.Rollback()
+                    If Trans IsNot Nothing Then Trans.Rollback()
+                    If Con IsNot Nothing Then Con.Close()
                     Exit Sub
                 Else
                     Trans.Commit()
+                    Con.Close()
                     MsgBox("Edit Sucessfully", MsgBoxStyle.MsgBoxSetForeground + MsgBoxStyle.Information, "S.Solsatro")
                     CmdAdd.Focus()
                     Exit Sub
@@ -414,6 +420,7 @@ L0:
 
     Private Sub DataProduct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataProduct.KeyDown
         Dim R As Integer
+        Dim TransOpen As Boolean = False
 
         If e.KeyCode = Keys.Escape Then
             EntMode = 1
@@ -455,6 +462,7 @@ L0:
 
                     On Error GoTo L0
                     ConSet.ADOMainCon.BeginTrans()
+                    TransOpen = True
 
                     ConSet.ADOMainCon.Execute("Update Cashcounter set SuperMarketSalNo=" & Val(Trim(.Item("SuperMarketSalNo", R).Value & "")) & ",DPurRecNo=" & Val(Trim(.Item("DPurRecNo", R).Value & "")) & ",PaymentNo=" & Val(Trim(.Item("PaymentNo", R).Value & "")) & ",outStandReceiptNo=" & Val(Trim(.Item("OutStandReceiptNo", R).Value & "")) & ",OutStandIssueNo=" & Val(Trim(.Item("OutStandIssueNo", R).Value & "")) & ",TranNo=" & Val(Trim(.Item("TranNo", R).Value & "")) & ",PointsRecIssNo=" & Val(Trim(.Item("PointsRecIssNo", R).Value & "")) & ",SuperMarketSalRetNo=" & Val(Trim(.Item("SuperMarketSalRetNo", R).Value & "")) & " where Node_ID='" & Trim(.Item("Node_Id", R).Value & "").Replace("'", "''") & "' and CashCounterCode='" & Trim(.Item("CashCountercode", R).Value & "").Replace("'", "''") & "'")
                     ConSet.ADOMainCon.CommitTrans()
@@ -462,6 +470,7 @@ L0:
                     Exit Sub
 L0:
                     MsgBox(Err.Description)
+                    If TransOpen Then ConSet.ADOMainCon.RollbackTrans()
                 End With
 
             End If
