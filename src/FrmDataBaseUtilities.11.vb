@@ -119,7 +119,6 @@ Partial Public Class FrmDataBaseUtilities
         conset.SKCREATE1("Alter table CentRateMaster Add UpTime DateTime", conset.MainCon)
         conset.SKCREATE1("Alter table CentRateMaster Add Edi varchar(1)", conset.MainCon)
         conset.SKCREATE1("Alter table CentRateMaster Add EDIDated smalldatetime", conset.MainCon)
-        conset.SKCREATE1("Alter table CentRateMaster Add EdiTime varchar(20)", conset.MainCon)
         conset.SKCREATE1("Alter table CentRateMaster Add EdiTime DateTime", conset.MainCon)
         conset.SKCREATE1("Alter table CentRateMaster Add De varchar(1)", conset.MainCon)
         conset.SKCREATE1("Alter table CentRateMaster Add DeDated smalldatetime", conset.MainCon)
