@@ -142,6 +142,7 @@ Partial Public Class FrmDataBaseUtilities
             Next
             .Focus()
         End With
+        If TmpCon.State <> ConnectionState.Closed Then TmpCon.Close()
         ' R counts the rows read, so zero means the filter matched no database.
         If R = 0 Then
             MsgBox("There is No Such Database in the Name of " & Trim(compcode), MsgBoxStyle.Critical, "LANTALOR")
@@ -239,6 +240,7 @@ Partial Public Class FrmDataBaseUtilities
                     TmpCmd = SKDATA("ALTER DATABASE [" & Replace(Trim(.Items(I).SubItems(0).Text), "]", "]]") & "] SET RECOVERY SIMPLE WITH NO_WAIT", TmpCon)
                     ' sysfiles and shrinkfile act on the current database, so the next steps run
                     ' on a connection to the selected database.
+                    If TmpCon.State <> ConnectionState.Closed Then TmpCon.Close()
                     TmpCon = SKConnection(Trim(.Items(I).SubItems(0).Text))
                     ' The data is shrunk only when this box is ticked. The log file is always
                     ' shrunk.
@@ -266,6 +268,7 @@ Partial Public Class FrmDataBaseUtilities
 
                     TmpCon.ConnectionString = MastStr
                     TmpCon.Open()
+                    If TmpCon.State <> ConnectionState.Closed Then TmpCon.Close()
 
                 End If
             Next
