@@ -42,12 +42,16 @@ Partial Public Class FrmDataBaseUtilities
                   & " AND t.TABLE_NAME ='" & Replace(Trim(LblTableName.Text), "'", "''") & "'", Con)
         ' The column is dropped only when the table has no identity column.
         If Not Rs.Read Then
+            Rs.Close()
             On Error GoTo er
             ' Closing brackets are doubled so each name stays inside its brackets.
             SKCREATE1("Alter Table [" & Replace(Trim(LBLDATABASENAME.Text), "]", "]]") & "].Dbo.[" & Replace(Trim(LblTableName.Text), "]", "]]") & "] Drop Column [" & Replace(Trim(StrStr), "]", "]]") & "]", Con)
         End If
+        Rs.Close()
+        Con.Close()
         ' Keeps the normal path out of the error handler.
         Exit Sub
-er:     Err.Description = ""
+er:     MsgBox(Err.Description)
+        Con.Close()
     End Sub
 End Class
