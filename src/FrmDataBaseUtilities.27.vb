@@ -329,7 +329,8 @@ Partial Public Class FrmDataBaseUtilities
         SKCREATE1("Alter table LockerMaster Add ContentCode int", MainCon)
         SKCREATE1("Alter table LockerMaster Add LockerCode int", MainCon)
         SKCREATE1("Alter table LockerMaster Add RackCode int", MainCon)
-        SKCREATE1("Alter table LockerMaster Add Remarks int", MainCon)
+        SKCREATE1("Alter table LockerMaster Add Remarks varchar(100)", MainCon)
+        SKCREATE1("Alter table LockerMaster Alter Column Remarks varchar(100)", MainCon)
 
         SKCREATE1("Alter table LockerMaster Add Active char(1)", MainCon)
         SKCREATE1("Alter table LockerMaster Add UpDated smalldatetime", MainCon)
