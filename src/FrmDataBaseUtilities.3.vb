@@ -30,6 +30,9 @@ Partial Public Class FrmDataBaseUtilities
                     LblProcessing.Text = UCase(Trim(.Items(i).SubItems(0).Text) + "    DataBase Logfile Clear Processing")
                     LblProcessing.Refresh()
 
+                    If conn IsNot Nothing AndAlso conn.State <> 0 Then
+                        conn.Close()
+                    End If
                     conn = New SqlConnection
                     conn.ConnectionString = MastStr
                     conn.Open()
@@ -38,6 +41,9 @@ Partial Public Class FrmDataBaseUtilities
                     ' shrunk. Closing brackets are doubled so the name stays inside one bracketed
                     ' identifier.
                     rs = SKDATA("ALTER DATABASE [" & Replace(Trim(.Items(i).SubItems(0).Text), "]", "]]") & "] SET RECOVERY SIMPLE WITH NO_WAIT", conn)
+                    If conn.State <> 0 Then
+                        conn.Close()
+                    End If
                     ' sysfiles lists the files of the current database, so the query needs a
                     ' connection to that database rather than to master.
                     conn = SKConnection(Trim(.Items(i).SubItems(0).Text))
@@ -69,6 +75,9 @@ Partial Public Class FrmDataBaseUtilities
 
                 End If
             Next
+            If conn IsNot Nothing AndAlso conn.State <> 0 Then
+                conn.Close()
+            End If
         End With
 
         If Flag = False Then
@@ -127,7 +136,7 @@ Partial Public Class FrmDataBaseUtilities
                         FileOpen(1, Trim(txtFile.Text) & "\skde.bat", OpenMode.Output, OpenAccess.Write, OpenShare.Default, Len(1))
                         PrintLine(1, "@ echo off")
                         PrintLine(1, "CD\")
-                        PrintLine(1, Trim(txtFile.Text) & "\")
+                        PrintLine(1, "CD /D """ & Trim(txtFile.Text) & "\""")
                         If Weekday(nowDate) = 1 Then
                             PrintLine(1, "del ""SkSun" & Trim(.Items(i).SubItems(0).Text) & ".bak""")
                         End If
@@ -201,6 +210,9 @@ Partial Public Class FrmDataBaseUtilities
 
             Exit Sub
 ErrorHandler:
+            If ConN1 IsNot Nothing AndAlso ConN1.State <> 0 Then
+                ConN1.Close()
+            End If
             imgFish.Visible = False
             imgFish.Refresh()
             LblProcessCount.Visible = False
@@ -213,9 +225,10 @@ ErrorHandler:
 
 
     Private Sub CmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdBrowse.Click
-        SKFolderBrowserDialog.ShowDialog()
-        ' Cancelling the dialog still copies SelectedPath into the box.
-        txtFile.Text = SKFolderBrowserDialog.SelectedPath
+        ' Only a confirmed selection is copied into the box.
+        If SKFolderBrowserDialog.ShowDialog() = DialogResult.OK Then
+            txtFile.Text = SKFolderBrowserDialog.SelectedPath
+        End If
         txtFile.Focus()
 
     End Sub
