@@ -60,6 +60,7 @@ Public Class FrmDesignation
         ds = New DataSet
         ' The table name here must match the one bound on the grid below.
         da.Fill(ds, "SKDesignation" & Node_Id)
+        con.Close()
         With DataProduct
             .Visible = True
             .DataSource = ds.Tables("SKDesignation" & Node_Id)
@@ -111,7 +112,7 @@ Public Class FrmDesignation
             StrColumn = StrColumn & "upstaff"
             StrInsert = StrInsert & "'" & Replace(Trim(frmSKSUNMAIN.LBLUSERNAME.Text), "'", "''") & "'"
 
-            On Error GoTo 0
+            On Error GoTo L2
             con = New SqlConnection(MainStr)
             con.Open()
             cmd = New SqlCommand("Select * from sysobjects", con)
@@ -123,11 +124,14 @@ Public Class FrmDesignation
             cmd.Transaction = trans
             cmd.CommandText = "insert into Designation(" & StrColumn & ") values (" & StrInsert & ")"
             cmd.ExecuteNonQuery()
-0:
+L2:
             If Trim(Err.Description) <> "" Then
-                MsgBox(Err.Description) : trans.Rollback() : Exit Sub
+                MsgBox(Err.Description)
+                If trans IsNot Nothing Then trans.Rollback()
+                If con IsNot Nothing Then con.Close()
+                Exit Sub
             Else
-                trans.Commit() : MsgBox("Saved", MsgBoxStyle.Information + MsgBoxStyle.MsgBoxSetForeground, "LantaLor Message")
+                trans.Commit() : con.Close() : MsgBox("Saved", MsgBoxStyle.Information + MsgBoxStyle.MsgBoxSetForeground, "LantaLor Message")
                 CmdView_Click(CmdView, SKClick) : CmdAdd_Click(CmdAdd, SKClick)
             End If
 
@@ -157,6 +161,7 @@ Public Class FrmDesignation
             da = New SqlDataAdapter("Select * from branch Order by BranchCode", con1)
             cb = New SqlCommandBuilder(da)
             da.Fill(dt)
+            con1.Close()
             R = 0
             Do Until R = dt.Rows.Count
                 ' Each branch with a nonzero BranchCode gets its own column cleared, so the edited
@@ -189,9 +194,12 @@ Public Class FrmDesignation
 L0:
 1:
             If Trim(Err.Description) <> "" Then
-                MsgBox(Err.Description) : trans.Rollback() : Exit Sub
+                MsgBox(Err.Description)
+                If trans IsNot Nothing Then trans.Rollback()
+                If con IsNot Nothing Then con.Close()
+                Exit Sub
             Else
-                trans.Commit()
+                trans.Commit() : con.Close()
                 MsgBox("Edit Sucessfully", MsgBoxStyle.Information + MsgBoxStyle.MsgBoxSetForeground, "LantaLor Message")
                 CmdView_Click(CmdView, SKClick) : CmdAdd_Click(CmdAdd, SKClick)
             End If
