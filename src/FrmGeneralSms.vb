@@ -127,10 +127,10 @@ Public Class FrmGeneralSms
 
                     ' R restarts at 0, so the first person's details are written beside the first
                     ' address line, the second beside the second, and so on. They go in the Person
-                    ' through Occupation columns. The new empty rows from .Items.Add only fill in
-                    ' once the persons outnumber the address lines.
+                    ' through Occupation columns. A new row, with an empty Details cell, is added
+                    ' only once the persons outnumber the address lines.
                     If Trim(IIf(MainForm.RSS!Person & "" = "", "", MainForm.RSS!Person)) <> "" Then
-                        .Items.Add("")
+                        If R >= .Items.Count Then .Items.Add("").SubItems.Add("")
                         .Items(R).SubItems.Add(1).Text = IIf(MainForm.RSS!Person & "" = "", "", MainForm.RSS!Person)
                         .Items(R).SubItems.Add(2).Text = IIf(MainForm.RSS!PersonName & "" = "", "", MainForm.RSS!PersonName)
                         dat = ""
@@ -166,8 +166,12 @@ Public Class FrmGeneralSms
                     .Items(I).BackColor = Color.Yellow
                 Next
             ElseIf e.KeyCode = Keys.Space Then
-                ' Acts on the first selected row. MultiSelect is False, so there is at most one,
-                ' and a row must be selected.
+                ' Acts on the first selected row. MultiSelect is False, so there is at most one.
+                ' With no row selected, the key is ignored.
+                If .SelectedItems.Count = 0 Then
+                    e.Handled = True
+                    Exit Sub
+                End If
                 I = .SelectedItems.Item(0).Index
                 If Not .Items(I).Checked Then
                     .Items(I).Checked = True
@@ -491,7 +495,7 @@ Public Class FrmGeneralSms
                             End If
 
                             mail.DeliveryNotificationOptions = Net.Mail.DeliveryNotificationOptions.OnFailure
-                            mail.ReplyTo = New Net.Mail.MailAddress(Me.TXTEMAIL.Text)
+                            mail.ReplyTo = New Net.Mail.MailAddress(FROMMAIL)
 
                             SMTP.Send(mail)
 
@@ -499,6 +503,9 @@ Public Class FrmGeneralSms
                         Catch ex As Exception
                             ' A failed send is reported and the loop continues with the next row.
                             MsgBox(ex.ToString())
+                        Finally
+                            mail.Dispose()
+                            SMTP.Dispose()
                         End Try
                     End If
                     FirstVal = FirstVal + EndVal
