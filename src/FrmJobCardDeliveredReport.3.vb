@@ -123,7 +123,6 @@ Partial Public Class FrmJobCardDeliveredReport
             CmdSave.Enabled = False
             On Error GoTo ErrLabel
             ErrCode = 0
-            On Error GoTo 0
             JobRIno = 1
             JobUNO = 1
             YearNo = ""
@@ -179,9 +178,9 @@ Partial Public Class FrmJobCardDeliveredReport
             ' date.
             StrColumn = StrColumn & "Readydate='" & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy") & "',"
             StrColumn = StrColumn & "ReadyTime='" & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt") & "',"
-            ' Val turns non-numeric text into 0, and the value is written with two decimals, e.g.
-            ' "1250.5" becomes 1250.50.
-            StrColumn = StrColumn & "MakCharge=" & Format(Val(TxtFinalAmt.Text), "0.00") & ","
+            ' Commas are dropped, Val turns non-numeric text into 0, and the value is written with two
+            ' decimals, e.g. "1,250.5" becomes 1250.50.
+            StrColumn = StrColumn & "MakCharge=" & Format(Val(Replace(TxtFinalAmt.Text, ",", "")), "0.00") & ","
             StrColumn = StrColumn + "Readyupdate='" & Now.ToString("dd/MMM/yyyy") & "',"
             StrColumn = StrColumn & "Readyupstaff=" & Val(Trim(frmSKSUNMAIN.lblusercode.Text)) & ","
             ' The time parts are not zero-padded, so 09:05:07 is stored as "9:5:7".
@@ -198,7 +197,7 @@ Partial Public Class FrmJobCardDeliveredReport
                 StrColumn = "Message"
                 ' Lstr opens the quoted message literal here and closes it at the end of the next
                 ' line. Quotes in the job card number are doubled to keep the SQL valid.
-                Lstr = "'Your Mobile Ready Booking No: " & Replace(Trim(CboJobCardNo.Text), "'", "''") & " Ready Date : " & Format(DtpTranDate.Value, "dd/MMM/yyyy hh:mm tt")
+                Lstr = "'Your Mobile Ready Booking No: " & Replace(Trim(CboJobCardNo.Text), "'", "''") & " Ready Date : " & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt")
                 Lstr = Lstr & " By Sample Mobile Care, Contact : 00000 00000'"
                 StrColumn = StrColumn + ",INSERTDATE"
                 Lstr = Lstr & ",'" & Now.ToString("dd/MMM/yyyy") & "'"
@@ -223,8 +222,8 @@ ErrLabel:
             ' Reached by falling through after the updates. An empty Err.Description commits both
             ' transactions, TTrans first; otherwise both roll back, TTrans first.
             If Trim(Err.Description) <> "" Then
-                TTrans.Rollback()
-                MTrans.Rollback()
+                If ErrCode = 1 Then TTrans.Rollback()
+                If ErrCode = 1 Then MTrans.Rollback()
                 MsgBox(Err.Description)
                 Err.Description = ""
             Else
@@ -247,6 +246,8 @@ ErrLabel:
                 ' Clears the form and resets dates for the next job.
                 Call CmdAdd_Click(CmdAdd, SKClick)
             End If
+            If MCon IsNot Nothing Then MCon.Close()
+            If TCon IsNot Nothing Then TCon.Close()
         Else
             MsgBox("No Record Save")
         End If
@@ -306,13 +307,17 @@ ErrLabel:
             CboCashCounter_KeyDown(CboCashCounter, E1)
         Else
             If cboProject.Items.Count = 0 Then
-                cboProject = FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' Order By ProjectCode", MainCon, "")
+                If UCase(Trim(compcode)) = "SRR09" Or UCase(Trim(compcode)) = "SRR13" Or UCase(Trim(compcode)) = "SRR14" Or UCase(Trim(compcode)) = "SRR15" Or UCase(Trim(compcode)) = "SRR16" Or UCase(Trim(compcode)) = "SRR17" Or UCase(Trim(compcode)) = "SRR18" Or UCase(Trim(compcode)) = "SRR19" Or UCase(Trim(compcode)) = "SRR20" Or UCase(Trim(compcode)) = "SRR21" Or UCase(Trim(compcode)) = "SRR22" Or UCase(Trim(compcode)) = "SRR23" Then
+                    cboProject = FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' and ProjectCode in(13) Order By ProjectCode", MainCon, "")
+                Else
+                    cboProject = FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' Order By ProjectCode", MainCon, "")
+                End If
                 If cboProject.Items.Count = 1 Then
                     cboProject.Text = cboProject.Items(0)
                     CboCashCounter = FillComboBox(CboCashCounter, "select CashCounter Name,CashcounterCode Code from CashCounter where isnull(Active,'')<>'N' and isnull(Node_id,'')='" & Trim(Node_Id) & "'", MainCon, "")
                     If CboCashCounter.Items.Count > 0 Then CboCashCounter.Text = CboCashCounter.Items(0)
                     CboCashCounter_KeyDown(CboCashCounter, E1)
-                ElseIf cboProject.Items.Count = 1 Then
+                ElseIf cboProject.Items.Count = 0 Then
                     MsgBox("Invalid Project")
                     Exit Sub
                 Else
