@@ -77,7 +77,7 @@ Partial Public Class FrmJobCardDeliveredReport
             Else
                 ' With a default branch set, it gets Rno 0 so it sorts ahead of the other active
                 ' branches (Rno 1).
-                Me.CboBranch = conset.FillComboBox(CboBranch, IIf(Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0, "select Branch Name,BranchCode,0 Rno Code from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), conset.MainCon, "")
+                Me.CboBranch = conset.FillComboBox(CboBranch, IIf(Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0, "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), conset.MainCon, "")
                 If Me.CboBranch.Items.Count > 1 Then
                 ElseIf Me.CboBranch.Items.Count = 1 Then
                     Me.CboBranch.Text = Me.CboBranch.Items.Item(0)
@@ -197,6 +197,7 @@ Partial Public Class FrmJobCardDeliveredReport
                     Me.cusflx.Visible = False
                     Me.TxtCusCode.Focus()
                 End If
+                MainForm.RSS.Close()
             Else
                 MsgBox("Invalid Name")
             End If
@@ -289,6 +290,7 @@ Partial Public Class FrmJobCardDeliveredReport
                         Me.cusflx.Visible = False
                         Me.TxtPanNo.Focus()
                     End If
+                    MainForm.RSS.Close()
                 End If
             End With
         End If
@@ -329,6 +331,7 @@ Partial Public Class FrmJobCardDeliveredReport
                     DR1.Close()
                     Exit Sub
                 End If
+                DR1.Close()
             End If
             ' A positive code with no matching customer switches to new-entry mode.
             If Val(Me.TxtCusCode.Text) > 0 Then EntMode = 1
