@@ -470,7 +470,7 @@ Partial Public Class FrmJobCardDeliveredReport
     End Sub
 
     Private Sub CmdView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdView.Click
-        Dim SqlAc As New SqlConnection
+        Using SqlAc As New SqlConnection
         SqlAc.ConnectionString = conset.TranStr
         SqlAc.Open()
         Dim SelCmd As New SqlCommand
@@ -570,6 +570,7 @@ Partial Public Class FrmJobCardDeliveredReport
             .Cols(15).Width = 75
             .Refresh()
         End With
+        End Using
     End Sub
 
     Private Sub Msf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Msf.Click
