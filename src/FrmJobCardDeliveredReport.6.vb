@@ -103,6 +103,7 @@ Partial Public Class FrmJobCardDeliveredReport
                 Else
                     MsgBox("Invalid JobCardNo")
                 End If
+                da.Close()
             Else
                 DtpFrDate.Focus()
             End If
@@ -141,6 +142,7 @@ Partial Public Class FrmJobCardDeliveredReport
                 TxtName.Text = Trim(da.Item("CusName") & "")
                 cusflx.Visible = False
             End If
+            da.Close()
         End If
     End Sub
     Private Sub TxtFinalAmt_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFinalAmt.Enter
@@ -161,7 +163,9 @@ Partial Public Class FrmJobCardDeliveredReport
             ' loading, so a loaded job card can be reported invalid here.
             da = SKDATA("Select * from JobWorks where isnull(de,'')<>'Y' and isnull(JobCardNo,'')='" & Replace(Trim(CboJobCardNo.Text), "'", "''") & "' and isnull(ReadyDate,'')='' and Branch=" & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))) & "", TranCon)
             If da.Read Then
+                da.Close()
             Else
+                da.Close()
                 MsgBox("Invalid JobCardNo")
                 Exit Sub
             End If
