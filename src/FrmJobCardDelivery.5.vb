@@ -37,6 +37,7 @@ Partial Public Class FrmJobCardDelivery
                     dt.Close()
                     Exit Sub
                 End If
+                dt.Close()
             End If
             ' A matched customer exits above, so EntMode becomes 1 only for a positive code with
             ' no Customer row. A code of 0, or text with no leading digits, leaves EntMode
