@@ -32,6 +32,7 @@ Partial Public Class FrmJobCardDelivery
         AdoSeaPro = New DataSet
         ' The table name must match the one read back when binding the grid below.
         AdoAlter.Fill(AdoSeaPro, "SKJobCardR" & Node_Id)
+        OpnCon.Dispose()
         ' These column indexes follow the order of the SELECT list in SKSQL. Adding, removing or
         ' reordering a column there shifts every width and hidden column below.
         With Msf
