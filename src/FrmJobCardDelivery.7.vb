@@ -220,6 +220,7 @@ Partial Public Class FrmJobCardDelivery
         BS = 0
         Dim Nett As Double
         Nett = 0
+        fonthhs.Dispose()
         fonthhs = New Font("Lucida Console", 9, FontStyle.Regular)
         arjg = 0
         arjadv = 0
@@ -509,9 +510,6 @@ Partial Public Class FrmJobCardDelivery
             si = si + 1
             e.Graphics.DrawLine(linepn, 765, 590 + 10 + si * 22 + 0, XPos + 5, 590 + 10 + si * 22 + 0)
         End If
-        ' This extra row step has no match in the top copy. From here on, the bottom copy sits one
-        ' row (22 units) lower than the top copy.
-        si = si + 1
         If UCase(Trim(arwarrantydetails)) <> "" Then
             si = si + 1
             sql = "Covered in Warranty"
@@ -584,6 +582,20 @@ Partial Public Class FrmJobCardDelivery
         e.Graphics.DrawLine(linepn, 765, 590 + 10 + si * 22 + 0, XPos + 5, 590 + 10 + si * 22 + 0)
         sql = "* We do service only non warranty mobiles. (All Brands)"
         e.Graphics.DrawString(sql, fontn8, Brushes.Black, XPos + 10, 590 + 10 + 5 + si * 22 + 0)
+
+        SAD.Dispose()
+        SFR.Dispose()
+        SFC.Dispose()
+        linepn.Dispose()
+        fonthhs.Dispose()
+        fontn8.Dispose()
+        fontn9.Dispose()
+        fontn10.Dispose()
+        fontb12.Dispose()
+        fontb16.Dispose()
+        fontb14.Dispose()
+        fontb8.Dispose()
+        fontb9.Dispose()
 
         ' The whole card fits on one page, so printing stops after this page.
         e.HasMorePages = False
