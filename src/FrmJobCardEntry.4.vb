@@ -171,7 +171,7 @@ Partial Public Class FrmJobCardEntry
                 ' or 1 when empty. It is then written back under Mytrans.
                 Dr = SKDATA("select * from Code", MainCon)
                 If Dr.Read Then
-                    JobCardCusCode = IIf((Dr("cuscode") & "") = "", 1, Dr("cuscode") + 1)
+                    JobCardCusCode = If((Dr("cuscode") & "") = "", 1, Dr("cuscode") + 1)
                 End If
 
                 Cmd.CommandText = "Update Code set CusCode=" & JobCardCusCode
@@ -794,7 +794,11 @@ ERR3:
             ' Mytrans1 commits before Mytrans. The two commits are independent, not one
             ' distributed transaction.
             Mytrans1.Commit()
+            Mytrans1 = Nothing
             Mytrans.Commit()
+            Mytrans = Nothing
+            TranCon1.Close()
+            TranCon2.Close()
 
             JobCardCusCode = 0
 
@@ -821,11 +825,14 @@ ERR3:
             Exit Sub
 
 ERR1:
-            ' Both transactions are rolled back before the error is shown.
-            Mytrans1.Rollback()
-            Mytrans.Rollback()
+            ' Any transaction still open is rolled back before the error is shown.
+            If Not Mytrans1 Is Nothing Then Mytrans1.Rollback()
+            If Not Mytrans Is Nothing Then Mytrans.Rollback()
+            If Not TranCon1 Is Nothing Then TranCon1.Close()
+            If Not TranCon2 Is Nothing Then TranCon2.Close()
             MsgBox(Err.Description)
             Err.Description = ""
+            CmdSave.Enabled = True
             Exit Sub
 
         Else
