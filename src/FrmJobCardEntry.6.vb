@@ -125,6 +125,7 @@ Partial Public Class FrmJobCardEntry
 
                     Exit Sub
                 End If
+                RSS.Close()
             End If
             If Val(TxtCusCode.Text) > 0 Then EntMode = 1
             TxtCo.Focus()
