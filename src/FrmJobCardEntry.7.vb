@@ -56,6 +56,7 @@ Partial Public Class FrmJobCardEntry
         ' The table name carries Node_Id, and the DataSource line below must build the identical
         ' name.
         da.Fill(ds, "SKJobCard" & Node_Id)
+        cnAdo.Close()
 
         With Msf
             .DataSource = Nothing
@@ -110,7 +111,11 @@ Partial Public Class FrmJobCardEntry
             End With
 
             Dim oExcel As Object
-            oExcel = CreateObject("Excel.Application")
+            Try
+                oExcel = CreateObject("Excel.Application")
+            Catch ex As Exception
+                oExcel = Nothing
+            End Try
             If oExcel Is Nothing Then MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical) : Exit Sub
 
             oExcel.Workbooks.Open(FilePath)
@@ -130,6 +135,7 @@ Partial Public Class FrmJobCardEntry
                 With Me.Msf
                     ' The file has a fixed name and is rewritten on every print.
                     FileOpen(1, SKCurDir & "\SkJobCardPrint.txt", OpenMode.Output, OpenAccess.Write, , Len(1))
+                    Try
                     ' Each label is padded to 12 characters so the colons line up, e.g. "RefNo" is
                     ' 5 + 7. Appending "" turns a null cell into text, and Val of empty text gives
                     ' 0.
@@ -140,7 +146,9 @@ Partial Public Class FrmJobCardEntry
                     PrintLine(1, "BillDate" + Space(4) + ":" + Format(.Item(.Row, "RDate"), "dd/MMM/yyyy"))
                     ' The file is closed before RecPrint runs, so its lines are fully written
                     ' first.
-                    FileClose(1)
+                    Finally
+                        FileClose(1)
+                    End Try
 
                     RecPrint()
                 End With
