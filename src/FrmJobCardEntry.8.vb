@@ -211,6 +211,7 @@ Partial Public Class FrmJobCardEntry
         Fqty = 0
 
         Dim Quantity1 As Double = 0
+        Printformat.Dispose()
         Printformat = New Font("Lucida Console", 9, FontStyle.Regular)
         Dim estadv As Double = 0, tadv As Double = 0, badv As Double = 0, strtime As String = ""
         Dim RecdName As String = ""
@@ -254,6 +255,7 @@ Partial Public Class FrmJobCardEntry
             e.Graphics.DrawLine(pen, 765, wt + 10 + (i * 22), wl + 5, wt + 10 + (i * 22))
 
         End If
+        rsDtl.Close()
         i = i + 1
         P1 = "1. We are not responsible for handsets going dead while Software installation or malfunctioning while servicing and "
         e.Graphics.DrawString(P1, fntReport, Brushes.Black, wl + 10, wt + 0 + (i * 22))
@@ -473,6 +475,7 @@ Partial Public Class FrmJobCardEntry
             e.Graphics.DrawLine(pen, 765, wt + 10 + (i * 22), wl + 5, wt + 10 + (i * 22))
 
         End If
+        rsDtl.Close()
 
         i = i + 1
         P1 = "1. We are not responsible for handsets going dead while Software installation or malfunctioning while servicing and "
@@ -543,6 +546,15 @@ Partial Public Class FrmJobCardEntry
 
         ' Both copies fit on this one page, so no further page is requested.
         e.HasMorePages = False
+
+        fntReport.Dispose()
+        fntheading.Dispose()
+        fntHead.Dispose()
+        Fnthead1.Dispose()
+        Fnthead2.Dispose()
+        FntReportSD.Dispose()
+        Printformat.Dispose()
+        pen.Dispose()
 
     End Sub
 End Class
