@@ -87,12 +87,14 @@ Partial Public Class FrmJobCardEntryS
             If RsSKCounter.Read Then
                 TxtSNo.Text = Format(Val(Val(RsSKCounter.Item("Sno") & "") + 1), "0000")
             End If
+            If Not RsSKCounter.IsClosed Then RsSKCounter.Close()
             ' This loop steps past serials already saved in this book as exact text. It catches
             ' rows stored in a padded form that the numeric maximum would not match. It exits on
             ' the first free value.
             Do
                 RsSKCounter = SKDATA("Select * from JobWorks where isnull(IMEINO,'')='" & Replace(Trim(TxtSNo.Text), "'", "''") & "' and isnull(BookNo,'')='" & Replace(Trim(TxtBookNo.Text), "'", "''") & "'", TranCon)
-                If Not RsSKCounter.Read Then Exit Do
+                If Not RsSKCounter.Read Then RsSKCounter.Close() : Exit Do
+                RsSKCounter.Close()
                 TxtSNo.Text = Format(Val(Val(TxtSNo.Text) + 1), "0000")
             Loop
         End If
@@ -118,7 +120,7 @@ Partial Public Class FrmJobCardEntryS
                     If CboCashCounter.Items.Count > 0 Then CboCashCounter.Text = CboCashCounter.Items(0)
                     CboCashCounter_KeyDown(CboCashCounter, E1)
                 Else
-                    If cboProject.Items.Count = 1 Then
+                    If cboProject.Items.Count = 0 Then
                         MsgBox("Invalid Project") : Exit Sub
                     Else
                         cboProject.Focus()
