@@ -37,6 +37,7 @@ Partial Public Class FrmJobCardEntryS
                     DbRs.Close()
                     Exit Sub
                 End If
+                DbRs.Close()
             End If
             ' This is reached when the code is 0 or no customer matched. EntMode is set to 1 only
             ' for a positive code that was not found.
@@ -362,6 +363,7 @@ Partial Public Class FrmJobCardEntryS
                 EYearNo = Trim(DbRs.Item("YearControl") & "")
                 EntMode = 2
             End If
+            DbRs.Close()
             ' FineNess is cleared on every save. TxtFiness is written only when the fineness is
             ' non-zero, so a zero or blank fineness leaves its earlier text in place.
             FineNess = ""
