@@ -22,7 +22,7 @@ Partial Public Class FrmJobCardEntryS
         Dim AdoCon As New SqlClient.SqlConnection
         AdoCon.ConnectionString = conset.TranStr
         AdoCon.Open()
-        If Trim(TxtBookNoV.Text) = "" Then MsgBox("Invalid Book No") : Exit Sub
+        If Trim(TxtBookNoV.Text) = "" Then MsgBox("Invalid Book No") : AdoCon.Close() : Exit Sub
         Dim adapter As SqlDataAdapter
         Dim mds As DataSet
         Dim StrSql As String
@@ -63,7 +63,11 @@ Partial Public Class FrmJobCardEntryS
         adapter.SelectCommand.Parameters.AddWithValue("@CusName", Trim(TxtNameV.Text))
         adapter.SelectCommand.Parameters.AddWithValue("@Cell", Trim(TxtCellV.Text))
         mds = New DataSet
-        adapter.Fill(mds, "SKJobCard" & conset.Node_Id & "")
+        Try
+            adapter.Fill(mds, "SKJobCard" & conset.Node_Id & "")
+        Finally
+            AdoCon.Close()
+        End Try
 
 
         With Msf
@@ -115,7 +119,12 @@ Partial Public Class FrmJobCardEntryS
             ' A cancelled save dialog leaves FileNa empty, so no export is attempted.
             If Trim(FileNa) = "" Then MsgBox("InValid File") : Exit Sub
             Msf.SaveExcel(FileNa, "JOBCARDENTRY", FileFlags.IncludeFixedCells)
-            Dim MExcel As Object = CreateObject("Excel.Application", "")
+            Dim MExcel As Object = Nothing
+            Try
+                MExcel = CreateObject("Excel.Application", "")
+            Catch ex As Exception
+                MExcel = Nothing
+            End Try
             If MExcel Is Nothing Then
                 MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
                 Exit Sub
@@ -136,6 +145,7 @@ Partial Public Class FrmJobCardEntryS
                 ' Rows whose FineNess is blank, zero or non-numeric print no receipt.
                 If Val(.Item(.Row, "Fineness") & "") = 0 Then Exit Sub
                 FileOpen(1, conset.SKCurDir & "\SkJobCardPrint.txt", OpenMode.Output, OpenAccess.Write, , Len(1))
+                Try
                 ' The labels are padded so every colon falls at column 13: "RefNo" is 5 characters
                 ' plus 7 spaces, "RecIssNo" is 8 plus 4, and "YearControl" is 11 plus 1.
                 PrintLine(1, "RefNo" & Space(7) & ":" & Val(.Item(.Row, "RefNo") & ""))
@@ -143,7 +153,9 @@ Partial Public Class FrmJobCardEntryS
                 PrintLine(1, "BillType" & Space(4) & ":R")
                 PrintLine(1, "YearControl" & Space(1) & ":" & Trim(.Item(.Row, "YearControl") & ""))
                 PrintLine(1, "BillDate" & Space(4) & ":" & Format(.Item(.Row, "RDate"), "dd/MMM/yyyy"))
-                FileClose(1)
+                Finally
+                    FileClose(1)
+                End Try
                 RecPrint()
 
             End With
