@@ -101,6 +101,11 @@ Partial Public Class FrmJobCardEntryS
         Dim estamt As Double = 0
         Dim Advamt As Double = 0
 
+        sFont11.Dispose()
+        sFont9.Dispose()
+        sFont12.Dispose()
+        sFont14.Dispose()
+        sFont16.Dispose()
         sFont11 = New Font("Arial", 16, FontStyle.Regular)
         sFont9 = New Font("Times New Roman", 12, FontStyle.Bold)
         sFont12 = New Font("Times New Roman", 14, FontStyle.Bold)
@@ -182,6 +187,18 @@ Partial Public Class FrmJobCardEntryS
                 e.Graphics.DrawImage(PhotoPicture.Image, 25, nxnpt + -30 + loopCnt * 22, 405, 145)
             End If
         End If
+
+        DTB.Close()
+
+        pFont.Dispose()
+        BlackPen.Dispose()
+        sFont.Dispose()
+        sFont9.Dispose()
+        sFont10.Dispose()
+        sFont11.Dispose()
+        sFont12.Dispose()
+        sFont14.Dispose()
+        sFont16.Dispose()
 
         ' The card always fits on a single page.
         e.HasMorePages = False  ''End Print
