@@ -25,7 +25,7 @@ Partial Public Class FrmJobCardEntryS
         PhotoPicture.Load((SKCurDir & "/sksun.jpg"))
     End Sub
     Private Sub cmdFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFile.Click
-        SKOpenFileDialog.ShowDialog()
+        If SKOpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' An empty name, or a path Dir cannot find, falls back to the placeholder image.
         If Trim(SKOpenFileDialog.FileName) = "" Or Dir(SKOpenFileDialog.FileName) = "" Then
             PhotoPicture.Load((SKCurDir & "/sksun.jpg"))
@@ -153,6 +153,7 @@ Partial Public Class FrmJobCardEntryS
          Dim ModelCmd As SqlDataAdapter, ModelDs As DataSet
          ModelCon = New SqlConnection
          ModelCon.ConnectionString = TranStr
+         Try
          ModelCon.Open()
          ' Only complaints longer than 10 characters from job cards not flagged deleted are
          ' offered, each once.
@@ -168,7 +169,9 @@ Partial Public Class FrmJobCardEntryS
             .DisplayMember = "Name"
             .Refresh()
          End With
+         Finally
          ModelCon.Close()
+         End Try
       End If
    End Sub
 
