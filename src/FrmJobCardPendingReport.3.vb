@@ -163,7 +163,6 @@ Partial Public Class FrmJobCardPendingReport
             On Error GoTo L0
             Dim CBDR As Integer
             CBDR = 0
-            On Error GoTo 0
             J = 1
             CREFNO = 1
             YearNo = ""
@@ -213,11 +212,10 @@ Partial Public Class FrmJobCardPendingReport
             ' parameter name must stay unique on this command.
             StrColumn = "ReadyStaff=@ReadyStaff,"
             CmdVS1.Parameters.AddWithValue("@ReadyStaff", UCase(Trim(CboStaff.Text)))
-            ' The ready date and time come from the delivery picker. The customer message uses the
-            ' transaction picker.
+            ' The ready date and time come from the delivery picker, and so does the customer message.
             StrColumn = StrColumn & "Readydate='" & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy") & "',"
             StrColumn = StrColumn & "ReadyTime='" & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt") & "',"
-            StrColumn = StrColumn & "MakCharge=" & Format(Val(TxtFinalAmt.Text), "0.00") & ","
+            StrColumn = StrColumn & "MakCharge=" & Format(Val(Replace(TxtFinalAmt.Text, ",", "")), "0.00") & ","
             StrColumn = StrColumn & "Readyupdate='" & Now.ToString("dd/MMM/yyyy") & "',"
             StrColumn = StrColumn & "Readyupstaff=" & Val(Trim(frmSKSUNMAIN.lblusercode.Text)) & ","
             ' The parts are not zero-padded, so 9:05:03 is stored as "9:5:3".
@@ -234,7 +232,7 @@ Partial Public Class FrmJobCardPendingReport
             If Len(Trim(CustomerMobile)) >= 10 And Len(Trim(CustomerMobile)) <= 12 Then
                 StrColumn = "Message"
                 STRINS = "@Message"
-                CmdVS1.Parameters.AddWithValue("@Message", "Your Mobile Ready Booking No: " & Trim(CboJobCardNo.Text) & " Ready Date : " & Format(DtpTranDate.Value, "dd/MMM/yyyy hh:mm tt") & " By PhoneCare, Contact : 90000 00000")
+                CmdVS1.Parameters.AddWithValue("@Message", "Your Mobile Ready Booking No: " & Trim(CboJobCardNo.Text) & " Ready Date : " & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt") & " By PhoneCare, Contact : 90000 00000")
                 StrColumn = StrColumn + ",INSERTDATE"
                 STRINS = STRINS + ",'" & Now.ToString("dd/MMM/yyyy") & "'"
                 StrColumn = StrColumn + ",INSERTTIME"
@@ -261,14 +259,21 @@ L0:
             ' Both transactions are rolled back together. The description is then cleared so the
             ' next save does not find an old error.
             If Trim(Err.Description) <> "" Then
-                SQLTRANS1.Rollback()
-                SqlTrans.Rollback()
+                If CBDR = 1 Then
+                    SQLTRANS1.Rollback()
+                    SqlTrans.Rollback()
+                End If
+                If SqlConnection1 IsNot Nothing Then SqlConnection1.Close()
+                If SqlConnection2 IsNot Nothing Then SqlConnection2.Close()
                 MsgBox(Err.Description)
                 Err.Description = ""
+                CmdSave.Enabled = True
                 Exit Sub
             End If
             SQLTRANS1.Commit()
             SqlTrans.Commit()
+            SqlConnection1.Close()
+            SqlConnection2.Close()
             CVALUE = 0
             ' OpenMode.Output replaces the file on every save. Each label is padded to 12
             ' characters before the colon, for example "RefNo" plus 7 spaces.
