@@ -45,6 +45,7 @@ Partial Public Class FrmJobCardPendingReport
                     RsCus.Close()
                     Exit Sub
                 End If
+                RsCus.Close()
             End If
             ' Reached only when no customer row matched, because a match exits above. EntMode
             ' therefore becomes 1 for a positive code that is not on file, and stays unchanged for
