@@ -68,6 +68,7 @@ Partial Public Class FrmJobCardPendingReport
         ' The table name includes Node_Id and is looked up again by the same name when binding, so
         ' both places must build it the same way.
         DtJobWork.Fill(DsJobWork, "SKJobCardR" & Node_Id)
+        OsCon.Dispose()
 
         With Msf
             ' The old binding is dropped first so the new table replaces the previous result and
@@ -134,7 +135,8 @@ Partial Public Class FrmJobCardPendingReport
 
         ElseIf e.KeyCode = Keys.P Then
             Dim PrintHead As String
-            PrintHead = "JOB CARD PENDING " & Format(DtpFrDate.Value, "dd/MMM/yyyy") & " - " & Format(DtpToDate.Value, "dd/MMM/yyyy")
+            PrintHead = "JOB CARD PENDING "
+            If CheckBox1.Checked = True Then PrintHead = PrintHead & Format(DtpFrDate.Value, "dd/MMM/yyyy") & " - " & Format(DtpToDate.Value, "dd/MMM/yyyy")
             ' Page {0} of {1} is filled with the page number and the page count, and the tab moves
             ' that text to the next footer section.
             Msf.PrintGrid("JOBCARDPENDING", PrintGridFlags.FitToPageWidth + PrintGridFlags.ShowPreviewDialog + PrintGridFlags.ShowPageSetupDialog + PrintGridFlags.ShowPrintDialog, PrintHead, " " & vbTab & "Page {0} of {1}")
@@ -215,6 +217,7 @@ Partial Public Class FrmJobCardPendingReport
                 Else
                     MsgBox("Invalid JobCardNo")
                 End If
+                DRead1.Close()
             Else
                 ' An empty card number just moves focus on to the filter checkbox.
                 CheckBox1.Focus()
@@ -260,6 +263,7 @@ Partial Public Class FrmJobCardPendingReport
                     cusflx.Visible = False
                 End With
             End If
+            DRead1.Close()
         End If
     End Sub
 
@@ -275,7 +279,7 @@ Partial Public Class FrmJobCardPendingReport
             DRead = SKDATA("Select * from JobWorks where isnull(de,'')<>'Y' and isnull(JobCardNo,'')='" & Replace(Trim(CboJobCardNo.Text), "'", "''") & "' and isnull(ReadyDate,'')=''  and isnull(ReturnDate,'')='' and Branch=" & Val(Trim(Mid(Me.CboBranch.Text, InStr(Trim(Me.CboBranch.Text), "`") + 1))), TranCon)
             ' The card must still be pending for this branch. A card marked ready or returned in
             ' the meantime stops here.
-            If DRead.Read = True Then Else MsgBox("Invalid JobCardNo") : Exit Sub
+            If DRead.Read = True Then DRead.Close() Else DRead.Close() : MsgBox("Invalid JobCardNo") : Exit Sub
             If Trim(CboStaff.Text) = "" Then MsgBox("Invalid Ready Staff") : CboStaff.Focus() : Exit Sub
         Else
 
