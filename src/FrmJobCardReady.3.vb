@@ -179,6 +179,7 @@ Partial Public Class FrmJobCardReady
             Dim msTranTran As SqlClient.SqlTransaction
             msMainTran = msMainCon.BeginTransaction
             msTranTran = msTranCon.BeginTransaction
+            On Error GoTo ERR
             VouNo = 1
             msMainCmd.Transaction = msMainTran
             msTranCmd.Transaction = msTranTran
@@ -221,7 +222,7 @@ Partial Public Class FrmJobCardReady
 
             If Len(Trim(CustomerMobile)) >= 10 And Len(Trim(CustomerMobile)) <= 12 Then
                 StrColumn = "Message"
-                SMSMessage = "Your Mobile Ready Booking No: " & Trim(CboJobCardNo.Text) & " Ready Date : " & Format(DtpTranDate.Value, "dd/MMM/yyyy hh:mm tt")
+                SMSMessage = "Your Mobile Ready Booking No: " & Trim(CboJobCardNo.Text) & " Ready Date : " & Format(DtpReadyDate.Value, "dd/MMM/yyyy hh:mm tt")
                 SMSMessage = SMSMessage & " By Phone Care Centre, Contact : 98765 43210"
                 msTranCmd.Parameters.AddWithValue("@Message", SMSMessage)
                 SMSMessage = "@Message"
@@ -272,6 +273,9 @@ ERR:
 
                 msMainTran.Rollback()
 
+                msTranCon.Close()
+                msMainCon.Close()
+
                 MsgBox(Err.Description)
 
                 Err.Description = ""
@@ -285,6 +289,8 @@ ERR:
                 msTranTran.Commit()
 
                 msMainTran.Commit()
+                msTranCon.Close()
+                msMainCon.Close()
                 CusCode = 0
                 MsgBox("Update Success")
                 ' This resets the form for the next job card after a commit.
@@ -358,7 +364,7 @@ ERR:
                 End If
                 CboCashCounter_KeyDown(CboCashCounter, E1)
             Else
-                If cboProject.Items.Count = 1 Then
+                If cboProject.Items.Count = 0 Then
                     MsgBox("Invalid Project")
                     Exit Sub
                 End If
