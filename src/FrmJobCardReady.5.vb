@@ -352,7 +352,7 @@ Partial Public Class FrmJobCardReady
     End Sub
 
     Private Sub CmdView_Click(sender As Object, e As System.EventArgs) Handles CmdView.Click
-        Dim cn1 As New SqlConnection
+        Using cn1 As New SqlConnection
         cn1.ConnectionString = TranStr
         cn1.Open()
 
@@ -411,6 +411,7 @@ Partial Public Class FrmJobCardReady
             .Cols(13).Width = 75
             .Refresh()
         End With
+        End Using
     End Sub
 
     Private Sub Msf_Click(sender As Object, e As System.EventArgs) Handles Msf.Click
