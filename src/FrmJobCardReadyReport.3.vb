@@ -142,9 +142,9 @@ Partial Public Class FrmJobCardReadyReport
         ccode = Val(TxtCusCode.Text)
         If MsgBox("Do You Want Save", vbQuestion + vbYesNo, "R.Anand") = vbYes Then
             CmdSave.Enabled = False
-            On Error GoTo LINE1
-            SqSQLTran = 0
             On Error GoTo 0
+            SqSQLTran = 0
+            On Error GoTo LINE1
 
             RecIssNo = 1
             RefNo = 1
@@ -198,9 +198,9 @@ Partial Public Class FrmJobCardReadyReport
             ' The month is written as letters, so day and month cannot be read in the wrong order.
             StrColumn = StrColumn & "Readydate='" & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy") & "',"
             StrColumn = StrColumn & "ReadyTime='" & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt") & "',"
-            ' Val stops at the first character it cannot read, so "1250.5" gives 1250.50, while
-            ' "1,250" gives 1.00 and empty text gives 0.00.
-            StrColumn = StrColumn & "MakCharge=" & Format(Val(TxtFinalAmt.Text), "0.00") & ","
+            ' Commas are dropped before Val reads the text, so "1250.5" gives 1250.50,
+            ' "1,250" gives 1250.00 and empty text gives 0.00.
+            StrColumn = StrColumn & "MakCharge=" & Format(Val(Replace(TxtFinalAmt.Text, ",", "")), "0.00") & ","
             StrColumn = StrColumn & "Readyupdate='" & Now.ToString("dd/MMM/yyyy") & "',"
             StrColumn = StrColumn & "Readyupstaff=" & Val(Trim(frmSKSUNMAIN.lblusercode.Text)) & ","
             ' Hour, minute and second are joined without zero padding, so 9:05:07 is stored as
@@ -218,7 +218,7 @@ Partial Public Class FrmJobCardReadyReport
             ' as 13 characters, still saves the job but sends no text.
             If Len(Trim(CustomerMobile)) >= 10 And Len(Trim(CustomerMobile)) <= 12 Then
                 StrColumn = "Message"
-                SmsText = "Your Mobile Ready Booking No: " & Trim(CboJobCardNo.Text) & " Ready Date : " & Format(DtpTranDate.Value, "dd/MMM/yyyy hh:mm tt")
+                SmsText = "Your Mobile Ready Booking No: " & Trim(CboJobCardNo.Text) & " Ready Date : " & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt")
                 SmsText = SmsText + " By FixPoint, Contact : 90000 12345"
                 StrMsg = "@Message"
                 StrColumn = StrColumn & ",INSERTDATE"
@@ -250,13 +250,17 @@ Partial Public Class FrmJobCardReadyReport
             End If
 LINE1:
             If Trim(Err.Description) <> "" Then
-                SqSQLTranTrans.Rollback()
-                SqlMainTrans.Rollback()
+                If SqSQLTran = 1 Then SqSQLTranTrans.Rollback()
+                If SqSQLTran = 1 Then SqlMainTrans.Rollback()
+                If MainCn IsNot Nothing Then MainCn.Close()
+                If TranCn IsNot Nothing Then TranCn.Close()
                 MsgBox(Err.Description)
                 Err.Description = "" : Exit Sub
             Else
                 SqSQLTranTrans.Commit()
                 SqlMainTrans.Commit()
+                MainCn.Close()
+                TranCn.Close()
                 ccode = 0
 
                 ' OpenMode.Output replaces the file on every save, and file number 1 must not
@@ -340,7 +344,11 @@ LINE1:
             CboCashCounter_KeyDown(CboCashCounter, E1)
         Else
             If cboProject.Items.Count = 0 Then
-                cboProject = FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' Order By ProjectCode", MainCon, "")
+                If UCase(Trim(compcode)) = "SRR09" Or UCase(Trim(compcode)) = "SRR13" Or UCase(Trim(compcode)) = "SRR14" Or UCase(Trim(compcode)) = "SRR15" Or UCase(Trim(compcode)) = "SRR16" Or UCase(Trim(compcode)) = "SRR17" Or UCase(Trim(compcode)) = "SRR18" Or UCase(Trim(compcode)) = "SRR19" Or UCase(Trim(compcode)) = "SRR20" Or UCase(Trim(compcode)) = "SRR21" Or UCase(Trim(compcode)) = "SRR22" Or UCase(Trim(compcode)) = "SRR23" Then
+                    cboProject = FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' and ProjectCode in(13) Order By ProjectCode", MainCon, "")
+                Else
+                    cboProject = FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' Order By ProjectCode", MainCon, "")
+                End If
                 If cboProject.Items.Count = 1 Then
                     cboProject.Text = cboProject.Items.Item(0)
                     CboCashCounter = FillComboBox(CboCashCounter, "select CashCounter Name,CashcounterCode Code from CashCounter where isnull(Active,'')<>'N' and isnull(Node_id,'')='" & Trim(Node_Id) & "'", MainCon, "")
