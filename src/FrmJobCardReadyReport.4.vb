@@ -77,7 +77,7 @@ Partial Public Class FrmJobCardReadyReport
             Else
                 ' Rno 0 for the default branch and Rno 1 for the rest, so ordering by rno puts the
                 ' default branch first.
-                CboBranch = conset.FillComboBox(CboBranch, IIf(Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0.0, "select Branch Name,BranchCode,0 Rno Code from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union " & "select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), MainCon, "")
+                CboBranch = conset.FillComboBox(CboBranch, IIf(Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0.0, "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union " & "select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), MainCon, "")
                 If CboBranch.Items.Count > 1 Then
                 ElseIf CboBranch.Items.Count = 1 Then
                     CboBranch.Text = CboBranch.Items(0)
@@ -148,6 +148,7 @@ Partial Public Class FrmJobCardReadyReport
                 addressShow = True
             End If
         End With
+        MainCn1.Close()
     End Sub
 
     Private Sub TxtName_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtName.KeyDown
@@ -193,6 +194,7 @@ Partial Public Class FrmJobCardReadyReport
                     cusflx.Visible = False
                     TxtCusCode.Focus()
                 End If
+                MainForm.RSS.Close()
             Else
                 MsgBox("Invalid Name")
             End If
@@ -285,6 +287,7 @@ Partial Public Class FrmJobCardReadyReport
                         .Visible = False
                         TxtPanNo.Focus()
                     End If
+                    MainForm.RSS.Close()
                 End If
             End With
         End If
@@ -323,6 +326,7 @@ Partial Public Class FrmJobCardReadyReport
                     RSS.Close()
                     Exit Sub
                 End If
+                RSS.Close()
             End If
             ' A positive code with no matching customer switches to new-entry mode.
             If Val(TxtCusCode.Text) > 0 Then EntMode = 1
