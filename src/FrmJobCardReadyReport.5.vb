@@ -451,7 +451,7 @@ Partial Public Class FrmJobCardReadyReport
 
     Private Sub CmdView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdView.Click
 
-        Dim TranSqlConn As New SqlConnection
+        Using TranSqlConn As New SqlConnection
         TranSqlConn.ConnectionString = TranStr
         TranSqlConn.Open()
 
@@ -555,6 +555,7 @@ Partial Public Class FrmJobCardReadyReport
             .Cols(13).Width = 75
             .Refresh()
         End With
+        End Using
 
     End Sub
 
