@@ -175,6 +175,7 @@ Partial Public Class FrmJobCardReturnEntry
             TranMain = AcMain.BeginTransaction
             TranTran = ACTran.BeginTransaction
             Rno = 1
+            On Error GoTo EDOUT
 
             ' SqlClient throws if a command on a connection with a pending transaction has no
             ' Transaction set.
@@ -191,8 +192,7 @@ Partial Public Class FrmJobCardReturnEntry
             ' cleared, so each name may be added only once.
             SqlCommandTran.Parameters.AddWithValue("@ReturnStaff", UCase(Trim(CboStaff.Text)))
             StrColumn = "ReturnStaff=@ReturnStaff,"
-            ' Return date and time come from DtpReadyDate, while the SMS text below uses
-            ' DtpTranDate.
+            ' Return date and time come from DtpReadyDate, as does the SMS text below.
             StrColumn = StrColumn & "Returndate='" & Format(DtpReadyDate.Value, "dd/MMM/yyyy") & "',"
             StrColumn = StrColumn & "ReturnTime='" & Format(DtpReadyDate.Value, "dd/MMM/yyyy hh:mm tt") & "',"
             ' "125.5" is stored as 125.50; empty or non-numeric text stores 0.00.
@@ -212,7 +212,7 @@ Partial Public Class FrmJobCardReturnEntry
             If Len(Trim(CustomerMobile)) >= 10 And Len(Trim(CustomerMobile)) <= 12 Then
 
                 StrColumn = "Message"
-                TmpStr = "Your Mobile Return Booking No: " & Trim(CboJobCardNo.Text) & " Return Date : " & Format(DtpTranDate.Value, "dd/MMM/yyyy hh:mm tt")
+                TmpStr = "Your Mobile Return Booking No: " & Trim(CboJobCardNo.Text) & " Return Date : " & Format(DtpReadyDate.Value, "dd/MMM/yyyy hh:mm tt")
                 TmpStr = TmpStr & " By drareLia, Contact : 90000 12345"
                 SqlCommandTran.Parameters.AddWithValue("@Message", TmpStr)
                 TmpStr = "@Message"
@@ -243,12 +243,17 @@ EDOUT:
             If Trim(Err.Description) <> "" Then
                 TranTran.Rollback()
                 TranMain.Rollback()
+                ACTran.Close()
+                AcMain.Close()
+                CmdSave.Enabled = True
                 MsgBox(Err.Description)
                 Err.Description = ""
                 Exit Sub
             End If
             TranTran.Commit()
             TranMain.Commit()
+            ACTran.Close()
+            AcMain.Close()
             tmpCusCode = 0
             MsgBox("Update Success")
             ' After a successful commit the form is reset for the next entry.
@@ -328,7 +333,7 @@ EDOUT:
                         CboCashCounter.Text = CboCashCounter.Items(0)
                     End If
                     CboCashCounter_KeyDown(CboCashCounter, E1)
-                ElseIf cboProject.Items.Count = 1 Then
+                ElseIf cboProject.Items.Count = 0 Then
                     MsgBox("Invalid Project")
                     Exit Sub
                 Else
