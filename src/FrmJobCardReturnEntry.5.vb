@@ -334,6 +334,7 @@ Partial Public Class FrmJobCardReturnEntry
         ' The table name carries Node_Id, and the same name is read back when binding. Change both
         ' together or the grid binds to Nothing.
         DaReport.Fill(DsReport, "SKJobCardR" & Node_Id)
+        Cn.Close()
         With Msf
             ' The grid is unbound first so the new table binds onto an empty grid rather than over
             ' the previous result.
