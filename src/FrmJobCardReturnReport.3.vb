@@ -125,7 +125,6 @@ Partial Public Class FrmJobCardReturnReport
                 CmdSave.Enabled = False
                 On Error GoTo AddErr
                 ErrCheck = 0
-                On Error GoTo 0
 
                 Dim JobCardDupNo As Long
                 Dim JobCardRecIssNo As Double
@@ -180,11 +179,11 @@ Partial Public Class FrmJobCardReturnReport
                 CMD2.ExecuteNonQuery()
 
                 StrColumn = "ReturnStaff=@ReturnStaff,"
-                ' ReturnDate and ReturnTime come from DtpDeliveryDate. Its Value is read even when
-                ' the picker is unchecked. The customer message uses DtpTranDate instead.
+                ' ReturnDate and ReturnTime come from DtpDeliveryDate, as does the customer message.
+                ' Its Value is read even when the picker is unchecked.
                 StrColumn = StrColumn & "ReturnDate='" & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy") & "',"
                 StrColumn = StrColumn & "ReturnTime='" & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt") & "',"
-                StrColumn = StrColumn & "MakCharge=" & Format(Val(TxtFinalAmt.Text), "0.00") & ","
+                StrColumn = StrColumn & "MakCharge=" & Format(Val(Replace(TxtFinalAmt.Text, ",", "")), "0.00") & ","
                 ' The audit fields use the local clock and the logged-in user code.
                 StrColumn = StrColumn & "Returnupdate='" & Now.ToString("dd/MMM/yyyy") & "',"
                 StrColumn = StrColumn & "Returnupstaff=" & Val(Trim(frmSKSUNMAIN.lblusercode.Text)) & ","
@@ -218,13 +217,13 @@ Partial Public Class FrmJobCardReturnReport
                     StrFields = StrFields & ",'" & Trim(conset.Node_Id) & "'"
                     StrColumn = StrColumn & ",CUSCODE"
                     StrColumn = StrColumn & ",Mobile"
-                    StrFields = StrFields & "," & MobileCusCode
+                    StrFields = StrFields & "," & RetMobileCusCode
                     StrFields = StrFields & ",@Mobile"
                     ' The insert uses a three-part name into MAINDB but runs on the TranStr
                     ' connection. It belongs to objTranSet2 and is undone together with the job
                     ' card update.
                     CMD2.CommandText = "insert into " & MAINDB & ".Dbo.SMSTable(" & StrColumn & ") values (" & StrFields & ")"
-                    CMD2.Parameters.AddWithValue("@Message", "Your Mobile Return Booking No: " & Trim(CboJobCardNo.Text) & " Return Date : " & Format(DtpTranDate.Value, "dd/MMM/yyyy hh:mm tt") & " By Mobile Care, Contact : 90000 12345")
+                    CMD2.Parameters.AddWithValue("@Message", "Your Mobile Return Booking No: " & Trim(CboJobCardNo.Text) & " Return Date : " & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt") & " By Mobile Care, Contact : 90000 12345")
                     CMD2.Parameters.AddWithValue("@Mobile", Trim(CustomerMobile))
                     CMD2.ExecuteNonQuery()
                     CMD2.Parameters.Clear()
@@ -234,18 +233,23 @@ AddErr:
                 ' Err.Description is what separates success from failure.
                 If Trim(Err.Description) <> "" Then
                     ' Rollback runs in reverse order of BeginTransaction.
-                    objTranSet2.Rollback()
-                    objTranSet.Rollback()
+                    If ErrCheck = 1 Then objTranSet2.Rollback()
+                    If ErrCheck = 1 Then objTranSet.Rollback()
+                    cmdB.Close()
+                    cmdA.Close()
                     MsgBox(Err.Description)
                     Err.Description = ""
                     Exit Sub
                 End If
+                On Error GoTo 0
 
 
                 ' These are two separate transactions. If the second commit throws, the first one
                 ' is already committed.
                 objTranSet2.Commit()
                 objTranSet.Commit()
+                cmdB.Close()
+                cmdA.Close()
                 MobileCusCode = 0
                 ' OpenMode.Output replaces the file on every save. File number 1 must be closed
                 ' before it is opened again.
@@ -329,7 +333,11 @@ AddErr:
         ElseIf cboProject.Items.Count = 0 Then
 
 
-            cboProject = conset.FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' Order By ProjectCode", conset.MainCon, "")
+            If UCase(Trim(conset.compcode)) = "SRR09" Or UCase(Trim(conset.compcode)) = "SRR13" Or UCase(Trim(conset.compcode)) = "SRR14" Or UCase(Trim(conset.compcode)) = "SRR15" Or UCase(Trim(conset.compcode)) = "SRR16" Or UCase(Trim(conset.compcode)) = "SRR17" Or UCase(Trim(conset.compcode)) = "SRR18" Or UCase(Trim(conset.compcode)) = "SRR19" Or UCase(Trim(conset.compcode)) = "SRR20" Or UCase(Trim(conset.compcode)) = "SRR21" Or UCase(Trim(conset.compcode)) = "SRR22" Or UCase(Trim(conset.compcode)) = "SRR23" Then
+                cboProject = conset.FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' and ProjectCode in(13) Order By ProjectCode", conset.MainCon, "")
+            Else
+                cboProject = conset.FillComboBox(cboProject, "select ProjectName Name,ProjectCode Code from Project where isnull(Active,'')<>'N' Order By ProjectCode", conset.MainCon, "")
+            End If
             If cboProject.Items.Count = 1 Then
                 cboProject.Text = cboProject.Items(0)
                 CboCashCounter = conset.FillComboBox(CboCashCounter, "select CashCounter Name,CashcounterCode Code from CashCounter where isnull(Active,'')<>'N' and isnull(Node_id,'')='" & Trim(conset.Node_Id) & "'", conset.MainCon, "")
