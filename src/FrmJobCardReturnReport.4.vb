@@ -106,7 +106,7 @@ Partial Public Class FrmJobCardReturnReport
 
                 ' The default branch gets Rno 0 and the rest get Rno 1, so after the ORDER BY rno
                 ' the default branch is listed first.
-                CboBranch = conset.FillComboBox(CboBranch, IIf(Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0, "select Branch Name,BranchCode,0 Rno Code from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), conset.MainCon, "")
+                CboBranch = conset.FillComboBox(CboBranch, IIf(Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0, "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(conset.SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), conset.MainCon, "")
 
                 If CboBranch.Items.Count > 1 Then
 
@@ -207,6 +207,7 @@ Partial Public Class FrmJobCardReturnReport
                 addressShow = True
             End If
         End With
+        con.Dispose()
     End Sub
 
 #End Region
@@ -247,6 +248,7 @@ Partial Public Class FrmJobCardReturnReport
                     MsgShow = "2"
                     MsgFocus = "1"
                     FrmMsgBox.ShowDialog()
+                    MainForm.RSS.Close()
                     If MsgReturn = "No" Then
                         cusflx.Visible = False
                         TxtName.Focus()
@@ -257,6 +259,7 @@ Partial Public Class FrmJobCardReturnReport
                         Exit Sub
                     End If
                 Else
+                    MainForm.RSS.Close()
                     cusflx.Visible = False
                     TxtCusCode.Focus()
 
@@ -381,6 +384,7 @@ Partial Public Class FrmJobCardReturnReport
                         TxtPanNo.Focus()
                     End If
 
+                    MainForm.RSS.Close()
                 End If
             End With
         End If
@@ -437,6 +441,7 @@ Partial Public Class FrmJobCardReturnReport
                     mrs.Close()
                     Exit Sub
                 End If
+                mrs.Close()
             End If
             ' This point is reached only when no customer has that code, so a positive code
             ' switches to new-entry mode.
