@@ -494,6 +494,7 @@ Partial Public Class FrmJobCardReturnReport
         Dim Cmd As New SqlCommand
         MainCon.ConnectionString = TranStr
         MainCon.Open()
+        Try
         ' Style 103 gives the date as dd/mm/yyyy. Style 100 ends with the time, so the rightmost 7
         ' characters read like "10:30AM" or " 9:05AM", and LTrim drops the leading space of a
         ' one-digit hour. A null RecdTime or ReturnTime makes that whole column null.
@@ -571,6 +572,9 @@ Partial Public Class FrmJobCardReturnReport
         ' The table name is built from Node_Id and must be the same string used to bind the grid
         ' below.
         da.Fill(ds, "SKJobCardR" & Node_Id)
+        Finally
+            MainCon.Close()
+        End Try
         With Msf
             ' Clearing DataSource first drops the previous result's binding before the new table
             ' is attached.
