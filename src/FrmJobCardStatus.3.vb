@@ -207,6 +207,7 @@ Partial Public Class FrmJobCardStatus
             Dim vTrn As SqlTransaction
             vTrn = TranConn.BeginTransaction
             I = 1
+            On Error GoTo ErrPart
             ' SqlClient rejects a command on a connection with an open transaction unless the
             ' command carries that transaction.
             Das.Transaction = vTrnMain
@@ -280,12 +281,17 @@ ErrPart:
             If Trim(Err.Description) <> "" Then
                 vTrn.Rollback()
                 vTrnMain.Rollback()
+                TranConn.Close()
+                MainConn.Close()
                 MsgBox(Err.Description)
                 Err.Description = ""
                 Exit Sub
             End If
+            On Error GoTo 0
             vTrn.Commit()
             vTrnMain.Commit()
+            TranConn.Close()
+            MainConn.Close()
             TmpCheckNo = 0
             ' OpenMode.Output replaces the file on every save. File number 1 must not be open
             ' anywhere else at this point.
