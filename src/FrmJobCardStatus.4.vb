@@ -108,7 +108,7 @@ Partial Public Class FrmJobCardStatus
             Else
                 ' F1 lists every active branch with the default one first. It gets Rno 0 and the
                 ' others get Rno 1, and the list is sorted by Rno.
-                CboBranch = FillComboBox(CboBranch, IIf(Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0, "select Branch Name,BranchCode,0 Rno Code from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union " & "select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), MainCon, "")
+                CboBranch = FillComboBox(CboBranch, IIf(Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0, "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union " & "select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), MainCon, "")
                 If CboBranch.Items.Count() > 1 Then
                 ElseIf CboBranch.Items.Count() = 1 Then
                     CboBranch.Text = CboBranch.Items.Item(0)
@@ -161,7 +161,11 @@ Partial Public Class FrmJobCardStatus
             ' Prefix match on name, cell, phone and code at once. Typing "98" searches for "98%".
             da.SelectCommand.Parameters.AddWithValue("@Name", Trim(TxtName.Text) & "%")
             ds = New DataSet
-            da.Fill(ds, "SKCUSREPO" & Node_Id)
+            Try
+                da.Fill(ds, "SKCUSREPO" & Node_Id)
+            Finally
+                con.Close()
+            End Try
             cusflx.DataSource = Nothing
             cusflx.DataSource = ds.Tables("SKCUSREPO" & Node_Id)
             cusflx.Refresh()
