@@ -34,6 +34,7 @@ Partial Public Class FrmJobCardStatus
                     DR.Close()
                     Exit Sub
                 End If
+                DR.Close()
             End If
             ' EntMode becomes 1 only when a positive code was typed and no customer row matched
             ' it.
