@@ -86,8 +86,11 @@ Partial Public Class FrmJobCardStatus
         adp_item = New SqlDataAdapter(CmdQry)
         ds_item = New DataSet
         ' The table name carries Node_Id and must match the name used when binding below.
-        adp_item.Fill(ds_item, "SKJobCardSta" & Node_Id)
-        ConTran.Close()
+        Try
+            adp_item.Fill(ds_item, "SKJobCardSta" & Node_Id)
+        Finally
+            ConTran.Close()
+        End Try
         With Msf
             ' Clearing DataSource first makes the grid drop the previous result before rebinding.
             .DataSource = Nothing
