@@ -167,7 +167,6 @@ Partial Public Class FrmJobCardStatusS
             Me.CmdSave.Enabled = False
             On Error GoTo ErrSave
             TransStep = 0
-            On Error GoTo 0
             JobCardNo = 1
             RefNo = 1
             YearNo = ""
@@ -263,16 +262,22 @@ Partial Public Class FrmJobCardStatusS
                 TranCmd.CommandText = "insert into " & MAINDB & ".Dbo.SMSTable(" & StrColumn & ") values (" & SmsValues & ")"
                 TranCmd.ExecuteNonQuery()
             End If
-' Reached by falling through after the last statement; a non-empty Err.Description rolls back both
-' transactions before anything is committed, then clears it.
+' Reached by falling through after the last statement or through an error; a non-empty
+' Err.Description rolls back any open transactions and closes both connections before anything is
+' committed, then clears it.
 ErrSave:
             If Trim(Err.Description) <> "" Then
-                TranTrans.Rollback()
-                MainTrans.Rollback()
+                If TransStep = 1 Then
+                    TranTrans.Rollback()
+                    MainTrans.Rollback()
+                End If
+                If TranConn IsNot Nothing Then TranConn.Close()
+                If MainConn IsNot Nothing Then MainConn.Close()
                 MsgBox(Err.Description)
                 Err.Description = ""
                 Exit Sub
             End If
+            On Error GoTo 0
             TranTrans.Commit()
             MainTrans.Commit()
             TranConn.Close()
