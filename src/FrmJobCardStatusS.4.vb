@@ -114,7 +114,7 @@ Partial Public Class FrmJobCardStatusS
                 CboBranch.Focus()
                 SendKeys.Send("{F4}")
             Else
-                CboBranch = FillComboBox(CboBranch, IIf(Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0, "select Branch Name,BranchCode,0 Rno Code from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), MainCon, "")
+                CboBranch = FillComboBox(CboBranch, IIf(Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) = 0, "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' order by Branch", "select Branch Name,BranchCode Code,0 Rno from Branch where isnull(active,'')<>'N' and branchcode in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") union select Branch Name,BranchCode Code,1 Rno from Branch where isnull(active,'')<>'N' and branchcode not in(" & Val(Trim(SKPARAMCONTROL("DEFAULTBRANCHCODE", "PARAMLONG"))) & ") order by rno"), MainCon, "")
                 If CboBranch.Items.Count > 1 Then
                 ElseIf CboBranch.Items.Count = 1 Then
                     CboBranch.Text = CboBranch.Items(0)
@@ -173,7 +173,11 @@ Partial Public Class FrmJobCardStatusS
                 Da = New SqlDataAdapter(Strsql, con)
                 Da.SelectCommand.Parameters.AddWithValue("@Name", Trim(TxtName.Text))
                 Ds = New DataSet
-                Da.Fill(Ds, "SKCUSREPO" & Node_Id)
+                Try
+                    Da.Fill(Ds, "SKCUSREPO" & Node_Id)
+                Finally
+                    con.Close()
+                End Try
                 .DataSource = Nothing
                 .DataSource = Ds.Tables("SKCUSREPO" & Node_Id)
                 .Refresh()
