@@ -46,6 +46,7 @@ Partial Public Class FrmJobCardStatusS
                     rdr.Close()
                     Exit Sub
                 End If
+                rdr.Close()
             End If
             ' EntMode becomes 1 only when a positive code found no customer row.
             If Val(TxtCusCode.Text) > 0 Then
