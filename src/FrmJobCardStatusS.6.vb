@@ -14,7 +14,7 @@ Partial Public Class FrmJobCardStatusS
 #Region "View Click"
 
     Private Sub CmdView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdView.Click
-        Dim Cn As SqlConnection = New SqlConnection
+        Using Cn As SqlConnection = New SqlConnection
         Cn.ConnectionString = TranStr : Cn.Open()
         Dim Da As SqlDataAdapter
         Dim Ds As DataSet
@@ -138,6 +138,7 @@ Partial Public Class FrmJobCardStatusS
                 End If
             Next t
         End With
+        End Using
     End Sub
 #End Region
 
