@@ -55,8 +55,8 @@ Public Class FrmMsgBox
             TxtInput.Visible = True
             TxtInput.Refresh()
             ' Selects any text left from an earlier input so that typing replaces it.
-            TxtInput.SelectionLength = Len(TxtInput.Text)
             TxtInput.SelectionStart = 0
+            TxtInput.SelectionLength = Len(TxtInput.Text)
             TxtInput.Focus()
         ElseIf MsgShow = "4" Then
             PanelOK.Visible = False
