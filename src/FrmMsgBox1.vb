@@ -61,8 +61,8 @@ Public Class FrmMsgBox1
             PanelInpuBox.Refresh()
             PanelOK.Refresh()
             PanelYesNo.Refresh()
-            TxtInput.SelectionLength = Len(TxtInput.Text)
             TxtInput.SelectionStart = 0
+            TxtInput.SelectionLength = Len(TxtInput.Text)
             TxtInput.Focus()
         End If
     End Sub
