@@ -22,6 +22,7 @@ Public Class FrmParamControl
         SkDs = New DataSet
         ' The table name carries Node_Id, so the loaded table gets a different name on each node.
         SKDa.Fill(SkDs, "SKParam" & Node_Id)
+        Srcon.Close()
         With DataProduct.ColumnHeadersDefaultCellStyle
             .Alignment = DataGridViewContentAlignment.TopLeft
             .BackColor = Color.Yellow
@@ -375,6 +376,7 @@ Err1:
         SKDa.SelectCommand.Parameters.AddWithValue("@ParamCode", TxtSearch.Text)
         SkDs = New DataSet
         SKDa.Fill(SkDs, "SKParam" & Node_Id)
+        Srcon.Close()
         With DataProduct.ColumnHeadersDefaultCellStyle
             .Alignment = DataGridViewContentAlignment.TopLeft
             .BackColor = Color.Yellow
@@ -459,14 +461,16 @@ Err1:
                 Dim Rs_lic8 As ADODB.Recordset
                 Dim Sdtrans, Sdtrans1 As ADODB.Connection
                 Dim FromDate As String = ""
+                Dim InTrans As Boolean = False
+                Dim ErrText As String = ""
                 Tst = New ADODB.Connection
                 StrX = New ADODB.Connection
                 Sdtrans = New ADODB.Connection
                 Sdtrans1 = New ADODB.Connection
                 Rs_lic8 = New ADODB.Recordset
                 On Error GoTo ErrHand
-                ' Sdtrans1 is opened with BeginTrans before anything it runs, so any error in
-                ' these steps reaches ErrHand with an open transaction to roll back.
+                ' ErrHand rolls back only when BeginTrans has run on Sdtrans1, and closes
+                ' both connections in every case.
                 If Tst.State <> ADODB.ObjectStateEnum.adStateClosed Then Tst.Close()
                 Tst = conset.SKADODBConnection(conset.HeadMainDB, Trim(conset.HOServer))
                 If Sdtrans1.State <> ADODB.ObjectStateEnum.adStateClosed Then Sdtrans1.Close()
@@ -477,6 +481,7 @@ Err1:
                 Selcomm = FetchColADODB("ParamControl", "", MAINDB, server, 1)
 
                 Sdtrans1.BeginTrans()
+                InTrans = True
                 Sdtrans1.Execute("Update ParamControl set Lok='X' ")
                 ' Rows already in the table are marked with Lok 'X' first, so that the delete
                 ' after the copy removes only those rows and leaves the rows just copied from the
@@ -486,12 +491,18 @@ Err1:
                 Sdtrans1.Execute("Delete from ParamControl where Lok='X' ")
 
                 Sdtrans1.CommitTrans()
+                InTrans = False
                 MsgBox("Finished")
+                Tst.Close() : Sdtrans1.Close()
                 ' Leaving here skips ErrHand, so a rollback is never tried after a successful
                 ' commit.
                 Exit Sub
 ErrHand:
-                Sdtrans1.RollbackTrans()
+                ErrText = Err.Description
+                If InTrans Then Sdtrans1.RollbackTrans()
+                If Tst.State <> ADODB.ObjectStateEnum.adStateClosed Then Tst.Close()
+                If Sdtrans1.State <> ADODB.ObjectStateEnum.adStateClosed Then Sdtrans1.Close()
+                MsgBox(ErrText)
             End If
         End If
 
