@@ -61,6 +61,8 @@ Partial Public Class FrmSecurity
         Dim DasS0 As New SqlClient.SqlDataAdapter("select MainMenuName,SubMenuName,MenuName,FrDate,ToDate,Visible,Access,Active,AddCnt,EditCnt,DeleteCnt,ViewCnt,* from SecurityMast where Oper_Code=" & Val(Trim(Mid(CboOperator.Text, InStr(Trim(CboOperator.Text), "`") + 1))) & " Order by isnull(menuid,99999999),isnull(MainMenuName,''),isnull(SubMenuName,'') ", SqlConn0)
         Dim DasT0 As New DataSet
         DasS0.Fill(DasT0, "SKSecurityV" & conset.Node_Id)
+        SqlConn0.Close()
+        SqlConn0.Dispose()
         With DataProduct.ColumnHeadersDefaultCellStyle
             .Alignment = DataGridViewContentAlignment.TopLeft
 
@@ -141,12 +143,16 @@ Partial Public Class FrmSecurity
                 TxtOper_Pass.Focus()
             End If
         Else
+            If e.KeyCode = Keys.Back Then
+                If Len(b) > 0 Then b = Mid(b, 1, Len(b) - 1)
+                Exit Sub
+            End If
             If e.KeyCode > 47 And e.KeyCode < 58 Then
                 p = e.KeyCode + 138 + 48
             Else
                 p = e.KeyCode + 138
             End If
-            b = b + Chr(p)
+            b = b + If(p > 255, ChrW(p), Chr(p))
         End If
     End Sub
 
