@@ -12,12 +12,12 @@ Partial Public Class FrmSecurity
         ' Static, so one counter is shared by every call and carries over to later scans. It is
         ' decremented only on a normal exit.
         Static Count As Integer
+        Dim Rs1 As SqlDataReader = Nothing
         On Error GoTo MyErrorHandler
         Count = Count + 1
         For Each m As MenuItem In parentMenu.MenuItems
             MenuID = MenuID + 1
             If m.Visible = True Then
-                Dim Rs1 As SqlDataReader
                 ' The operator code is the text after the backtick, e.g. "Name`12" gives 12. With
                 ' no backtick, InStr is 0, Mid starts at 1, and Val reads leading digits only, so
                 ' a plain name gives 0.
@@ -32,11 +32,11 @@ Partial Public Class FrmSecurity
                     StrColumn = StrColumn & "ControlCode,"
                     StrInsert = StrInsert & "'" & m.Tag & "',"
                     StrColumn = StrColumn & "MainMenuName,"
-                    StrInsert = StrInsert & "'" & StrMnuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrMnuText, "'", "''") & "',"
                     StrColumn = StrColumn & "SubMenuName,"
-                    StrInsert = StrInsert & "'" & StrSubMenuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrSubMenuText, "'", "''") & "',"
                     StrColumn = StrColumn & "MenuName,"
-                    StrInsert = StrInsert & "'" & m.Text & "',"
+                    StrInsert = StrInsert & "'" & m.Text.Replace("'", "''") & "',"
                     ' New entries start not visible and without access but active, so nothing is
                     ' granted until rights are set on this screen.
                     StrColumn = StrColumn & "visible,"
@@ -98,6 +98,7 @@ Partial Public Class FrmSecurity
         Exit Sub
 MyErrorHandler:
         ErrDesc = Err.Description
+        If Rs1 IsNot Nothing AndAlso Rs1.IsClosed = False Then Rs1.Close()
         ScanMenu = False
     End Sub
 
@@ -107,12 +108,12 @@ MyErrorHandler:
     ''' </summary>
     Private Sub ScanSubMenuItems(ByVal parentMenu As MenuItem)
         Static Count As Integer
+        Dim Rs1 As SqlDataReader = Nothing
         On Error GoTo MyErrorHandler
         Count = Count + 1
         For Each m As MenuItem In parentMenu.MenuItems
             MenuID = MenuID + 1
             If m.Visible = True Then
-                Dim Rs1 As SqlDataReader
                 Rs1 = SKDATA("select * from SecurityMast with (nolock) where ControlCode='" & m.Tag & "' and Oper_Code=" & Val(Trim(Mid(CboOperator.Text, InStr(Trim(CboOperator.Text), "`") + 1))) & "", MainCon)
                 If Not Rs1.Read Then
                     StrColumn = "Oper_Code,"
@@ -124,11 +125,11 @@ MyErrorHandler:
                     StrColumn = StrColumn & "ControlCode,"
                     StrInsert = StrInsert & "'" & m.Tag & "',"
                     StrColumn = StrColumn & "MainMenuName,"
-                    StrInsert = StrInsert & "'" & StrMnuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrMnuText, "'", "''") & "',"
                     StrColumn = StrColumn & "SubMenuName,"
-                    StrInsert = StrInsert & "'" & StrSubMenuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrSubMenuText, "'", "''") & "',"
                     StrColumn = StrColumn & "MenuName,"
-                    StrInsert = StrInsert & "'" & m.Text & "',"
+                    StrInsert = StrInsert & "'" & m.Text.Replace("'", "''") & "',"
                     StrColumn = StrColumn & "visible,"
                     StrInsert = StrInsert & "'" & "N" & "',"
                     StrColumn = StrColumn & "Access,"
@@ -156,9 +157,10 @@ MyErrorHandler:
                 End If
                 If Rs1.IsClosed = False Then Rs1.Close()
                 If m.IsParent = True Then
-                    ' An error in a nested call is handled there, so this loop carries on with the
-                    ' next sibling.
+                    ' An error in a nested call is handled there and leaves ScanMenu False, so this
+                    ' loop stops as well.
                     ScanSubMenuItems(m)
+                    If ScanMenu = False Then Exit Sub
                 End If
             Else
                 StrsqlN.CommandText = "UpDate SecurityMast Set MenuID=" & MenuID & " where ControlCode='" & m.Tag & "'"
@@ -170,6 +172,7 @@ MyErrorHandler:
         Exit Sub
 MyErrorHandler:
         ErrDesc = Err.Description
+        If Rs1 IsNot Nothing AndAlso Rs1.IsClosed = False Then Rs1.Close()
         ScanMenu = False
     End Sub
 
@@ -293,6 +296,7 @@ MyErrorHandler:
                     CmbOperatorDs = New DataSet
                     ' The table name carries Node_Id so it differs for each Node_Id value.
                     DaOperator.Fill(CmbOperatorDs, "SKSecurityV" & Node_Id)
+                    con.Close()
                     With DataProduct.ColumnHeadersDefaultCellStyle
                         .Alignment = DataGridViewContentAlignment.TopLeft
                         .BackColor = Color.Yellow
@@ -337,6 +341,10 @@ MyErrorHandler:
     ''' </summary>
     Private Sub CmdCopyUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCopyUser.Click
         ' The name is the text before the backtick, so the text must contain one.
+        If InStr(Trim(CboOperator.Text), "`") = 0 Then
+            MsgBox("Operator Name Invalid")
+            Exit Sub
+        End If
         If MsgBox("Do You Want Replace Previous Rights of " & Trim(Mid(CboOperator.Text, 1, InStr(Trim(CboOperator.Text), "`") - 1)), MsgBoxStyle.YesNo) = vbYes Then
 
             ' Clears any work table left from an earlier run, so that SELECT INTO can create it
