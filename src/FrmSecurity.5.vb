@@ -132,10 +132,12 @@ Partial Public Class FrmSecurity
         MainForm.StrSql.ExecuteNonQuery()
         MainForm.RSS = MainForm.StrSql.ExecuteReader
         If MainForm.RSS.Read = False Then
+            MainForm.RSS.Close()
             MsgBox("Operator Name Invalid")
             CboOperator.Focus()
             Exit Sub
         End If
+        MainForm.RSS.Close()
         Dim SqlCon As SqlConnection
         sqlcon = New SqlConnection
         sqlcon.ConnectionString = conset.MainStr
@@ -189,6 +191,7 @@ Bottom:
         Next
         Dim dset As New DataSet
         sdap.Fill(dset, "SKSecurityV" & conset.Node_Id)
+        sqlcon.Close()
         With DataProduct.ColumnHeadersDefaultCellStyle
             .Alignment = DataGridViewContentAlignment.TopLeft
             .BackColor = Color.Yellow
