@@ -8,7 +8,7 @@ Partial Public Class FrmSecurity
         SRReadW = conset.SKDATA("Select * from Operator where Oper_Code=" & Val(Trim(Mid(CboOperator.Text, InStr(Trim(CboOperator.Text), "`") + 1))) & " and Lok='Y'", conset.MainCon)
         If SRReadW.Read = True Then
             Dim SQL As String
-            SQL = "Insert into OperatorLog (OperName,Oper_Code,ServerDate,UpDated,UpTime,Node_ID,INOUT,Remarks,ReleaseOper_Code) values ('" & Replace(Trim(Mid(CboOperator.Text, 1, InStr(Trim(CboOperator.Text), "`") - 1)), "'", "''") & "'," & Val(Trim(Mid(CboOperator.Text, InStr(Trim(CboOperator.Text), "`") + 1))) & ",'" & Format(conset.ServerDate, "dd/MMM/yyyy") & "','" & Now.ToString("dd/MMM/yyyy") & "','" & Now.Hour & ":" & Now.Minute & ":" & Now.Second & "','" & Trim(conset.Node_Id) & "','O','LOGRELEASE'," & Val(MainForm.lblUserCode.Text) & ")"
+            SQL = "Insert into OperatorLog (OperName,Oper_Code,ServerDate,UpDated,UpTime,Node_ID,INOUT,Remarks,ReleaseOper_Code) values ('" & Replace(Trim(Mid(CboOperator.Text, 1, Math.Max(InStr(Trim(CboOperator.Text), "`") - 1, 0))), "'", "''") & "'," & Val(Trim(Mid(CboOperator.Text, InStr(Trim(CboOperator.Text), "`") + 1))) & ",'" & Format(conset.ServerDate, "dd/MMM/yyyy") & "','" & Now.ToString("dd/MMM/yyyy") & "','" & Now.Hour & ":" & Now.Minute & ":" & Now.Second & "','" & Trim(conset.Node_Id) & "','O','LOGRELEASE'," & Val(MainForm.lblUserCode.Text) & ")"
             If conset.SKCREATE(SQL, conset.MainCon) = True Then
                 If conset.SKCREATE("Update Operator set Lok='' where Oper_Code=" & Val(Trim(Mid(CboOperator.Text, InStr(Trim(CboOperator.Text), "`") + 1))), conset.MainCon) = False Then
                     Call MsgBox("Log Clear Failure Kindly Retry")
@@ -20,7 +20,7 @@ Partial Public Class FrmSecurity
             End If
             Call MsgBox("Log Released")
         Else
-            Call MsgBox("This User [ " & Trim(Mid(CboOperator.Text, 1, InStr(Trim(CboOperator.Text), "`") - 1)) & " ] Not Exist in Log")
+            Call MsgBox("This User [ " & Trim(Mid(CboOperator.Text, 1, Math.Max(InStr(Trim(CboOperator.Text), "`") - 1, 0))) & " ] Not Exist in Log")
         End If
     End Sub
 
@@ -69,6 +69,7 @@ Partial Public Class FrmSecurity
             DACS = New SqlDataAdapter(SQLStr, CONS)
             DTS = New DataSet
             DACS.Fill(DTS, "SKSecurityV" & Node_Id)
+            CONS.Close()
             With DataProduct.ColumnHeadersDefaultCellStyle()
                 .Alignment = DataGridViewContentAlignment.TopLeft
                 .BackColor = Color.Yellow
