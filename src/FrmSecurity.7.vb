@@ -43,6 +43,7 @@ Partial Public Class FrmSecurity
 
             SqlDs = New DataSet
             SqlDa.Fill(SqlDs, "SKSecurityV" & Node_Id)
+            SqlCon.Close()
             With DataProduct.ColumnHeadersDefaultCellStyle
                 .Alignment = DataGridViewContentAlignment.TopLeft
                 .BackColor = Color.Yellow
@@ -105,6 +106,7 @@ Partial Public Class FrmSecurity
 
         SqlDs = New DataSet
         SqlDa.Fill(SqlDs, "SKSecurityV" & Node_Id)
+        SqlCon.Close()
         With DataProduct.ColumnHeadersDefaultCellStyle
             .Alignment = DataGridViewContentAlignment.TopLeft
             .BackColor = Color.Yellow
