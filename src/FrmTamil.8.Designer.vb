@@ -389,7 +389,7 @@ Partial Class FrmTamil
         Me.TextBox15.Cursor = System.Windows.Forms.Cursors.Hand
         Me.TextBox15.Font = New System.Drawing.Font("Arial Unicode MS", 10.0!, System.Drawing.FontStyle.Bold)
         Me.TextBox15.ForeColor = System.Drawing.Color.Black
-        Me.TextBox15.Location = New System.Drawing.Point(704, 3)
+        Me.TextBox15.Location = New System.Drawing.Point(682, 3)
         Me.TextBox15.Name = "TextBox15"
         Me.TextBox15.ReadOnly = True
         Me.TextBox15.Size = New System.Drawing.Size(35, 25)
@@ -403,7 +403,7 @@ Partial Class FrmTamil
         Me.TextBox14.Cursor = System.Windows.Forms.Cursors.Hand
         Me.TextBox14.Font = New System.Drawing.Font("Arial Unicode MS", 10.0!, System.Drawing.FontStyle.Bold)
         Me.TextBox14.ForeColor = System.Drawing.Color.Black
-        Me.TextBox14.Location = New System.Drawing.Point(671, 3)
+        Me.TextBox14.Location = New System.Drawing.Point(645, 3)
         Me.TextBox14.Name = "TextBox14"
         Me.TextBox14.ReadOnly = True
         Me.TextBox14.Size = New System.Drawing.Size(35, 25)
