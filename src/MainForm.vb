@@ -151,6 +151,7 @@ Public Class MainForm
         adap.SelectCommand.Parameters.AddWithValue("@NodeId", Trim(Node_Id))
         ds = New DataSet
         adap.Fill(ds, "SKViewMaster" & Node_Id)
+        MainCon.Dispose()
 
         With Me.DataProduct.ColumnHeadersDefaultCellStyle
             .Alignment = DataGridViewContentAlignment.TopLeft
