@@ -123,7 +123,7 @@ Public Class RepStockReport
         rpt.DataSourceConnections.Item(0).SetConnection(Server, Alias1, UserName, Password)
 
         Dim cs = "Data Source=" & Server & ";Initial Catalog=" & Alias1 & ";Persist Security Info=True;User ID=" & UserName & ";Password=" & Password
-        Dim cnSQL As New SqlClient.SqlConnection(cs)
+        Using cnSQL As New SqlClient.SqlConnection(cs)
         cnSQL.Open()
         Dim Sql As String
         If conset.StockFilter = "STOCKREPORTTALLY" Then
@@ -138,7 +138,11 @@ Public Class RepStockReport
         Dim dtSet As New DataSet
         dtAdapter1.Fill(dtSet, "sk1")
         rpt.SetDataSource(dtSet)
+        End Using
         If conset.StockFilter = "SCHEDULEREPORT" Then
+            rpt.SetParameterValue(0, LblHead.Text)
+            rpt.SetParameterValue(1, LblDate.Text)
+            rpt.SetParameterValue(2, LblVehicle.Text)
         Else
 
             rpt.SetParameterValue(0, LblReportName.Text)
