@@ -264,6 +264,12 @@ Partial Module conset
                     MastStr = "server=" + Trim(server) + ";uid=sa;database=Master" & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
 
                     MainCon = New SqlConnection("server=" + Trim(server) + ";uid=sa;database=" + MAINDB & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), ""))
+                ElseIf Trim(PortNo) = "4" Then
+                    MainStr = "Server=" + Trim(server) + ";Database=" + MAINDB + ";integrated security=True;User ID=sa"
+                    HeadMainStr = "Server==!=" + Trim(server) + ";Database=" + MAINDB + ";integrated security=True;User ID=sa"
+                    MastStr = "Server=" + Trim(server) + ";Database=Master;integrated security=True;User ID=sa"
+
+                    MainCon = New SqlConnection("Server=" + Trim(server) + ";Database=" + MAINDB + ";integrated security=True;User ID=sa")
                 Else
                     MainStr = "Network Library=DBMSSOCN;Data Source=" & Trim(server) & "," & PortNo & ";Initial Catalog=" & MAINDB + ";User ID=sa" & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
                     HeadMainStr = "Network Library=DBMSSOCN;Data Source==!=" & Trim(server) & "," & PortNo & ";Initial Catalog=" & MAINDB + ";User ID=sa" & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
@@ -295,6 +301,11 @@ Partial Module conset
                     HeadTranStr = "server==!=" + Trim(server) + ";uid=sa;database=" + TRANDB & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
 
                     TranCon = New SqlConnection("server=" + Trim(server) + ";uid=sa;database=" + TRANDB & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), ""))
+                ElseIf Trim(PortNo) = "4" Then
+                    TranStr = "Server=" + Trim(server) + ";Database=" + TRANDB + ";integrated security=True;User ID=sa"
+                    HeadTranStr = "Server==!=" + Trim(server) + ";Database=" + TRANDB + ";integrated security=True;User ID=sa"
+
+                    TranCon = New SqlConnection("Server=" + Trim(server) + ";Database=" + TRANDB + ";integrated security=True;User ID=sa")
                 Else
                     TranStr = "Network Library=DBMSSOCN;Data Source=" & Trim(server) & "," & PortNo & ";Initial Catalog=" & TRANDB + ";User ID=sa" & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
                     HeadTranStr = "Network Library=DBMSSOCN;Data Source==!=" & Trim(server) & "," & PortNo & ";Initial Catalog=" & TRANDB + ";User ID=sa" & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
@@ -324,6 +335,11 @@ Partial Module conset
                     HeadBackStr = "server==!=" + Trim(server) + ";uid=sa;database=" + BACKDB & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
 
                     BackCon = New SqlConnection("server=" + Trim(server) + ";uid=sa;database=" + BACKDB & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), ""))
+                ElseIf Trim(PortNo) = "4" Then
+                    BackStr = "Server=" + Trim(server) + ";Database=" + BACKDB + ";integrated security=True;User ID=sa"
+                    HeadBackStr = "Server==!=" + Trim(server) + ";Database=" + BACKDB + ";integrated security=True;User ID=sa"
+
+                    BackCon = New SqlConnection("Server=" + Trim(server) + ";Database=" + BACKDB + ";integrated security=True;User ID=sa")
                 Else
                     BackStr = "Network Library=DBMSSOCN;Data Source=" & Trim(server) & "," & PortNo & ";Initial Catalog=" & BACKDB + ";User ID=sa" & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
                     HeadBackStr = "Network Library=DBMSSOCN;Data Source==!=" & Trim(server) & "," & PortNo & ";Initial Catalog=" & BACKDB + ";User ID=sa" & IIf(Val(SqlTimeOut) > 0, ";Connect Timeout=" & Val(SqlTimeOut), "")
