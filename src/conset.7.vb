@@ -60,6 +60,7 @@ Partial Module conset
         connection.ConnectionString = "provider=sqloledb;server=" + StrServer + ";database=" + STRDataBase + ";uid=sa;password=" + pass
 
         connection.Open()
+        Try
         Rstable.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         Rstable.CursorType = ADODB.CursorTypeEnum.adOpenStatic
         Rstable.LockType = ADODB.LockTypeEnum.adLockBatchOptimistic
@@ -104,6 +105,10 @@ Partial Module conset
             STRQRY = Mid(STRQRY, 1, Len(STRQRY) - 1)
         End If
         FetchColADODB = STRQRY
+        Finally
+            If Rstable.State <> 0 Then Rstable.Close()
+            If connection.State <> 0 Then connection.Close()
+        End Try
     End Function
 
 End Module
