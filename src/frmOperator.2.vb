@@ -80,7 +80,7 @@ Partial Public Class frmOperator
             ' The next code is the stored last code plus one, so a stored 41 gives 42, and a blank
             ' value gives 1. If the Code table has no row, the box keeps whatever code it already
             ' showed.
-            TxtOper_Code.Text = IIf((MainForm.RSS!Operator & "") = "", 1, MainForm.RSS!Operator + 1)
+            TxtOper_Code.Text = If((MainForm.RSS!Operator & "") = "", 1, MainForm.RSS!Operator + 1)
         End If
         With CboActive
             ' The lists are cleared before refilling because Add runs again for each new record.
