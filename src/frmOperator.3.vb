@@ -95,21 +95,27 @@ Partial Public Class frmOperator
             MainForm.StrSql.Connection.Open()
             MainForm.RSS = MainForm.StrSql.ExecuteReader
             If MainForm.RSS.Read Then
+                MainForm.RSS.Close()
                 MsgBox("Password is Too Weak")
                 TxtOper_Pass.Text = ""
                 TxtOper_Pass.Focus()
             Else
+                MainForm.RSS.Close()
                 DtpBirthDate.Focus()
             End If
 
         Else
 
+            If e.KeyCode = Keys.Back Then
+                If Len(b) > 0 Then b = Mid(b, 1, Len(b) - 1)
+                Exit Sub
+            End If
             If e.KeyCode > 47 And e.KeyCode < 58 Then
                 p = e.KeyCode + 138 + 48
             Else
                 p = e.KeyCode + 138
             End If
-            b = b + Chr(p)
+            b = b + If(p > 255, ChrW(p), Chr(p))
 
         End If
     End Sub
@@ -146,12 +152,16 @@ Partial Public Class frmOperator
             b = Nothing
         Else
 
+            If e.KeyCode = Keys.Back Then
+                If Len(b) > 0 Then b = Mid(b, 1, Len(b) - 1)
+                Exit Sub
+            End If
             If e.KeyCode > 47 And e.KeyCode < 58 Then
                 p = e.KeyCode + 138 + 48
             Else
                 p = e.KeyCode + 138
             End If
-            b = b + Chr(p)
+            b = b + If(p > 255, ChrW(p), Chr(p))
 
         End If
     End Sub
@@ -169,16 +179,20 @@ Private Sub ENT()
         MainForm.RSS = MainForm.StrSql.ExecuteReader
         If MainForm.RSS.Read Then
             upstaff = IIf(MainForm.RSS("Oper_code") & "" = "", "", MainForm.RSS("Oper_code"))
+            MainForm.RSS.Close()
             If ChkRejoin.Checked Then
                 UserDs = SKDATA("Select * from operator where isnull(de,'')<>'Y' and isnull(Retd,'')<>'Y' and Oper_Code=" & Val(Ecuscode), HeadMainCon)
                 If UserDs.Read Then
+                    UserDs.Close()
                     MsgBox("This Staff Already Live Kindly Un_Select Re_Join")
                     Exit Sub
                 End If
+                UserDs.Close()
             End If
             Call SAVE()
             Exit Sub
         End If
+        MainForm.RSS.Close()
     End If
 
     MsgBox("Sorry Invalid Password/User ", vbInformation + vbMsgBoxSetForeground, "T.Anderson")
