@@ -8,7 +8,7 @@ Partial Public Class frmOperator
             MsgBox("Invalid Branch")
             Exit Sub
         End If
-        If Val(Trim(Mid(CboDepartment.Text, InStr(Trim(CboDepartment.Text), "`") + 1))) = 0 Then
+        If Val(Trim(Mid(Trim(CboDepartment.Text), InStr(Trim(CboDepartment.Text), "`") + 1))) = 0 Then
             MsgBox("Invalid Department")
             Exit Sub
         End If
@@ -61,7 +61,7 @@ Partial Public Class frmOperator
                 StrColumn = StrColumn & "Branch,"
                 StrInsert = StrInsert & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))) & ","
                 StrColumn = StrColumn & "DepartmentCode,"
-                StrInsert = StrInsert & Val(Trim(Mid(CboDepartment.Text, InStr(Trim(CboDepartment.Text), "`") + 1))) & ","
+                StrInsert = StrInsert & Val(Trim(Mid(Trim(CboDepartment.Text), InStr(Trim(CboDepartment.Text), "`") + 1))) & ","
                 StrColumn = StrColumn & "DesignationCode,"
                 StrInsert = StrInsert & Val(Trim(Mid(CboDesignation.Text, InStr(Trim(CboDesignation.Text), "`") + 1))) & ","
                 If UCase(Trim(Mid(Trim(CboRetd.Text), 1, 1))) = "Y" Then
@@ -213,6 +213,7 @@ ADD:
                     MainForm.RSS.Close()
                 End If
                 MAINS = HeadMainCon.BeginTransaction
+                On Error GoTo L1
                 MainForm.StrSql.Transaction = MAINS
                 MainForm.StrSqlT.Transaction = MAINS
                 MainForm.StrSql.CommandText = "Update Code set cuscode=cuscode+1"
@@ -231,7 +232,7 @@ ADD:
                 StrColumn = StrColumn & "Branch,"
                 StrInsert = StrInsert & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))) & ","
                 StrColumn = StrColumn & "DepartmentCode,"
-                StrInsert = StrInsert & Val(Trim(Mid(CboDepartment.Text, InStr(Trim(CboDepartment.Text), "`") + 1))) & ","
+                StrInsert = StrInsert & Val(Trim(Mid(Trim(CboDepartment.Text), InStr(Trim(CboDepartment.Text), "`") + 1))) & ","
                 StrColumn = StrColumn & "DesignationCode,"
                 StrInsert = StrInsert & Val(Trim(Mid(CboDesignation.Text, InStr(Trim(CboDesignation.Text), "`") + 1))) & ","
                 If UCase(Trim(Mid(Trim(CboRetd.Text), 1, 1))) = "Y" Then
@@ -318,6 +319,7 @@ ADD:
                 StrInsert = StrInsert & CusCode
                 MainForm.StrSqlT.CommandText = "insert into Customer(" & StrColumn & ") values (" & StrInsert & ")"
                 MainForm.StrSqlT.ExecuteNonQuery()
+L1:
 0:
                 If (Trim(Err.Description) <> "") Then
                     MsgBox(Err.Description)
@@ -340,6 +342,7 @@ ADD:
                 DaT = New SqlDataAdapter("Select * from branch Order by BranchCode", CoN)
                 CmD = New SqlCommandBuilder(DaT)
                 DaT.Fill(DaTTAB)
+                CoN.Close()
                 For R = 0 To DaTTAB.Rows.Count - 1
                     If Val(DaTTAB.Rows(R)!BranchCode & "") <> 0 Then NullBranch = NullBranch & "BR" & Val(DaTTAB.Rows(R)!BranchCode & "") & "='',"
                 Next
@@ -363,6 +366,7 @@ ADD:
                     End If
 
                     MAINS = HeadMainCon.BeginTransaction
+                    On Error GoTo L0
                     MainForm.StrSqlT.Transaction = MAINS
 
                     StrColumn = "cusname,"
@@ -471,6 +475,7 @@ ADD:
                         MainForm.RSS.Close()
                     End If
                     MAINS = HeadMainCon.BeginTransaction
+                    On Error GoTo L0
                     MainForm.StrSqlT.Transaction = MAINS
                     MainForm.StrSqlT.CommandText = "update Customer set " & StrColumn & " where cuscode=" & CusCode
                     MainForm.StrSqlT.ExecuteNonQuery()
@@ -491,7 +496,7 @@ ADD:
                 StrColumn = StrColumn & "Branch="
                 StrColumn = StrColumn & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))) & ","
                 StrColumn = StrColumn & "DepartmentCode="
-                StrColumn = StrColumn & Val(Trim(Mid(CboDepartment.Text, InStr(Trim(CboDepartment.Text), "`") + 1))) & ","
+                StrColumn = StrColumn & Val(Trim(Mid(Trim(CboDepartment.Text), InStr(Trim(CboDepartment.Text), "`") + 1))) & ","
                 StrColumn = StrColumn & "DesignationCode="
                 StrColumn = StrColumn & Val(Trim(Mid(CboDesignation.Text, InStr(Trim(CboDesignation.Text), "`") + 1))) & ","
                 If UCase(Trim(Mid(Trim(CboRetd.Text), 1, 1))) = "Y" Then
@@ -656,7 +661,7 @@ ADD:
                     StrColumn = StrColumn & "Branch,"
                     StrInsert = StrInsert & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))) & ","
                     StrColumn = StrColumn & "DepartmentCode,"
-                    StrInsert = StrInsert & Val(Trim(Mid(CboDepartment.Text, InStr(Trim(CboDepartment.Text), "`") + 1))) & ","
+                    StrInsert = StrInsert & Val(Trim(Mid(Trim(CboDepartment.Text), InStr(Trim(CboDepartment.Text), "`") + 1))) & ","
                     StrColumn = StrColumn & "DesignationCode,"
                     StrInsert = StrInsert & Val(Trim(Mid(CboDesignation.Text, InStr(Trim(CboDesignation.Text), "`") + 1))) & ","
                     If UCase(Trim(Mid(Trim(CboRetd.Text), 1, 1))) = "Y" Then
