@@ -37,6 +37,7 @@ Partial Public Class frmOperator
         Dim Dcode, DesigCode As Double
         Dim Branch As Double
         If e.KeyCode = Keys.Enter Then
+            If cusflx.SelectedItems.Count = 0 Then Exit Sub
             PhotoPicture.Load(SKCurDir & "/sksun.jpg")
             If Trim(TxtPictPath.Text) = "" Then
                 MsgBox("Operator Picture Path Set in Controls")
