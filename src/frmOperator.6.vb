@@ -263,7 +263,7 @@ Partial Public Class frmOperator
             ' Text after the backtick must parse to a non-zero number. For example, "SALES`12"
             ' gives 12 and is accepted. With no backtick, InStr gives 0, so the whole text is
             ' parsed, and Val("SALES") = 0 is rejected.
-            If Val(Trim(Mid(CboDepartment.Text, InStr(Trim(CboDepartment.Text), "`") + 1))) = 0 Then
+            If Val(Trim(Mid(Trim(CboDepartment.Text), InStr(Trim(CboDepartment.Text), "`") + 1))) = 0 Then
                 MsgBox("Invalid Department")
                 ' Leaving early keeps focus on the department box until a valid entry is made.
                 Exit Sub
@@ -369,10 +369,15 @@ Partial Public Class frmOperator
             SendMessage(hCap, WM_CAP_SET_PREVIEW, True, 0)
         End If
     End Sub
+    Private Declare Function DestroyWindow Lib "user32" (ByVal hWnd As Integer) As Integer
     Private Sub cmdCloseCamara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCloseCamara.Click
 
         Dim Mm As Integer
         Mm = SendMessage(hCap, WM_CAP_DRIVER_DISCONNECT, 0, 0)
+        If hCap <> 0 Then
+            DestroyWindow(hCap)
+            hCap = 0
+        End If
         PhotoPicture.Visible = True
         PhotoPicture1.Visible = False
         PhotoPicture.Refresh()
@@ -400,6 +405,7 @@ Partial Public Class frmOperator
         PhotoPicture.Load(SKCurDir & "/sksun.jpg")
     End Sub
     Private Sub cmdFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFile.Click
+        SKOpenFileDialog.FileName = ""
         SKOpenFileDialog.ShowDialog()
         ' A cancelled dialog and a file that no longer exists both fall back to the placeholder
         ' picture.
