@@ -91,6 +91,7 @@ Partial Public Class frmOperator
                     If CboDepartment.Items.Count > 0 Then CboDepartment.Text = CboDepartment.Items(0)
                     If CboDesignation.Items.Count > 0 Then CboDesignation.Text = CboDesignation.Items(0)
                 End If
+                rsEmployee.Close()
                 
             End If
           
@@ -153,6 +154,7 @@ Partial Public Class frmOperator
                 If CboDepartment.Items.Count > 0 Then CboDepartment.Text = CboDepartment.Items(0)
                 If CboDesignation.Items.Count > 0 Then CboDesignation.Text = CboDesignation.Items(0)
             End If
+            rsEmployee.Close()
 
         End If
     End Sub
@@ -254,7 +256,7 @@ Partial Public Class frmOperator
         If e.KeyCode = 13 Then
             ' The department and designation must each carry a non-zero numeric code after the
             ' backtick. A missing or non-numeric code gives 0 from Val and is rejected.
-            If Val(Trim(Mid(CboDepartment.Text, InStr(Trim(CboDepartment.Text), "`") + 1))) = 0 Then
+            If Val(Trim(Mid(Trim(CboDepartment.Text), InStr(Trim(CboDepartment.Text), "`") + 1))) = 0 Then
                 MsgBox("Invalid Department")
                 Exit Sub
             End If
