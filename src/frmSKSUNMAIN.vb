@@ -141,15 +141,20 @@ SKSKIP:
             End If
             Exit Sub
         Else
+            If e.KeyCode = Keys.Back Then
+                If Len(b) > 0 Then b = Mid(b, 1, Len(b) - 1)
+                Exit Sub
+            End If
             If e.KeyCode > 47 And e.KeyCode < 58 Then
                 kk = e.KeyCode + 138 + 48
             Else
                 kk = e.KeyCode + 138
             End If
-            b = b & Chr(kk)
+            b = b & If(kk > 255, ChrW(kk), Chr(kk))
         End If
         Exit Sub
 ERR1:
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub txtpassword_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtpassword.Leave
@@ -307,7 +312,7 @@ ERR1:
             End If
         End If
         If KeyAscii = 13 Then
-            If Not IsNothing(Trim(cbouser.Text)) Then
+            If Trim(cbouser.Text) <> "" Then
                 txtpassword.Text = Nothing
                 txtpassword.Focus()
             Else
@@ -458,6 +463,7 @@ ERR1:
         Dim NoFree As Double
         Dim setup As String = Nothing
         Dim g As ListView = LSTYEAR
+        If LSTYEAR.SelectedItems.Count = 0 Then Exit Sub
         FrDate = Trim(LSTYEAR.SelectedItems(0).SubItems(1).Text)
         ToDate = Trim(LSTYEAR.SelectedItems(0).SubItems(2).Text)
         FileOpen(1, SKCurDir & "\year.txt", OpenMode.Input, OpenAccess.Read, OpenShare.Default, Len(1))
@@ -535,6 +541,7 @@ ERR1:
         g = Nothing
     End Sub
     Private Sub cmdlogin_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmdlogin.KeyDown
+        If e.KeyCode <> Keys.F1 Then Exit Sub
         Call cmdlogin_Click(cmdlogin, e)
         If Val(UserCode) = 0 Then Exit Sub
         If e.KeyCode = Keys.F1 Then
@@ -613,7 +620,7 @@ sksun:
                     StrColumn = StrColumn & "ControlCode,"
                     StrInsert = StrInsert & "'" & StrMnuName & "',"
                     StrColumn = StrColumn & "MainMenuName,"
-                    StrInsert = StrInsert & "'" & StrMnuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrMnuText, "'", "''") & "',"
                     StrColumn = StrColumn & "visible,"
                     StrInsert = StrInsert & "'N',"
                     StrColumn = StrColumn & "Access,"
@@ -656,6 +663,7 @@ sksun:
                     If RS.IsClosed = False Then RS.Close()
                 End If
                 Err.Description = ""
+                CloseSecurityConnections(Mainco, Tranco, False)
                 GoTo sksun
             Else
                 TRANS.Rollback()
@@ -664,8 +672,19 @@ sksun:
             End If
         End If
         If RS.IsClosed = False Then RS.Close()
+        CloseSecurityConnections(Mainco, Tranco, False)
         Exit Sub
 skerr1: MsgBox(Err.Description)
+        CloseSecurityConnections(Mainco, Tranco, G = 1)
+    End Sub
+
+    Private Sub CloseSecurityConnections(ByVal Mainco As SqlConnection, ByVal Tranco As SqlConnection, ByVal RollBack As Boolean)
+        Try
+            If RollBack AndAlso TRANS IsNot Nothing AndAlso TRANS.Connection IsNot Nothing Then TRANS.Rollback()
+        Catch ex As Exception
+        End Try
+        If Mainco IsNot Nothing Then Mainco.Close()
+        If Tranco IsNot Nothing Then Tranco.Close()
     End Sub
 
 
@@ -690,11 +709,11 @@ skerr1: MsgBox(Err.Description)
                     StrColumn = StrColumn & "ControlCode,"
                     StrInsert = StrInsert & "'" & subMenuItem.Tag & "',"
                     StrColumn = StrColumn & "MainMenuName,"
-                    StrInsert = StrInsert & "'" & StrMnuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrMnuText, "'", "''") & "',"
                     StrColumn = StrColumn & "SubMenuName,"
-                    StrInsert = StrInsert & "'" & StrSubMenuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrSubMenuText, "'", "''") & "',"
                     StrColumn = StrColumn & "MenuName,"
-                    StrInsert = StrInsert & "'" & subMenuItem.Text & "',"
+                    StrInsert = StrInsert & "'" & Replace(subMenuItem.Text, "'", "''") & "',"
                     StrColumn = StrColumn & "visible,"
                     StrInsert = StrInsert & "'N',"
                     StrColumn = StrColumn & "Access,"
@@ -759,11 +778,11 @@ ScanError:
                     StrColumn = StrColumn & "ControlCode,"
                     StrInsert = StrInsert & "'" & subMenuItem.Tag & "',"
                     StrColumn = StrColumn & "MainMenuName,"
-                    StrInsert = StrInsert & "'" & StrMnuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrMnuText, "'", "''") & "',"
                     StrColumn = StrColumn & "SubMenuName,"
-                    StrInsert = StrInsert & "'" & StrSubMenuText & "',"
+                    StrInsert = StrInsert & "'" & Replace(StrSubMenuText, "'", "''") & "',"
                     StrColumn = StrColumn & "MenuName,"
-                    StrInsert = StrInsert & "'" & subMenuItem.Text & "',"
+                    StrInsert = StrInsert & "'" & Replace(subMenuItem.Text, "'", "''") & "',"
                     StrColumn = StrColumn & "visible,"
                     StrInsert = StrInsert & "'N',"
                     StrColumn = StrColumn & "Access,"
@@ -822,15 +841,20 @@ ScanError:
             cmdlogin.Focus()
             Exit Sub
         Else
+            If e.KeyCode = Keys.Back Then
+                If Len(b) > 0 Then b = Mid(b, 1, Len(b) - 1)
+                Exit Sub
+            End If
             If e.KeyCode > 47 And e.KeyCode < 58 Then
                 kk = e.KeyCode + 138 + 48
             Else
                 kk = e.KeyCode + 138
             End If
-            b = b & Chr(kk)
+            b = b & If(kk > 255, ChrW(kk), Chr(kk))
         End If
         Exit Sub
 ERR1:
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub txtpassword1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtpassword1.Leave
