@@ -91,6 +91,8 @@ Public Class frmYearEnd
             TxtOper_Pass.Text = b
             ENT()
             b = Nothing
+        ElseIf e.KeyCode = Keys.Back Then
+            If Len(b) > 0 Then b = Mid(b, 1, Len(b) - 1)
         Else
             ' Letter key codes are the same with or without Shift, so case is not captured. NumPad
             ' digits (96 to 105) take the other branch and produce different characters from
@@ -100,11 +102,11 @@ Public Class frmYearEnd
             Else
                 S1 = e.KeyCode + 138
             End If
-            ' Every non-Enter key appends a character here, including Backspace and Shift, and
-            ' nothing removes one. b starts empty again only after Enter. Chr maps codes above 127
+            ' Every other key appends a character here, including Shift; Backspace removes the last
+            ' one. b starts empty again only after Enter. Chr maps codes above 127
             ' through the system ANSI code page, so the characters produced, and the stored
             ' passwords that match them, depend on that page.
-            b = b + Chr(CInt(S1))
+            b = b + If(CInt(S1) > 255, ChrW(CInt(S1)), Chr(CInt(S1)))
         End If
     End Sub
     ''' <summary>
@@ -189,7 +191,7 @@ Public Class frmYearEnd
                 ' "16", one period after yearstr. Every statement below reads from yearstr and
                 ' writes into this name.
                 SKNEXTCon = conset.compcode & Mid(nextyearstr, Len(nextyearstr) - 1, Len(nextyearstr)) & Mid(nextyearstr + 1, Len(nextyearstr) - 1, Len(nextyearstr))
-                Dim SKConMast As New SqlConnection
+                Using SKConMast As New SqlConnection
                 SKConMast.ConnectionString = conset.MastStr
                 SKConMast.Open()
                 ' The +1 steps in this routine total 98 before the bar is forced to Maximum at the
@@ -1419,6 +1421,7 @@ Public Class frmYearEnd
 
                 End
 
+                End Using
 
             Else
                 ' Choosing No creates nothing, and year.txt and the databases stay as they were.
