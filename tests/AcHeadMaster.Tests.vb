@@ -99,6 +99,26 @@ Public Class AcHeadMasterTests
         Assert.Equal("EDT2", Ui.Row(conset.TRANDB, "select DealerSeal from AcHeadMaster where CusCode=" & C)("DealerSeal"))
     End Sub
 
+    ' A customer made at job card entry has no bank or tax details (NULL); found and loaded straight after one that has
+    ' them, and saved, it keeps none of the earlier customer's.
+    <Fact> Public Sub EditsCustomerWithoutBankDetailsLoadedAfterOneWithThem()
+        Setup.Start()
+        For Each Q In {"insert into Customer(CusCode,CusName,BankName,TinNo,De) values (96,'KUMAR BANKED','CANARA BANK','TIN96','N')",
+                       "insert into Customer(CusCode,CusName,De) values (97,'SELVI JOBCARD','N')",
+                       "insert into LinkAcHead(Active,CusCode,Branch) values ('Y',97,1)", "insert into LinkAcHead(Active,CusCode,ProjectCode) values ('Y',97,6)"}
+            Using Con As New SqlConnection(Setup.ConStr(conset.MAINDB)), Cmd As New SqlCommand(Q, Con)
+                Con.Open() : Cmd.ExecuteNonQuery()
+            End Using
+        Next
+        Ui.Run(Sub()
+                   Dim F = Screen()
+                   Load(F, "KUMAR BANKED")
+                   F.TxtName.Text = "SELVI JOBCARD" : F.cusflx.Items(0).Selected = True : Ui.Key(F.cusflx, Keys.Enter)
+                   Ui.Click(F.CmdSave)
+               End Sub)
+        Assert.Equal("/", String.Join("/", Ui.Row(conset.MAINDB, "select BankName,TinNo from Customer where CusCode=97").Values))
+    End Sub
+
     <Fact> Public Sub DeletesLoadedCustomer()
         Setup.Start()
         Ui.Run(Sub()
