@@ -64,6 +64,25 @@ Public Class AcHeadMasterTests
         Assert.Equal("ASSETS/SUNDRY DEBTORS/ADD1/N", String.Join("/", Ui.Row(conset.TRANDB, "select AcGroup,AcSubGroup,DealerSeal,De from AcHeadMaster where CusCode=" & C).Values))
     End Sub
 
+    ' A pincode longer than its column is refused by the database: that add is rolled back with the message, and the
+    ' next add saves.
+    <Fact> Public Sub AddsAgainAfterAnAddTheDatabaseRefuses()
+        Setup.Start()
+        Ui.Run(Sub()
+                   Dim F = Screen()
+                   Ui.Click(F.CmdAdd)
+                   F.CboGroup.Text = "ASSETS" : F.CboSubGroup.Text = "SUNDRY DEBTORS"
+                   F.TxtName.Text = "RAVI LONGPIN" : F.TxtPincode.Text = "600040 CHENNAI"
+                   F.LstBranch.Items(1).Checked = True : F.CboProject.Items(1).Checked = True
+                   Ui.Click(F.CmdSave)
+                   Add(F, "RAVI AGAIN", "AGN1")
+               End Sub)
+        Assert.Null(Ui.Row(conset.MAINDB, "select * from Customer where CusName='RAVI LONGPIN'"))
+        Dim C = Code("RAVI AGAIN")
+        Assert.Contains("Saved Customer Code " & CDbl(C), Ui.Messages)
+        Assert.Equal(C, CDec(Ui.Row(conset.MAINDB, "select CusCode from Code")("CusCode")))
+    End Sub
+
     <Fact> Public Sub FindsByNameAndByDealerSeal()
         Setup.Start()
         Dim ByName, BySeal As String
