@@ -161,7 +161,7 @@ Partial Public Class FrmJobCardEntryS
                 Rs = SKDATA("select * from Code", MainCon)
 
                 If Rs.Read Then
-                    CusCode = IIf(Rs.Item("cuscode") & "" = "", 1, Rs.Item("cuscode") + 1)
+                    CusCode = If(Rs.Item("cuscode") & "" = "", 1, Rs.Item("cuscode") + 1)
                 End If
                 CmdY.CommandText = "Update Code set CusCode=" & CusCode
 
@@ -494,7 +494,11 @@ ErrHand:
             If Trim(Err.Description) <> "" Then GoTo ErrOut
 
             TranY.Commit()
+            TranY = Nothing
             TranX.Commit()
+            TranX = Nothing
+            MainConX.Close()
+            TranConY.Close()
             ToBillNo = 0
 
 
@@ -522,10 +526,13 @@ ErrHand:
             Exit Sub
 ' Reached on any error, which undoes the work in both transactions before the message is shown.
 ErrOut:
-            TranY.Rollback()
-            TranX.Rollback()
+            If Not TranY Is Nothing Then TranY.Rollback()
+            If Not TranX Is Nothing Then TranX.Rollback()
+            If Not MainConX Is Nothing Then MainConX.Close()
+            If Not TranConY Is Nothing Then TranConY.Close()
             MsgBox(Err.Description)
             Err.Description = ""
+            CmdSave.Enabled = True
         Else
             MsgBox("No Record Save")
         End If
