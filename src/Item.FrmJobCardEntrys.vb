@@ -206,14 +206,18 @@ Partial Public Class FrmJobCardEntryS
                         cmd.ExecuteNonQuery()
 ProcErr:
                         If Trim(Err.Description) <> "" Then
-                            Cntrn1.Rollback()
-                            Cntrn.Rollback()
+                            If Not Cntrn1 Is Nothing Then Cntrn1.Rollback()
+                            If Not Cntrn Is Nothing Then Cntrn.Rollback()
+                            If Not CntCon Is Nothing Then CntCon.Close()
+                            If Not CntCon1 Is Nothing Then CntCon1.Close()
                             MsgBox(Err.Description)
                             Err.Description = ""
                             Exit Sub
                         End If
                         Cntrn1.Commit()
                         Cntrn.Commit()
+                        CntCon.Close()
+                        CntCon1.Close()
                         TRefNo = 0
                     Else
 
