@@ -5,7 +5,7 @@ Imports System.Reflection
 ''' licensed company. Each test keeps to its own book.</summary>
 Public Class JobCardSilverTests
     Private Shared WithEvents Answerer As System.Windows.Forms.Timer
-    ''' <summary>The file the open-file dialog is given, as a user types its name and presses Open.</summary>
+    ''' <summary>The file the open-file dialog is given, as a user types its name and presses Open (Nothing: Cancel).</summary>
     Private Shared PickFile As String
     Private Shared Waited As Integer
 
@@ -15,6 +15,7 @@ Public Class JobCardSilverTests
         Waited += 1 : If Waited < 10 Then Return ' Mono's dialog hangs when closed before its folder view is filled
         Waited = 0
         Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F.SKOpenFileDialog)
+        If PickFile Is Nothing Then CType(Field("cancelButton"), Button).PerformClick() : Return
         CType(Field("fileNameComboBox"), ComboBox).Text = PickFile
         CType(Field("openSaveButton"), Button).PerformClick()
     End Sub
@@ -191,6 +192,19 @@ Public Class JobCardSilverTests
                    Dim Snap = File.ReadAllBytes(Path.Combine(Setup.Folder, conset.Node_Id & "JOB.jpg"))
                    Finish("SILVER CAMERA", "91.6")
                    Assert.Equal(Snap, Photo("62"))
+               End Sub)
+    End Sub
+
+    <Fact> Public Sub CancelledFileDialogKeepsTheSnappedPhoto()
+        Ui.Run(Sub()
+                   Open()
+                   Begin("63", "1")
+                   PickFile = Path.Combine(Setup.Folder, "Bill.jpg") : Ui.Click(F.cmdFile)
+                   Ui.Click(F.cmdCamara) : Ui.Click(F.cmdSnap)
+                   Dim Snap = File.ReadAllBytes(Path.Combine(Setup.Folder, conset.Node_Id & "JOB.jpg"))
+                   PickFile = Nothing : Ui.Click(F.cmdFile)
+                   Finish("SILVER CANCEL", "91.6")
+                   Assert.Equal(Snap, Photo("63"))
                End Sub)
     End Sub
 End Class
