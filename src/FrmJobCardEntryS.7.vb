@@ -17,7 +17,7 @@ Partial Public Class FrmJobCardEntryS
         Dim PYear As String
         Dim Sqlst As String
         Dim loopCnt As Integer
-        Dim nxnpt As Integer = 0
+        Dim TopShift As Integer = 0
         Dim lftSta As Integer
         Dim mlnceger As Integer
         Dim mlnval As Double
@@ -87,7 +87,7 @@ Partial Public Class FrmJobCardEntryS
 
             ' On the pre-printed form every row moves up 3 units to line up with the printed
             ' boxes.
-            nxnpt = -3
+            TopShift = -3
         End If
         ' Quotes in the text values are doubled, and the line set goes through Val. Deleted rows
         ' (de = 'Y') are excluded. Only the first row in intlineset order is printed.
@@ -131,26 +131,26 @@ Partial Public Class FrmJobCardEntryS
             bal = Format(Val(estpt) - Val(advpt), "0.00")
             rpt = Format(DTB("RecdTime"), "hh : mm tt")
             pt = Trim(DTB("RecdStaff") & "")
-            ' Rows are 22 units apart, with y = nxnpt + offset + loopCnt * 22. For example, the
+            ' Rows are 22 units apart, with y = TopShift + offset + loopCnt * 22. For example, the
             ' customer name on the pre-printed form sits at -3 - 35 + 14 * 22 = 270.
             loopCnt = 14
             Sqlst = Trim(DTB("CusName") & "")
             If chkPreDefinedPaper.Checked Then
-                e.Graphics.DrawString(Sqlst, sFont12, Brushes.Black, lftSta + 0 + 10 + 25, nxnpt + -35 + loopCnt * 22)
+                e.Graphics.DrawString(Sqlst, sFont12, Brushes.Black, lftSta + 0 + 10 + 25, TopShift + -35 + loopCnt * 22)
             Else
-                e.Graphics.DrawString(Sqlst, sFont12, Brushes.Black, lftSta + 0 + 10 + 25, nxnpt + -30 + loopCnt * 22)
+                e.Graphics.DrawString(Sqlst, sFont12, Brushes.Black, lftSta + 0 + 10 + 25, TopShift + -30 + loopCnt * 22)
             End If
 
 
             Sqlst = Trim(DTB("IMEINo") & "")
-            e.Graphics.DrawString(Sqlst, sFont11, Brushes.Black, lftSta + 0 + 450, nxnpt + -33 + loopCnt * 22)
+            e.Graphics.DrawString(Sqlst, sFont11, Brushes.Black, lftSta + 0 + 450, TopShift + -33 + loopCnt * 22)
 
             loopCnt += 1
             Sqlst = Trim(DTB("Complaints") & "")
             If chkPreDefinedPaper.Checked Then
-                Br = New RectangleF(lftSta + 0 + 10 + 25, nxnpt + 3 - 17 + loopCnt * 22, 325, 60)
+                Br = New RectangleF(lftSta + 0 + 10 + 25, TopShift + 3 - 17 + loopCnt * 22, 325, 60)
             Else
-                Br = New RectangleF(lftSta + 0 + 10 + 25, nxnpt + 3 - 12 + loopCnt * 22, 325, 60)
+                Br = New RectangleF(lftSta + 0 + 10 + 25, TopShift + 3 - 12 + loopCnt * 22, 325, 60)
             End If
 
 
@@ -164,16 +164,16 @@ Partial Public Class FrmJobCardEntryS
 
             Sqlst = Format(DTB("RDate"), "dd/MMM/yyyy")
 
-            e.Graphics.DrawString(Sqlst, sFont11, Brushes.Black, lftSta + 3 + 450, nxnpt + -13 + loopCnt * 22)
+            e.Graphics.DrawString(Sqlst, sFont11, Brushes.Black, lftSta + 3 + 450, TopShift + -13 + loopCnt * 22)
             loopCnt += 2
 
             Sqlst = Trim(DTB("OthRemarks") & "")
 
-            e.Graphics.DrawString(Sqlst, sFont11, Brushes.Black, lftSta + 10 + 375, nxnpt + -20 + loopCnt * 22)
+            e.Graphics.DrawString(Sqlst, sFont11, Brushes.Black, lftSta + 10 + 375, TopShift + -20 + loopCnt * 22)
             loopCnt += 2
 
             Sqlst = Format(Val(DTB("Purity") & ""), "0.00")
-            e.Graphics.DrawString(Sqlst, sFont16, Brushes.Black, lftSta + 10 + 535, nxnpt + -18 + loopCnt * 22)
+            e.Graphics.DrawString(Sqlst, sFont16, Brushes.Black, lftSta + 10 + 535, TopShift + -18 + loopCnt * 22)
             PhotoPicture.Load(SKCurDir & "\sksun.jpg")
 
             ' The stored photo is named after the job card, so card A12 looks for A12Job.jpg in
@@ -184,7 +184,7 @@ Partial Public Class FrmJobCardEntryS
             ' Dir returns an empty string when the file is absent, and then no photo is drawn.
             If Dir(Trim(TxtPictPath.Text) & "\" & PictSavname, FileAttribute.Normal) <> "" Then
                 PhotoPicture.Load(Trim(TxtPictPath.Text) & "\" & PictSavname)
-                e.Graphics.DrawImage(PhotoPicture.Image, 25, nxnpt + -30 + loopCnt * 22, 405, 145)
+                e.Graphics.DrawImage(PhotoPicture.Image, 25, TopShift + -30 + loopCnt * 22, 405, 145)
             End If
         End If
 

@@ -16,10 +16,10 @@ Partial Public Class FrmJobCardEntryS
                 Exit Sub
             End If
 
-            Dim KDB1 As Integer = 1
+            Dim NextSNo As Integer = 1
             Dim RH As SqlDataReader = conset.SKDATA("Select * from BControl ", TranCon)
             If RH.Read Then
-                KDB1 = Val(RH.Item("LotNo") & "") + 1
+                NextSNo = Val(RH.Item("LotNo") & "") + 1
                 YearNo = Trim(RH.Item("YearControl") & "")
             End If
             Dim TRefNo As Double
@@ -29,10 +29,10 @@ Partial Public Class FrmJobCardEntryS
             Dim Cntrn As SqlTransaction
             Dim ICNo As Long
             Dim IRefNo As Double
-            Dim RqqH As SqlDataReader
+            Dim Rdr As SqlDataReader
             Dim cmd As SqlCommand
 
-            Dim TRqqH As SqlDataReader
+            Dim TRdr As SqlDataReader
             Dim TCmd As SqlCommand
             Dim TStrPrint As String
             Dim CntCon1 As SqlConnection
@@ -65,7 +65,7 @@ Partial Public Class FrmJobCardEntryS
                 End If
                 DtpTranDate.Focus()
             Else
-                If Val(KDB1) < Val(TxtSNo.Text) And Val(TxtSNo.Text) > 100 Then
+                If Val(NextSNo) < Val(TxtSNo.Text) And Val(TxtSNo.Text) > 100 Then
                     If MsgBox("Are You Generate Missing S.No", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "T.Raman") = vbYes Then
                         DtpRDate.Value = Format(DtpTranDate.Value, "dd/MMM/yyyy")
                         If DtpRDate.Value > MainForm.DtpServerDate.Value Then
@@ -92,27 +92,27 @@ Partial Public Class FrmJobCardEntryS
                         ICNo = 1
                         IRefNo = 1
                         YearNo = ""
-                        TRqqH = conset.SKDATA("Select * from BControl", TranCon)
-                        If TRqqH.Read Then
-                            If TRqqH.Item("RefNo") Is DBNull.Value = False Then
-                                IRefNo = TRqqH.Item("RefNo")
+                        TRdr = conset.SKDATA("Select * from BControl", TranCon)
+                        If TRdr.Read Then
+                            If TRdr.Item("RefNo") Is DBNull.Value = False Then
+                                IRefNo = TRdr.Item("RefNo")
                             End If
-                            If TRqqH.Item("JobCardNo") Is DBNull.Value = False Then
-                                ICNo = TRqqH.Item("JobCardNo")
+                            If TRdr.Item("JobCardNo") Is DBNull.Value = False Then
+                                ICNo = TRdr.Item("JobCardNo")
                             End If
-                            YearNo = IIf(TRqqH.Item("YearControl") & "" = "", "", TRqqH.Item("YearControl"))
+                            YearNo = IIf(TRdr.Item("YearControl") & "" = "", "", TRdr.Item("YearControl"))
                         End If
-                        If TRqqH.IsClosed = False Then TRqqH.Close()
+                        If TRdr.IsClosed = False Then TRdr.Close()
                         CntCon = New SqlConnection(MainStr)
                         CntCon1 = New SqlConnection(TranStr)
                         CntCon.Open()
                         CntCon1.Open()
                         TCmd = New SqlCommand("Select * from sysobjects", CntCon)
-                        TRqqH = TCmd.ExecuteReader
-                        If TRqqH.IsClosed = False Then TRqqH.Close()
+                        TRdr = TCmd.ExecuteReader
+                        If TRdr.IsClosed = False Then TRdr.Close()
                         cmd = New SqlCommand("select * from sysobjects", CntCon1)
-                        RqqH = cmd.ExecuteReader
-                        If RqqH.IsClosed = False Then RqqH.Close()
+                        Rdr = cmd.ExecuteReader
+                        If Rdr.IsClosed = False Then Rdr.Close()
                         Cntrn = CntCon.BeginTransaction
                         Cntrn1 = CntCon1.BeginTransaction
                         Tmp = 1
@@ -120,9 +120,9 @@ Partial Public Class FrmJobCardEntryS
                         cmd.Transaction = Cntrn1
                         cmd.CommandText = "Update Bcontrol set RefNo=RefNo"
                         cmd.ExecuteNonQuery()
-                        For I = KDB1 To Val(TxtSNo.Text) - 1
-                            RqqH = conset.SKDATA("Select * from JobWorks with (nolock) where isnull(IMEINO,'')='" & Format(I, "0000") & "' and isnull(BookNo,'')='" & Replace(Trim(TxtBookNo.Text), "'", "''") & "'", TranCon)
-                            If RqqH.Read = False Then
+                        For I = NextSNo To Val(TxtSNo.Text) - 1
+                            Rdr = conset.SKDATA("Select * from JobWorks with (nolock) where isnull(IMEINO,'')='" & Format(I, "0000") & "' and isnull(BookNo,'')='" & Replace(Trim(TxtBookNo.Text), "'", "''") & "'", TranCon)
+                            If Rdr.Read = False Then
                                 ICNo = ICNo + 1
                                 IRefNo = IRefNo + 1
 
