@@ -137,6 +137,7 @@ Partial Public Class FrmJobCardDelivery
             If RsCmd.IsClosed = False Then RsCmd.Close()
             Dim Trans As SqlTransaction = MasterCon.BeginTransaction
             Dim TranTrans As SqlTransaction = TranCon.BeginTransaction
+            On Error GoTo SaveErrHand
 
             BillFlag = 1
 
@@ -530,7 +531,7 @@ Partial Public Class FrmJobCardDelivery
             ' Any other length skips it and the save still continues.
             If Len(Trim(CustomerMobile)) >= 10 And Len(Trim(CustomerMobile)) <= 12 Then
                 StrColumn = "Message"
-                StrValue = "'Your Mobile Delivery Booking No: " & Replace(Trim(CboJobCardNo.Text), "'", "''") & " Delivered Date : " & Format(DtpTranDate.Value, "dd/MMM/yyyy hh:mm tt")
+                StrValue = "'Your Mobile Delivery Booking No: " & Replace(Trim(CboJobCardNo.Text), "'", "''") & " Delivered Date : " & Format(DtpDeliveryDate.Value, "dd/MMM/yyyy hh:mm tt")
                 StrValue = StrValue & " By QuickFix Mobiles, Contact : 90000 00000'"
                 StrColumn = StrColumn & ",INSERTDATE"
                 StrValue = StrValue & ",'" & Now.ToString("dd/MMM/yyyy") & "'"
@@ -566,6 +567,8 @@ SaveErrHand:
             If Trim(Err.Description) <> "" Then
                 TranTrans.Rollback()
                 Trans.Rollback()
+                TranCon.Close()
+                MasterCon.Close()
                 MsgBox(Err.Description, MsgBoxStyle.OkOnly)
                 Err.Description = ""
                 Exit Sub
@@ -575,6 +578,8 @@ SaveErrHand:
             ' between the two commits leaves them out of step.
             TranTrans.Commit()
             Trans.Commit()
+            TranCon.Close()
+            MasterCon.Close()
 
             CusCode = 0
             MsgBox("Delivery No : " & RecIssNo, MsgBoxStyle.Information + MsgBoxStyle.MsgBoxSetForeground, "P.Raman")
