@@ -69,7 +69,7 @@ Partial Public Class FrmJobCardDelivery
                 CboCashCounter = conset.FillComboBox(CboCashCounter, "select CashCounter Name,CashcounterCode Code from CashCounter where isnull(Active,'')<>'N' and isnull(Node_id,'')='" & Trim(Node_Id) & "'", MainCon, "")
                 If CboCashCounter.Items.Count > 0 Then CboCashCounter.Text = CboCashCounter.Items(0)
                 CboCashCounter_KeyDown(CboCashCounter, E1)
-            ElseIf cboProject.Items.Count = 1 Then
+            ElseIf cboProject.Items.Count = 0 Then
                 MsgBox("Invalid Project")
                 Return
             Else
