@@ -213,6 +213,7 @@ Partial Public Class FrmJobCardDelivery
                 addressShow = True
             End If
         End With
+        sqlcn.Close()
 
     End Sub
 
