@@ -274,6 +274,7 @@ Partial Public Class FrmJobCardReady
                     RSCC.Close()
                     Exit Sub
                 End If
+                RSCC.Close()
             End If
             ' This is reached only when no customer has the code. A positive unknown code puts the
             ' form into new-entry mode.
