@@ -78,6 +78,7 @@ Partial Public Class FrmJobCardReturnEntry
                 addressShow = True
             End If
         End With
+        Sqlconn.Close()
     End Sub
     Private Sub TxtName_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtName.KeyDown
         If e.KeyCode = Keys.F1 Then
