@@ -198,6 +198,7 @@ Partial Public Class FrmJobCardReturnEntry
                     ' fallback below.
                     TxtName.Text = rscode.Item("cusname") & "" : cusflx.Visible = False : rscode.Close() : Exit Sub
                 End If
+                rscode.Close()
             End If
             ' A positive code with no matching customer switches to new-entry mode.
             If Val(TxtCusCode.Text) > 0 Then EntMode = 1
