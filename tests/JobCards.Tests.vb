@@ -115,6 +115,19 @@ Public Class JobCardTests
                End Sub)
     End Sub
 
+    <Fact> Public Sub ReadySmsGivesTheReadyTimeChosen()
+        Setup.Start()
+        Ui.Run(Sub()
+                   Dim JobNo = NewCard("READY SMS CUSTOMER", "0")
+                   Menu(Forms.MainForm.MnuJobCardReady)
+                   Dim F = Forms.FrmJobCardReady
+                   Pick(F.CboJobCardNo, JobNo)
+                   F.DtpReadyDate.Value = Today
+                   Ui.Key(F.DtpReadyDate, Keys.Enter) : Type(F.CboStaff, "SURESH") : Type(F.TxtFinalAmt, "1200")
+                   Assert.NotNull(Ui.Row(Setup.Company & "MAIN", "select SEND from SMSTable where Message like '%No: " & JobNo & " Ready Date : " & Format(Today, "dd/MMM/yyyy hh:mm tt") & " %'"))
+               End Sub)
+    End Sub
+
     <Fact> Public Sub DeliveryDeliversReadyCardAndPrintsWarrantyCard()
         Setup.Start()
         Ui.Run(Sub()
@@ -136,6 +149,7 @@ Public Class JobCardTests
                    Assert.Contains("Delivery No : " & C("DeliveryNo"), Ui.Messages)
                    Assert.Equal(4, CInt(Ui.Row(conset.TRANDB, "select count(*) N from Collection where BillNo='" & C("DeliveryBillNo") & "'")("N")))
                    Assert.Equal(1, Pages)
+                   Assert.NotNull(Ui.Row(Setup.Company & "MAIN", "select SEND from SMSTable where Message like '%No: " & JobNo & " Delivered Date : " & Format(CDate(C("DeliveryTime")), "dd/MMM/yyyy hh:mm tt") & " %'"))
                End Sub)
     End Sub
 
