@@ -121,6 +121,7 @@ Partial Public Class FrmJobCardReadyReport
                 Else
                     MsgBox("Invalid JobCardNo")
                 End If
+                DR.Close()
             Else
                 ' An empty job card number just moves focus on.
                 ChkFilter.Focus()
@@ -162,6 +163,7 @@ Partial Public Class FrmJobCardReadyReport
                 TxtName.Text = Trim(DR("CusName") & "")
                 cusflx.Visible = False
             End If
+            DR.Close()
         End If
 
     End Sub
@@ -188,7 +190,9 @@ Partial Public Class FrmJobCardReadyReport
             DR = SKDATA("Select * from JobWorks where isnull(de,'')<>'Y' and isnull(JobCardNo,'')='" & Replace(Trim(CboJobCardNo.Text), "'", "''") & _
                          "' and isnull(ReadyDate,'')<>'' and isnull(DeliveryDate,'')='' and Branch=" & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))), TranCon)
             If DR.Read Then
+                DR.Close()
             Else
+                DR.Close()
                 MsgBox("Invalid JobCardNo")
                 Exit Sub
             End If
