@@ -90,6 +90,7 @@ Partial Public Class FrmJobCardReturnReport
         Else
           MsgBox("Invalid JobCardNo")
         End If
+        RdJOBCARDCLEAR.Close()
       Else
         ' Enter with no job card number moves on to the filter box.
         ChkFilter.Focus()
@@ -125,6 +126,7 @@ Partial Public Class FrmJobCardReturnReport
         TxtName.Text = Trim(RdJOBCARDCLEAR("CusName") & "")
         cusflx.Visible = False
       End If
+      RdJOBCARDCLEAR.Close()
     End If
   End Sub
   Private Sub TxtFinalAmt_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFinalAmt.Enter
@@ -143,7 +145,9 @@ Partial Public Class FrmJobCardReturnReport
       ' is confirmed, not only when it was picked.
       Dim RdJOBCARD As SqlDataReader = SKDATA("Select * from JobWorks where isnull(de,'')<>'Y' and isnull(JobCardNo,'')='" & Replace(Trim(CboJobCardNo.Text), "'", "''") & "' and isnull(ReturnDate,'')<>'' and isnull(DeliveryDate,'')='' and Branch=" & Val(Trim(Mid(CboBranch.Text, InStr(Trim(CboBranch.Text), "`") + 1))) & "", trancon)
       If RdJOBCARD.Read Then
+        RdJOBCARD.Close()
       Else
+        RdJOBCARD.Close()
         MsgBox("Invalid JobCardNo")
         Exit Sub
       End If
