@@ -37,9 +37,10 @@ Partial Public Class FrmJobCardReadyReport
         Else
             If e.KeyCode = Keys.P Then
                 Dim PrnHed As String
-                ' The print header shows the From and To dates, e.g. "JOB CARD READY 01/Jan/2024 -
-                ' 31/Jan/2024".
-                PrnHed = "JOB CARD READY " + Format(DtpFrDate.Value, "dd/MMM/yyyy") + " - " + Format(DtpToDate.Value, "dd/MMM/yyyy")
+                ' With ChkFilter ticked the print header shows the From and To dates, e.g. "JOB CARD
+                ' READY 01/Jan/2024 - 31/Jan/2024".
+                PrnHed = "JOB CARD READY "
+                If ChkFilter.Checked = True Then PrnHed = PrnHed + Format(DtpFrDate.Value, "dd/MMM/yyyy") + " - " + Format(DtpToDate.Value, "dd/MMM/yyyy")
                 ' {0} and {1} in the footer are filled with the page number and page count.
                 Msf.PrintGrid("JOBCARDREADY", CType(29, C1.Win.C1FlexGrid.PrintGridFlags), PrnHed, " " & vbTab & "Page {0} of {1}")
             End If
