@@ -26,7 +26,8 @@ Partial Public Class FrmJobCardReturnReport
       oXL.Workbooks.Open(File)
       oXL.Visible = True
     ElseIf e.KeyCode = Keys.P Then
-      Dim Title As String = "JOB CARD RETURN " & Format(DtpFrDate.Value, "dd/MMM/yyyy") & " - " & Format(DtpToDate.Value, "dd/MMM/yyyy")
+      Dim Title As String = "JOB CARD RETURN "
+      If ChkFilter.Checked = True Then Title = Title & Format(DtpFrDate.Value, "dd/MMM/yyyy") & " - " & Format(DtpToDate.Value, "dd/MMM/yyyy")
       ' {0} and {1} are filled with the page number and the page count.
       Msf.PrintGrid("JOBCARDRETURN", PrintGridFlags.FitToPageWidth Or PrintGridFlags.ShowPreviewDialog Or PrintGridFlags.ShowPageSetupDialog Or PrintGridFlags.ShowPrintDialog, Title, " " & vbTab & "Page {0} of {1}")
     End If
