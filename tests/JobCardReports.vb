@@ -171,6 +171,23 @@ Public Class JobCardReportTests
         Assert.Equal({"T1"}, List(Function()
                                       Forms.MainForm.MnuJobCardReturnReport.PerformClick()
                                       Return Forms.FrmJobCardReturnReport
-                                  End Function, "return.xls"))
+                                  End Function, "return.xls", Sub(F)
+                                                                  ' With no default branch set, F1 in the branch box still lists the branches.
+                                                                  Dim T = CType(F, FrmJobCardReturnReport)
+                                                                  DefaultBranch(0) : Ui.Reply = DialogResult.No
+                                                                  Try
+                                                                      Ui.Key(T.CboBranch, Keys.F1)
+                                                                  Finally
+                                                                      DefaultBranch(1) : Ui.Reply = DialogResult.Yes
+                                                                  End Try
+                                                                  Assert.Contains(T.CboBranch.Items.Cast(Of String), Function(B) B.StartsWith("HEAD OFFICE"))
+                                                              End Sub))
+    End Sub
+
+    Private Shared Sub DefaultBranch(ByVal Code As Integer)
+        Using Con As New SqlConnection(Setup.ConStr(conset.MAINDB))
+            Con.Open()
+            Call New SqlCommand("update ParamControl set ParamLong=" & Code & " where ParamCode='DEFAULTBRANCHCODE'", Con).ExecuteNonQuery()
+        End Using
     End Sub
 End Class
