@@ -195,7 +195,7 @@ KeyError:
         If Trim(pass) <> "" Then
             If STRDATA.State <> ConnectionState.Closed Then STRDATA.Close()
             ' An empty PortNo selects integrated security, "1" selects the sa login on the default
-            ' port, and any other value is taken as a TCP port after the comma. "2" and "3" are
+            ' port, and any other value is taken as a TCP port after the comma. "2", "3" and "4" are
             ' special only when pass is empty.
             If Trim(PortNo) = "" Then
                 STRDATA = New SqlClient.SqlConnection("data source=" & Trim(server) & ";initial catalog=" & STRSTR & ";integrated security=SSPI;persist security info=true;password=" & pass & ";workstation id=" & Trim(server))
@@ -216,6 +216,8 @@ KeyError:
                 STRDATA = New SqlClient.SqlConnection("server=" & Trim(server) & ";uid=sa;pwd=;database=" & STRSTR)
             ElseIf Trim(PortNo) = "3" Then
                 STRDATA = New SqlClient.SqlConnection("server=" & Trim(server) & ";uid=sa;database=" & STRSTR)
+            ElseIf Trim(PortNo) = "4" Then
+                STRDATA = New SqlClient.SqlConnection("Server=" & Trim(server) & ";Database=" & STRSTR & ";integrated security=True;User ID=sa")
             Else
                 STRDATA.ConnectionString = "Network Library=DBMSSOCN;Data Source=" & Trim(server) & "," & PortNo & ";Initial Catalog=" & STRSTR & ";User ID=sa"
             End If
