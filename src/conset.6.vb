@@ -354,7 +354,7 @@ Partial Module conset
         ' from STRDATA.
         CONDATA.ConnectionString = "provider=sqloledb;server=" & server & ";database=" & STRDATA.Database & ";uid=sa;password=" & pass
         CONDATA.Open()
-
+        Try
         If RSS.State Then RSS.Close()
         RSS.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         RSS.CursorType = ADODB.CursorTypeEnum.adOpenStatic
@@ -401,6 +401,10 @@ Partial Module conset
         End If
 
         Return str
+        Finally
+            If RSS.State <> 0 Then RSS.Close()
+            If CONDATA.State <> 0 Then CONDATA.Close()
+        End Try
     End Function
 
     ''' <summary>
