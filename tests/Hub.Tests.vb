@@ -94,6 +94,14 @@ Public Class HubTests
         Assert.Equal(Before, Logs("I"))
     End Sub
 
+    ''' <summary>A key typed by mistake and taken back with Backspace is no part of the password.</summary>
+    <Fact>
+    Public Sub CorrectedPasswordLogsIn()
+        Dim Before = Logs("I")
+        Ui.Run(Sub() SignIn(Keys.D1, Keys.D2, Keys.D9, Keys.Back, Keys.D3, Keys.D4))
+        Assert.Equal(Before + 1, Logs("I"))
+    End Sub
+
     ''' <summary>Old password typed in the password box, the new one in the change box; then back again.</summary>
     <Fact>
     Public Sub PasswordIsChangedAndTheNewOneWorks()
@@ -121,6 +129,8 @@ Public Class HubTests
         Ui.Run(Sub()
                    SignIn(Keys.D1, Keys.D2, Keys.D3, Keys.D4)
                    Ui.Click(Main.MnuYearSelect)
+                   Assert.True(Login.YearFrame.Visible)
+                   Ui.Click(Login.cmdyearselect)
                    Assert.True(Login.YearFrame.Visible)
                    Login.LSTYEAR.Items(0).Selected = True
                    Ui.Click(Login.cmdyearselect)
