@@ -16,7 +16,7 @@ Public Class YearSmsTests
     ' Three customers with mobile and e-mail, and the screen listing every customer (ALL, Enter).
     Private Shared Function Screen() As FrmGeneralSms
         For I = 1 To 3
-            Exec(conset.MAINDB, "delete from Customer where CusCode=@p0; insert into Customer(CusCode,CusName,Cell,Email,Edi,De) values(@p0,@p1,@p2,@p3,'N','N')", 900 + I, "SMS CUSTOMER " & I, "987650000" & I, "c" & I & "@example.test")
+            Exec(conset.MAINDB, "delete from Customer where CusCode=@p0; insert into Customer(CusCode,CusName,Cell,Email,Edi,De) values(@p0,@p1,@p2,@p3,'N','N')", 900 + I, "SMS CUSTOMER " & I, "987650000" & I, "c" & I & "@example.test" & If(I = 2, ",c4@example.test", ""))
         Next
         ' Shown as such, not through the menu: the menu would keep its "open" flag set for the hub tests.
         Dim F = OBVARIO.My.MyProject.Forms.FrmGeneralSms
@@ -31,6 +31,7 @@ Public Class YearSmsTests
         Dim Text = "GENERAL SMS " & Guid.NewGuid().ToString("N")
         Ui.Run(Sub()
                    Dim F = Screen()
+                   F.LstAll.SelectedItems.Clear() : Ui.Key(F.LstAll, Keys.Space)   ' no row selected: Space does nothing
                    For Each I As ListViewItem In F.LstAll.Items
                        If I.SubItems(1).Text = "SMS CUSTOMER 1" OrElse I.SubItems(1).Text = "SMS CUSTOMER 2" Then I.Selected = True : Ui.Key(F.LstAll, Keys.Space)
                    Next
@@ -44,6 +45,7 @@ Public Class YearSmsTests
         Dim Log = File.ReadAllText("/tmp/obvario-smtp.log")
         Assert.Contains("To: c1@example.test", Log) : Assert.Contains("To: c2@example.test", Log)
         Assert.Equal(2, Log.Split({Text}, StringSplitOptions.None).Length - 1)
+        Assert.Contains(Log.Split({"MESSAGE FOLLOWS"}, StringSplitOptions.None), Function(M) M.Contains(Text) AndAlso M.Contains("c4@example.test"))
     End Sub
 
     <Fact> Public Sub GeneralSmsExportsListToExcel()
