@@ -63,10 +63,14 @@ Public Class DbUtilTests
                    Dim F = Form()
                    ' BROWSE: the folder dialog opens on the folder and its OK button is clicked.
                    F.SKFolderBrowserDialog.SelectedPath = Dir
-                   Dim T As New System.Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                   Dim Cancel = False, T As New System.Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
                    AddHandler T.Tick, Sub()
-                                          For Each D In Application.OpenForms.Cast(Of Form).Where(Function(X) X.Text = "Browse For Folder").ToList() : CType(D.AcceptButton, Button).PerformClick() : Next
+                                          For Each D In Application.OpenForms.Cast(Of Form).Where(Function(X) X.Text = "Browse For Folder").ToList() : CType(If(Cancel, D.CancelButton, D.AcceptButton), Button).PerformClick() : Next
                                       End Sub
+                   Ui.Click(F.CmdBrowse)
+                   Assert.Equal(Dir, F.TxtFile.Text)
+                   ' Cancelled on another folder: the path stays.
+                   F.SKFolderBrowserDialog.SelectedPath = Setup.Folder : Cancel = True
                    Ui.Click(F.CmdBrowse)
                    T.Dispose()
                    Assert.Equal(Dir, F.TxtFile.Text)
