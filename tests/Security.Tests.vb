@@ -41,12 +41,13 @@ Public Class SecurityTests
     End Sub
 
     ''' <summary>Adds an operator on OPERATOR / STAFF with a password typed as keys and a photo (a file, or CAMARA and SNAP), ADMIN authorising.</summary>
-    Private Function AddOperator(ByVal Name As String, ByVal Pass As Keys(), Optional ByVal Snap As Boolean = False) As Dictionary(Of String, Object)
+    Private Function AddOperator(ByVal Name As String, ByVal Pass As Keys(), Optional ByVal Snap As Boolean = False, Optional ByVal EnterList As Boolean = False) As Dictionary(Of String, Object)
         Ui.Run(Sub()
                    Ui.Click(Main.MnuOperator)
                    Dim F = OBVARIO.My.MyProject.Forms.frmOperator
                    Ui.Click(F.CmdAdd)
                    F.TxtOper_Name.Text = Name
+                   If EnterList Then Ui.Key(F.cusflx, Keys.Enter)
                    F.CboBranch.SelectedIndex = 0 : F.CboDepartment.SelectedIndex = 0 : F.CboDesignation.SelectedIndex = 0
                    F.CboSuperUser.Text = "NO" : F.CboActive.Text = "YES" : F.CboRetd.Text = "NO"
                    Type(F.TxtOper_Pass, Pass)
@@ -84,6 +85,30 @@ Public Class SecurityTests
         Assert.Equal("STAFF", Ui.Row(Db, "select * from Customer where CusCode=" & Op("CusCode"))("Category"))
         Assert.Equal(Op("Oper_Code"), Ui.Row(Db, "select * from Code")("Operator"))
         Assert.True(File.Exists(Path.Combine("PHOTOS", Op("Pictpath"))))
+    End Sub
+
+    <Fact>
+    Public Sub AddsOperatorWhenCodeHoldsNoLastOperator()
+        Exec("update Code set Operator=NULL")
+        Dim Op = AddOperator("FIRST CODE TEST", {Keys.D3, Keys.D4, Keys.D5, Keys.D6})
+        Assert.NotNull(Op) : Assert.Contains("Saved", Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub EnterOnAnEmptyOperatorListKeepsTheAdd()
+        Dim Op = AddOperator("EMPTY LIST TEST", {Keys.D4, Keys.D5, Keys.D6, Keys.D7}, EnterList:=True)
+        Assert.NotNull(Op) : Assert.Contains("Saved", Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub PasswordTypedWithACorrectionSignsIn()
+        Dim Pass = {Keys.D2, Keys.D4, Keys.Back, Keys.D3, Keys.Oemcomma, Keys.D5}
+        AddOperator("TYPO TEST", Pass)
+        Ui.Run(Sub()
+                   SignIn("TYPO TEST", Pass)
+                   SignIn("ADMIN", Admin)
+               End Sub)
+        Assert.NotNull(Ui.Row(Db, "select * from OperatorLog where OperName='TYPO TEST' and INOUT='I'"))
     End Sub
 
     <Fact>
