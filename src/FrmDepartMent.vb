@@ -74,6 +74,7 @@ Public Class FrmDepartMent
         Dim MainmenuDs As New DataSet
         ' The table name carries Node_Id, and DataSource below must use the same name.
         MainmenuDa.Fill(MainmenuDs, "SKDepartment" & Node_Id)
+        MainmenuCon.Close()
         With DataProduct
             .Visible = True
             .Left = 6
@@ -134,7 +135,7 @@ Public Class FrmDepartMent
             ' The parts are not zero-padded, so 9 h 5 min 3 s is stored as "9:5:3".
             StrInsert = StrInsert & "'" & Now.Hour & ":" & Now.Minute & ":" & Now.Second & "'"
 
-            On Error GoTo 0
+            On Error GoTo L1
             Dim SCN As New SqlConnection(HeadMainStr)
             SCN.Open()
             ' This reader must be closed before BeginTransaction. While a reader is open, the
@@ -158,9 +159,10 @@ Public Class FrmDepartMent
             End If
             CA.CommandText = "insert into Department(" & StrColumn & ") values (" & StrInsert & ")"
             CA.ExecuteNonQuery()
+L1:
 0:          If Trim(Err.Description) <> "" Then
                 MsgBox(Err.Description)
-                Tr.Rollback()
+                If Tr IsNot Nothing Then Tr.Rollback()
             Else
                 Tr.Commit()
                 If EntMode = 1 Then
@@ -171,6 +173,7 @@ Public Class FrmDepartMent
                 CmdAdd.Focus()
 
             End If
+            SCN.Close()
         End If
     End Sub
     Private Sub CmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdAdd.Click
