@@ -110,34 +110,30 @@ Public Class JobCardReportTests
     ' active branch.
     <Fact> Public Sub StatusListsEveryBranchOnF1WithNoDefaultBranch()
         Seed()
-        Using Con As New SqlConnection(Setup.ConStr(conset.MAINDB)), Cmd As New SqlCommand("Update ParamControl set ParamLong=@V where ParamCode='DEFAULTBRANCHCODE'", Con)
-            Con.Open()
-            Dim Was = Ui.Row(conset.MAINDB, "select ParamLong from ParamControl where ParamCode='DEFAULTBRANCHCODE'")("ParamLong")
-            Cmd.Parameters.AddWithValue("@V", 0) : Cmd.ExecuteNonQuery()
-            Try
-                For Each Open In New Func(Of Form)() {Function() Forms.FrmJobCardStatus, Function() Forms.FrmJobCardStatusS}
-                    Dim Got As String() = Nothing
-                    Ui.Run(Sub()
-                               conset.E1 = New KeyEventArgs(Keys.Enter) : conset.SKClick = conset.E1
-                               Dim F = Open()
-                               F.Show()
-                               Dim Branch = CType(F.Controls.Find("CboBranch", True)(0), ComboBox)
-                               ' A failing query asks "Are You Retry": No, so it is not asked again and again.
-                               Ui.Reply = DialogResult.No
-                               Try
-                                   Ui.Key(Branch, Keys.F1)
-                                   Got = Branch.Items.Cast(Of String).Select(Function(I) I.Split("`"c)(0).Trim() & "`" & I.Split("`"c)(1)).ToArray()
-                               Finally
-                                   Ui.Reply = DialogResult.Yes
-                                   F.Close()
-                               End Try
-                           End Sub)
-                    Assert.Contains("HEAD OFFICE`1", Got)
-                Next
-            Finally
-                Cmd.Parameters("@V").Value = Was : Cmd.ExecuteNonQuery()
-            End Try
-        End Using
+        DefaultBranch(0)
+        Try
+            For Each Open In New Func(Of Form)() {Function() Forms.FrmJobCardStatus, Function() Forms.FrmJobCardStatusS}
+                Dim Got As String() = Nothing
+                Ui.Run(Sub()
+                           conset.E1 = New KeyEventArgs(Keys.Enter) : conset.SKClick = conset.E1
+                           Dim F = Open()
+                           F.Show()
+                           Dim Branch = CType(F.Controls.Find("CboBranch", True)(0), ComboBox)
+                           ' A failing query asks "Are You Retry": No, so it is not asked again and again.
+                           Ui.Reply = DialogResult.No
+                           Try
+                               Ui.Key(Branch, Keys.F1)
+                               Got = Branch.Items.Cast(Of String).Select(Function(I) I.Split("`"c)(0).Trim() & "`" & I.Split("`"c)(1)).ToArray()
+                           Finally
+                               Ui.Reply = DialogResult.Yes
+                               F.Close()
+                           End Try
+                       End Sub)
+                Assert.Contains("HEAD OFFICE`1", Got)
+            Next
+        Finally
+            DefaultBranch(1)
+        End Try
     End Sub
 
     <Fact> Public Sub PendingListsPendingCardsInTheDates()
@@ -185,9 +181,8 @@ Public Class JobCardReportTests
     End Sub
 
     Private Shared Sub DefaultBranch(ByVal Code As Integer)
-        Using Con As New SqlConnection(Setup.ConStr(conset.MAINDB))
-            Con.Open()
-            Call New SqlCommand("update ParamControl set ParamLong=" & Code & " where ParamCode='DEFAULTBRANCHCODE'", Con).ExecuteNonQuery()
+        Using Con As New SqlConnection(Setup.ConStr(conset.MAINDB)), Cmd As New SqlCommand("update ParamControl set ParamLong=@V where ParamCode='DEFAULTBRANCHCODE'", Con)
+            Con.Open() : Cmd.Parameters.AddWithValue("@V", Code) : Cmd.ExecuteNonQuery()
         End Using
     End Sub
 End Class
