@@ -229,6 +229,7 @@ Reentry1:
                     Else
                         ' A hidden item gets no new row, but an existing row still receives its
                         ' MenuID, so numbering stays aligned with the menu order.
+                        StrMnuName = item.Tag
                         StrsqlN.Parameters.Clear()
                         StrsqlN.Parameters.AddWithValue("@MnuName", If(StrMnuName, ""))
                         StrsqlN.CommandText = "UpDate SecurityMast Set MenuID=" & MenuID & " where ControlCode=@MnuName"
