@@ -250,6 +250,8 @@ Reentry1:
                                 dr.Close()
                             End If
                         End If
+                        con.Close()
+                        trncon.Close()
                         Err.Description = ""
                         GoTo Reentry1
                     Else
@@ -257,12 +259,16 @@ Reentry1:
                         If dr.IsClosed = False Then
                             dr.Close()
                         End If
+                        con.Close()
+                        trncon.Close()
                         Err.Description = ""
                         Exit Sub
                     End If
                 End If
                 ' Commit is reached only when no error was reported.
                 trn.Commit()
+                con.Close()
+                trncon.Close()
             Else
                 If EntMode = 2 Then
 1001:
@@ -334,6 +340,8 @@ Reentry1:
                                     dr.Close()
                                 End If
                             End If
+                            con.Close()
+                            trncon.Close()
                             Err.Description = ""
                             ' MenuVisible runs on every exit from edit mode, including rollback,
                             ' so the logged-in user's menu reflects the current rights.
@@ -344,12 +352,16 @@ Reentry1:
                             If dr.IsClosed = False Then
                                 dr.Close()
                             End If
+                            con.Close()
+                            trncon.Close()
                             Err.Description = ""
                             MenuVisible(Val(UserCode))
                             Exit Sub
                         End If
                     End If
                     trn.Commit()
+                    con.Close()
+                    trncon.Close()
                     MenuVisible(Val(UserCode))
                     DataProduct.Focus()
                 End If
