@@ -246,7 +246,7 @@ Reentry1:
                     If MsgBox(Err.Description & "Are You Continue", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         If ck = 1 Then
                             trn.Rollback()
-                            If dr.IsClosed = False Then
+                            If dr IsNot Nothing AndAlso dr.IsClosed = False Then
                                 dr.Close()
                             End If
                         End If
@@ -255,8 +255,8 @@ Reentry1:
                         Err.Description = ""
                         GoTo Reentry1
                     Else
-                        trn.Rollback()
-                        If dr.IsClosed = False Then
+                        If ck = 1 Then trn.Rollback()
+                        If dr IsNot Nothing AndAlso dr.IsClosed = False Then
                             dr.Close()
                         End If
                         con.Close()
@@ -336,7 +336,7 @@ Reentry1:
                         If MsgBox(Err.Description & "Are You Continue", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                             If ck = 1 Then
                                 trn.Rollback()
-                                If dr.IsClosed = False Then
+                                If dr IsNot Nothing AndAlso dr.IsClosed = False Then
                                     dr.Close()
                                 End If
                             End If
@@ -348,8 +348,8 @@ Reentry1:
                             MenuVisible(Val(UserCode))
                             GoTo 1001
                         Else
-                            trn.Rollback()
-                            If dr.IsClosed = False Then
+                            If ck = 1 Then trn.Rollback()
+                            If dr IsNot Nothing AndAlso dr.IsClosed = False Then
                                 dr.Close()
                             End If
                             con.Close()

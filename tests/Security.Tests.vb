@@ -165,6 +165,27 @@ Public Class SecurityTests
     End Sub
 
     <Fact>
+    Public Sub GenerateLeavesOnNoWhenItsConnectionFails()
+        AddOperator("NO SERVER TEST", {Keys.D1, Keys.D3, Keys.D5, Keys.D7})
+        Dim Tran = conset.TranStr
+        ' Generate gets Yes; the failure's question gets No.
+        Task.Run(Sub()
+                     While Not Ui.Messages.Contains("Do You Want Generate Record") : Threading.Thread.Sleep(1) : End While
+                     Ui.Reply = DialogResult.No
+                 End Sub)
+        Try
+            Ui.Run(Sub()
+                       Dim F = Security("NO SERVER TEST")
+                       conset.TranStr = "Data Source=127.0.0.1,1;User ID=sa;Password=sa;Connect Timeout=1"
+                       Ui.Click(F.CmdGenerate)
+                   End Sub)
+        Finally
+            Ui.Reply = DialogResult.Yes : conset.TranStr = Tran
+        End Try
+        Assert.Contains(Ui.Messages, Function(M) M.EndsWith("Are You Continue"))
+    End Sub
+
+    <Fact>
     Public Sub PasswordIsCleared()
         Dim Op = AddOperator("CLEAR TEST", {Keys.D8, Keys.D9, Keys.D0, Keys.D1})
         Ui.Run(Sub() Ui.Click(Security("CLEAR TEST").cmdPwdClear))
