@@ -253,6 +253,7 @@ Reentry1:
                         con.Close()
                         trncon.Close()
                         Err.Description = ""
+                        On Error GoTo -1
                         GoTo Reentry1
                     Else
                         If ck = 1 Then trn.Rollback()
@@ -346,6 +347,7 @@ Reentry1:
                             ' MenuVisible runs on every exit from edit mode, including rollback,
                             ' so the logged-in user's menu reflects the current rights.
                             MenuVisible(Val(UserCode))
+                            On Error GoTo -1
                             GoTo 1001
                         Else
                             If ck = 1 Then trn.Rollback()

@@ -165,12 +165,12 @@ Public Class SecurityTests
     End Sub
 
     <Fact>
-    Public Sub GenerateLeavesOnNoWhenItsConnectionFails()
+    Public Sub GenerateTriesAgainAndLeavesWhenItsConnectionFails()
         AddOperator("NO SERVER TEST", {Keys.D1, Keys.D3, Keys.D5, Keys.D7})
         Dim Tran = conset.TranStr
-        ' Generate gets Yes; the failure's question gets No.
+        ' Generate and the first failure's question (try again) get Yes; the second failure's gets No.
         Task.Run(Sub()
-                     While Not Ui.Messages.Contains("Do You Want Generate Record") : Threading.Thread.Sleep(1) : End While
+                     While Not Ui.Messages.Any(Function(M) M.EndsWith("Are You Continue")) : Threading.Thread.Sleep(1) : End While
                      Ui.Reply = DialogResult.No
                  End Sub)
         Try
@@ -182,7 +182,7 @@ Public Class SecurityTests
         Finally
             Ui.Reply = DialogResult.Yes : conset.TranStr = Tran
         End Try
-        Assert.Contains(Ui.Messages, Function(M) M.EndsWith("Are You Continue"))
+        Assert.Equal(2, Ui.Messages.Where(Function(M) M.EndsWith("Are You Continue")).Count())
     End Sub
 
     <Fact>
