@@ -134,6 +134,7 @@ Partial Module conset
 
                 i = i + 1
             End While
+            Rss.Close()
 
             Return List
         End With
@@ -153,6 +154,7 @@ Partial Module conset
 
                 i = i + 1
             End While
+            Rss.Close()
 
             Return List
         End With
@@ -183,6 +185,7 @@ Partial Module conset
                                 IIf((Rss("Code") & "") = "", "", Rss("Code") & ""))
                 i = i + 1
             End While
+            Rss.Close()
 
             Return ListView
         End With
@@ -210,6 +213,7 @@ Partial Module conset
                 .Items.Add(IIf((Rss("Name") & "") = "", "", Trim(Rss("Name") & "")))
                 i = i + 1
             End While
+            Rss.Close()
 
             Return ListView
         End With
@@ -220,6 +224,7 @@ Partial Module conset
         Rss = SKDATA(STRSTR, STRDATA)
         ' True when the query returns at least one row.
         If Rss.Read = True Then flag = True
+        Rss.Close()
         Return flag
     End Function
 
@@ -235,6 +240,7 @@ Partial Module conset
                 .Items.Add(IIf((Rss("MetalName") & "") = "", "", Trim(Rss("MetalName"))))
                 i = i + 1
             End While
+            Rss.Close()
             Return combo
         End With
     End Function
@@ -249,6 +255,7 @@ Partial Module conset
                 .Items.Add(IIf((Rss("MetalName") & "") = "", "", Trim(Rss("MetalName"))))
                 i = i + 1
             End While
+            Rss.Close()
             Return combo
         End With
     End Function
@@ -263,6 +270,7 @@ Partial Module conset
                 .Items.Add(IIf((Rss("MetalName") & "") = "", "", Trim(Rss("MetalName"))))
                 i = i + 1
             End While
+            Rss.Close()
             Return combo
         End With
     End Function
@@ -285,6 +293,7 @@ Partial Module conset
                 End If
                 i = i + 1
             End While
+            Rss.Close()
             Return combo
         End With
     End Function
@@ -299,6 +308,7 @@ Partial Module conset
                 .Items.Add(IIf((Rss("MetalName") & "") = "", "", Trim(Rss("MetalName"))))
                 i = i + 1
             End While
+            Rss.Close()
             Return combo
         End With
     End Function
@@ -313,6 +323,7 @@ Partial Module conset
                 .Items.Add(IIf((Rss("MetalName") & "") = "", "", Trim(Rss("MetalName"))))
                 i = i + 1
             End While
+            Rss.Close()
             Return combo
         End With
     End Function
@@ -324,8 +335,10 @@ Partial Module conset
         ' as active.
         rssTemp = SKDATA("select * from SecurityMast where controlcode='" & Replace(Trim(ControlCode), "'", "''") & "' and Oper_Code=" & Val(Oper_Code) & " and  isnull(Visible,'')='Y' and isnull(active,'')<>'N'", conset.MainCon)
         If rssTemp.Read = True Then
+            rssTemp.Close()
             Return True
         Else
+            rssTemp.Close()
             Return False
         End If
     End Function
@@ -335,8 +348,10 @@ Partial Module conset
         ' Same rule as SKVisible, using the Access flag.
         rssTemp = SKDATA("select * from SecurityMast where controlcode='" & Replace(Trim(ControlCode), "'", "''") & "' and Oper_Code=" & Val(Oper_Code) & " and isnull(Access,'')='Y' and isnull(active,'')<>'N'", conset.MainCon)
         If rssTemp.Read = True Then
+            rssTemp.Close()
             Return True
         Else
+            rssTemp.Close()
             Return False
         End If
     End Function

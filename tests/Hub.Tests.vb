@@ -191,6 +191,21 @@ Public Class HubTests
         Assert.Equal(CInt(Ui.Row(conset.MAINDB, "select count(*) N from ViewMaster where Node_Id='" & conset.Node_Id & "'")("N")), Names.Count)
     End Sub
 
+    ''' <summary>The menu rights a login reads and the list fillers close their readers: MainCon takes the next command at once.</summary>
+    <Fact>
+    Public Sub RightsAndListsLeaveMainConFree()
+        Dim Q = "select OperName Name, Oper_Code Code from Operator"
+        Ui.Run(Sub()
+                   For Each Use As Action In New Action() {Sub() conset.SKVisible(Main.MnuJobCardEntry.Tag, 1), Sub() conset.SKAccess(Main.MnuJobCardEntry.Tag, 1), Sub() conset.GetRecord(Q, conset.MainCon),
+                           Sub() conset.FillListBox(New ListBox, Q, conset.MainCon, ""), Sub() conset.FillCheckedListBox(New CheckedListBox, Q, conset.MainCon, ""), Sub() conset.FillListView(New ListView, 9, Q, conset.MainCon, ""),
+                           Sub() conset.FillListView1(New ListView, 9, Q, conset.MainCon, ""), Sub() conset.FillComboBoxNormal(New ComboBox, Q, conset.MainCon, ""), Sub() conset.AreaBox(New ComboBox),
+                           Sub() conset.CityBox(New ComboBox), Sub() conset.BloodGroupBox(New ComboBox), Sub() conset.ReligionBox(New ComboBox), Sub() conset.CategoryBox(New ComboBox)}
+                       Use()
+                       Assert.Equal("ADMIN", New SqlCommand("select OperName from Operator where Oper_Code=1", conset.MainCon).ExecuteScalar())
+                   Next
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub ClearReconnects()
         Ui.Run(Sub()
