@@ -230,9 +230,11 @@ KeyError:
     End Function
     ''' <summary>
     ''' Rounds to the nearest ten by the last digit of the amount as a whole number: 1234 becomes
-    ''' 1230, 1235 becomes 1240 and 1237 becomes 1240. Zero, and amounts ending in 0, are unchanged.
+    ''' 1230, 1235 becomes 1240, 1237 becomes 1240 and 14.6, taken as 15, becomes 20. Zero, and
+    ''' whole amounts ending in 0, are unchanged.
     ''' </summary>
     Public Function SKRoundoff(ByVal dblAmount As Double, ByVal dblRndOffValue As Double) As Double
+        dblAmount = Val(Format(Val(dblAmount), "0"))
         If Val(dblAmount) > 0 Then
             If Val(Mid(Format(Val(dblAmount), "0"), Len(Format(Val(dblAmount), "0")))) = 1 Then
                 dblAmount = dblAmount - 1

@@ -206,6 +206,12 @@ Public Class HubTests
                End Sub)
     End Sub
 
+    ''' <summary>SKRoundoff gives a multiple of ten for amounts with a fraction too (14.6 is taken as 15).</summary>
+    <Fact>
+    Public Sub RoundoffGivesMultiplesOfTen()
+        Assert.Equal({1230.0, 1240.0, 20.0, 30.0, -20.0}, {1234, 1235, 14.6, 24.95, -14.6}.Select(Function(A) conset.SKRoundoff(A, 0)))
+    End Sub
+
     <Fact>
     Public Sub ClearReconnects()
         Ui.Run(Sub()
