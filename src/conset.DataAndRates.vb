@@ -15,8 +15,8 @@ retry:
         Dim strsql As String
         strsql = "select * from " & Trim(MAINDB) & ".dbo.Bullion where isnull(de,'')<>'Y' and purity=" & Val(Purity) & " and metal='" & Replace(Trim(Metal), "'", "''") & "' and idate='" & idate.ToString("dd/MMM/yyyy") & "' order by rno desc"
         sqlcmd = New SqlClient.SqlCommand(strsql, TranCon)
-        ' The same connection is reused across calls, and readers returned earlier are left open.
-        ' Closing first lets Open succeed.
+        ' The same connection is shared with other code, whose readers may be left open. Closing
+        ' first lets Open succeed.
         If sqlcmd.Connection.State <> ConnectionState.Closed Then
             sqlcmd.Connection.Close()
         End If
@@ -36,8 +36,10 @@ retry:
                     bullion = IIf(dr("gr") = 0, 0, Format(dr("gr"), "0.00"))
                 End If
             End If
+            dr.Close()
             Exit Function
         Else
+            dr.Close()
             ' No rate exists for this date, so the row with the highest rno for the metal and
             ' purity is used as the source, whatever its date.
             strsql = "select * from " & Trim(MAINDB) & ".dbo.Bullion where  isnull(de,'')<>'Y' and purity=" & Val(Purity) & " and metal='" & Replace(Trim(Metal), "'", "''") & "' order by rno desc"
@@ -48,6 +50,7 @@ retry:
                 Call SKCREATE(strsql, MainCon)
                 GoTo retry
             End If
+            dr.Close()
         End If
         ' Reached only when the metal and purity have no rows at all, so 0 is returned without
         ' inserting anything.
@@ -75,8 +78,10 @@ retry:
                 DOPRate = IIf(dr("Rate") = 0, 0, Format(dr("Rate"), "0.00"))
             End If
 
+            dr.Close()
             Exit Function
         Else
+            dr.Close()
             strsql = "select * from " & Trim(MAINDB) & ".dbo.DOPRateMaster where  isnull(de,'')<>'Y' and DOP='" & Replace(Trim(DOP), "'", "''") & "' order by rno desc"
             dr = SKDATA(strsql, MainCon)
             If dr.Read() Then
@@ -84,6 +89,7 @@ retry:
                 Call SKCREATE(strsql, MainCon)
                 GoTo retry
             End If
+            dr.Close()
         End If
         Return DOPRate
     End Function
@@ -116,8 +122,10 @@ retry:
                 End If
             End If
 
+            dr.Close()
             Exit Function
         Else
+            dr.Close()
             strsql = "select * from " & Trim(MAINDB) & ".dbo.Bullion where  isnull(de,'')<>'Y' and purity=" & Val(Purity) & " and metal='" & Replace(Trim(Metal), "'", "''") & "' order by rno desc"
             dr = SKDATA(strsql, MainCon)
             If dr.Read() Then
@@ -127,6 +135,7 @@ retry:
                 Call SKCREATE(strsql, MainCon)
                 GoTo retry
             End If
+            dr.Close()
         End If
         Return Machinebullion
     End Function
