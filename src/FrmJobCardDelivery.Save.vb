@@ -144,10 +144,15 @@ Partial Public Class FrmJobCardDelivery
             Cmd.Transaction = Trans
             TranCmd.Transaction = TranTrans
 
-            ' The counters are written back inside TranTrans before any other row. A rollback
-            ' therefore also undoes the advance of the counters.
-            TranCmd.CommandText = "Update Bcontrol set RefNo=" & tRefNo & ",JobCardDeliveryNo=" & RecIssNo
+            ' The counters are advanced inside TranTrans before any other row and read back there, so
+            ' a delivery saved meanwhile on another workstation is counted. A rollback therefore also
+            ' undoes the advance of the counters.
+            TranCmd.CommandText = "Update Bcontrol set RefNo=isnull(RefNo,0)+1,JobCardDeliveryNo=isnull(JobCardDeliveryNo,0)+1"
             TranCmd.ExecuteNonQuery()
+            TranCmd.CommandText = "Select RefNo,JobCardDeliveryNo from BControl"
+            RsClt = TranCmd.ExecuteReader
+            If RsClt.Read Then tRefNo = RsClt.Item("RefNo") : RecIssNo = RsClt.Item("JobCardDeliveryNo")
+            RsClt.Close()
 
 
             StrColumn = "DeliveryStaff='" & Replace(UCase(Trim(CboStaff.Text)), "'", "''") & "',"

@@ -153,6 +153,28 @@ Public Class JobCardTests
                End Sub)
     End Sub
 
+    <Fact> Public Sub DeliveryTakesTheNumberAfterOneAnotherWorkstationIsSaving()
+        Setup.Start()
+        Ui.Run(Sub()
+                   Dim JobNo = NewCard("DELIVERY TWIN CUSTOMER", "0")
+                   MarkReady(JobNo)
+                   Menu(Forms.MainForm.MnuJobCardDelivery)
+                   Dim F = Forms.FrmJobCardDelivery
+                   Pick(F.CboJobCardNo, JobNo)
+                   Ui.Key(F.DtpDeliveryDate, Keys.Enter) : Type(F.CboStaff, "MANI")
+                   ' Another workstation has taken the next delivery number and commits a moment later.
+                   Dim Other As New SqlConnection(Setup.ConStr(conset.TRANDB)) : Other.Open()
+                   Dim T = Other.BeginTransaction()
+                   Call New SqlCommand("update BControl set JobCardDeliveryNo=isnull(JobCardDeliveryNo,0)+1", Other, T).ExecuteNonQuery()
+                   Dim Taken = CLng(New SqlCommand("select JobCardDeliveryNo from BControl", Other, T).ExecuteScalar())
+                   Call New Threading.Thread(Sub()
+                                                 Threading.Thread.Sleep(3000) : T.Commit() : Other.Close()
+                                             End Sub).Start()
+                   Ui.Key(F.TxtBalance, Keys.Enter)
+                   Assert.Equal(Taken + 1, CLng(Card(JobNo)("DeliveryNo")))
+               End Sub)
+    End Sub
+
     <Fact> Public Sub ReturnMarksOpenCardReturned()
         Setup.Start()
         Ui.Run(Sub()
