@@ -14,7 +14,7 @@ Partial Public Class FrmJobCardEntryS
     End Sub
 
     Private Sub CmdView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdView.Click
-        FillView("")
+        FillView("Y")
     End Sub
 
     Private Sub FillView(ByVal StrAlias As String)
@@ -29,9 +29,8 @@ Partial Public Class FrmJobCardEntryS
         ' Deli holds "G" once a delivery date is set and is blank otherwise. The G and R keys test
         ' this flag, and the grid's column indexes below follow this column order.
         StrSql = "Select IMEINO SNo,RDate,JobCardNo,CONVERT(VARCHAR(10), RecdTime, 103) JobDate,CusName,(case when isnull(deliverydate,'')<>'' then 'G' else '' end) Deli,JobCardRecIssNo JobNo,Complaints Models,OthRemarks Others,RecdStaff,EstAmount,Advance,RefNo,YearControl,BookNo,Purity FineNess,CusCode,OthRemarks,Brand Metal,CONVERT(VARCHAR(10), deliverydate, 103) Deliv_Date from JobWorks where isnull(de,'')<>'Y' "
-        ' With an empty StrAlias, which is what CmdView passes, the date, serial, book, model,
-        ' name, cell and purity filters are all skipped, and only rows flagged as deleted are
-        ' excluded.
+        ' With an empty StrAlias the date, serial, book, model, name, cell and purity filters
+        ' are all skipped, and only rows flagged as deleted are excluded.
         If Trim(StrAlias) <> "" Then
             StrSql = StrSql & " and RDate Between '" & Format(DtpFrDate.Value, "dd/MMM/yyyy") & "' and '" & Format(DtpToDate.Value, "dd/MMM/yyyy") & "' "
             If Trim(TxtSNoV.Text) <> "" Then StrSql = StrSql & " and isnull(IMEINO,'')=@SNo "

@@ -118,6 +118,16 @@ Public Class JobCardSilverTests
                End Sub)
     End Sub
 
+    <Fact> Public Sub ReportListsOnlyTheBookGiven()
+        Ui.Run(Sub()
+                   Open()
+                   Begin("71", "1") : Finish("REPORT BOOK", "91.6")
+                   Begin("72", "1") : Finish("OTHER BOOK", "91.6")
+                   F.TxtBookNoV.Text = "71" : Ui.Click(F.CmdView)
+                   Assert.Equal(2, F.Msf.Rows.Count) : Assert.Equal("71", F.Msf.Item(1, "BookNo"))
+               End Sub)
+    End Sub
+
     <Fact> Public Sub EditMarksOldRowDeletedAndWritesNewRow()
         Ui.Run(Sub()
                    Open()
