@@ -27,6 +27,8 @@ Partial Public Class FrmJobCardEntry
         TxtAddress1.Text = ""
         TxtAddress2.Text = ""
         TxtAddress3.Text = ""
+        CboArea.Text = ""
+        CboCity.Text = ""
         TxtAdvance.Text = ""
         TxtCellNo.Text = ""
         TxtCo.Text = ""

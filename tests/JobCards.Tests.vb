@@ -84,6 +84,10 @@ Public Class JobCardTests
                    Assert.Equal(C("CusCode"), Ui.Row(conset.TRANDB, "select CusCode from OutStanding where BillNo='" & BillNo & "'")("CusCode"))
                    Assert.Equal("N", Ui.Row(Setup.Company & "MAIN", "select SEND from SMSTable where Message like '%" & BillNo & " %'")("SEND"))
                    Assert.Contains("RecIssNo    :" & BillNo, File.ReadAllText(Path.Combine(Setup.Folder, "SkJobCardPrint.txt")))
+                   ' Add clears the last customer's area and city with the rest of the customer.
+                   Forms.FrmJobCardEntry.CboArea.Text = "ANNA NAGAR" : Forms.FrmJobCardEntry.CboCity.Text = "CHENNAI"
+                   Ui.Click(Forms.FrmJobCardEntry.CmdAdd)
+                   Assert.Equal("", Forms.FrmJobCardEntry.CboArea.Text) : Assert.Equal("", Forms.FrmJobCardEntry.CboCity.Text)
                End Sub)
     End Sub
 
