@@ -327,6 +327,8 @@ ErrSave:
         Me.TxtAddress1.Text = ""
         Me.TxtAddress2.Text = ""
         Me.TxtAddress3.Text = ""
+        Me.CboArea.Text = ""
+        Me.CboCity.Text = ""
         Me.TxtAdvance.Text = ""
         Me.TxtCellNo.Text = ""
         Me.TxtCo.Text = ""

@@ -106,6 +106,22 @@ Public Class JobCardReportTests
                                               End Function, "statuss.xls", Sub(F) CType(F, FrmJobCardStatusS).CboBrand.Text = "NOKIA"))
     End Sub
 
+    <Fact> Public Sub StatusOfOneCompanyAddClearsAreaAndCity()
+        Setup.Start()
+        Ui.Run(Sub()
+                   conset.E1 = New KeyEventArgs(Keys.Enter) : conset.SKClick = conset.E1
+                   Dim F = Forms.FrmJobCardStatusS
+                   F.Show()
+                   Try
+                       F.CboArea.Text = "ANNA NAGAR" : F.CboCity.Text = "CHENNAI"
+                       Ui.Click(F.CmdAdd)
+                       Assert.Equal("", F.CboArea.Text) : Assert.Equal("", F.CboCity.Text)
+                   Finally
+                       F.Close()
+                   End Try
+               End Sub)
+    End Sub
+
     ' DEFAULTBRANCHCODE 0 names no default branch: F1 in the branch box of either status screen then lists every
     ' active branch.
     <Fact> Public Sub StatusListsEveryBranchOnF1WithNoDefaultBranch()
