@@ -16,19 +16,21 @@ Partial Public Class FrmDataBaseUtilities
         ''ALTER FOR ALL ERP
 
         'changed here to ensure that tran of one unit does not conflict with another unit
+        ' Zeros that end the branch number go in front of it, so branch 10 tags with .01, apart from branch 1's .1.
+        Dim BranchTag As String = CStr(Val(DefaultBranch)).TrimEnd("0"c).PadLeft(Len(CStr(Val(DefaultBranch))), "0"c)
 
-        SKCREATE("update BControl set RefNo=isnull(refno,0)+." & Val(DefaultBranch) & " where isnull(refno,0)-FLOOR(isnull(refno,0))=0", TranCon)
+        SKCREATE("update BControl set RefNo=isnull(refno,0)+." & BranchTag & " where isnull(refno,0)-FLOOR(isnull(refno,0))=0", TranCon)
         ' This and the TranCon line above append the branch as a decimal fraction to whole
         ' reference numbers. The text ".3" (branch 3) turns RefNo 120 into 120.3, and branch 12
         ' turns it into 120.12. The filter only touches values whose fraction is zero, so running
         ' this again leaves already-tagged numbers alone. NULL is treated as 0, so a NULL RefNo
         ' becomes 0.3.
-        SKCREATE("update BControl set RefNo=isnull(refno,0)+." & Val(DefaultBranch) & " where isnull(refno,0)-FLOOR(isnull(refno,0))=0", BackCon)
+        SKCREATE("update BControl set RefNo=isnull(refno,0)+." & BranchTag & " where isnull(refno,0)-FLOOR(isnull(refno,0))=0", BackCon)
         ' Same fraction tagging on the master Code counters. Val returns 0 for a non-numeric
         ' DefaultBranch, which adds ".0" and leaves each value unchanged and still whole.
-        SKCREATE("update Code set cuscode=isnull(cuscode,0)+." & Val(DefaultBranch) & " where isnull(cuscode,0)-FLOOR(isnull(cuscode,0))=0", MainCon)
-        SKCREATE("update Code set Operator=isnull(Operator,0)+." & Val(DefaultBranch) & " where isnull(Operator,0)-FLOOR(isnull(Operator,0))=0", MainCon)
-        SKCREATE("update Code set AgentCode=isnull(AgentCode,0)+." & Val(DefaultBranch) & " where isnull(AgentCode,0)-FLOOR(isnull(AgentCode,0))=0", MainCon) ''ADDED ON 18/1/18
+        SKCREATE("update Code set cuscode=isnull(cuscode,0)+." & BranchTag & " where isnull(cuscode,0)-FLOOR(isnull(cuscode,0))=0", MainCon)
+        SKCREATE("update Code set Operator=isnull(Operator,0)+." & BranchTag & " where isnull(Operator,0)-FLOOR(isnull(Operator,0))=0", MainCon)
+        SKCREATE("update Code set AgentCode=isnull(AgentCode,0)+." & BranchTag & " where isnull(AgentCode,0)-FLOOR(isnull(AgentCode,0))=0", MainCon) ''ADDED ON 18/1/18
 
         ''END HERE
 

@@ -107,7 +107,14 @@ Public Class DbUtilTests
                    Ui.Reply = DialogResult.Yes
                    Assert.Empty(Ui.Messages.Skip(1))
                    Assert.Equal(85, F.SKBar.Value)
+                   ' Branch 10 tags a whole counter apart from branch 1, whose .1 Code.CusCode took just above.
+                   conset.SKCREATE("update Code set Operator=floor(Operator)", conset.MainCon)
+                   conset.DefaultBranch = 10 : F.SKBar.Value = 0 : Ui.Reply = DialogResult.No
+                   GetType(FrmDataBaseUtilities).GetMethod("createtable", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, Nothing)
+                   Ui.Reply = DialogResult.Yes : conset.DefaultBranch = 1
                End Sub)
+        Assert.Equal(0.1D, CDec(Ui.Row(Setup.Company & "MAIN", "select CusCode-floor(CusCode) F from Code")("F")))
+        Assert.Equal(0.01D, CDec(Ui.Row(Setup.Company & "MAIN", "select Operator-floor(Operator) F from Code")("F")))
         Assert.NotNull(Ui.Row(Setup.Company & "MAIN", "select * from INFORMATION_SCHEMA.COLUMNS where TABLE_NAME='TagType' and COLUMN_NAME='TagTypeCode'"))
         Assert.NotNull(Ui.Row(conset.TRANDB, "select * from INFORMATION_SCHEMA.COLUMNS where TABLE_NAME='StockHand' and COLUMN_NAME='Procode'"))
         Assert.NotNull(Ui.Row(conset.BACKDB, "select * from INFORMATION_SCHEMA.COLUMNS where TABLE_NAME='ScanTrans' and COLUMN_NAME='Rno'"))

@@ -84,6 +84,7 @@ Public Class YearSmsTests
             Assert.Equal({"1", "YE-OPEN"}, Ui.Row(Db, "select count(*) N, min(JobCardNo) C from JobWorks").Values.Select(Function(V) CStr(V)))
             Assert.Equal({"1", "YE-B1"}, Ui.Row(Db, "select count(distinct BillNo) N, min(BillNo) C from OutStanding").Values.Select(Function(V) CStr(V)))
             Assert.Equal(Right(Db, 4), Ui.Row(Db, "select YearControl from BControl")("YearControl"))
+            Assert.Equal(0.01D, CDec(Ui.Row(Db, "select RefNo-floor(RefNo) F from BControl")("F")))   ' branch 10's tag, apart from branch 1's .1
             Assert.Equal({"2", "2"}, Ui.Row("TEST2MAIN", "select count(*) N, count(distinct FromDate) D from sksunyear").Values.Select(Function(V) CStr(V)))
             Return
         End If
@@ -101,7 +102,7 @@ Public Class YearSmsTests
                                HubTests.FileSetup()
                            End Sub
         Ui.Run(Sub()
-                   T.Start()
+                   T.Start() : conset.DefaultBranch = 10
                    Ui.Click(OBVARIO.My.MyProject.Forms.MainForm.MnuYearEnd)
                    Dim F = OBVARIO.My.MyProject.Forms.frmYearEnd
                    F.DtpRecDate.Value = New Date(Closing, 3, 31)
