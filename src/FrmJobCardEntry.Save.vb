@@ -151,10 +151,15 @@ Partial Public Class FrmJobCardEntry
             Cmd1.Transaction = Mytrans1
 
 
-            ' Both counters are written first inside Mytrans1, so the numbers used below are
-            ' stored in the same transaction as the rows that use them.
-            Cmd1.CommandText = "Update Bcontrol set RefNo=" & StrRefNo & ",JobCardNo=" & StrRecIssNo
+            ' Both counters are advanced first inside Mytrans1 and read back there, so a card saved
+            ' meanwhile on another workstation is counted, and the numbers used below are stored in
+            ' the same transaction as the rows that use them.
+            Cmd1.CommandText = "Update Bcontrol set RefNo=isnull(RefNo,0)+1,JobCardNo=isnull(JobCardNo,0)+1"
             Cmd1.ExecuteNonQuery()
+            Cmd1.CommandText = "Select RefNo,JobCardNo from BControl"
+            Dr1 = Cmd1.ExecuteReader
+            If Dr1.Read Then StrRefNo = Dr1("RefNo") : StrRecIssNo = Dr1("JobCardNo")
+            Dr1.Close()
 
 
             Dim StrCheck As Integer

@@ -192,4 +192,20 @@ Public Class JobCardTests
                    Assert.Equal("SURESH", C("ReturnStaff")) : Assert.Equal(Today, CDate(C("ReturnDate")))
                End Sub)
     End Sub
+
+    <Fact> Public Sub EntryTakesTheNumberAfterOneAnotherWorkstationIsSaving()
+        Setup.Start()
+        Ui.Run(Sub()
+                   ' Another workstation has taken the next job card number and commits a moment later.
+                   Dim Other As New SqlConnection(Setup.ConStr(conset.TRANDB)) : Other.Open()
+                   Dim T = Other.BeginTransaction()
+                   Call New SqlCommand("update BControl set JobCardNo=isnull(JobCardNo,0)+1", Other, T).ExecuteNonQuery()
+                   Dim Taken = CLng(New SqlCommand("select JobCardNo from BControl", Other, T).ExecuteScalar())
+                   Call New Threading.Thread(Sub()
+                                                 Threading.Thread.Sleep(3000) : T.Commit() : Other.Close()
+                                             End Sub).Start()
+                   Dim JobNo = NewCard("ENTRY TWIN CUSTOMER", "0")
+                   Assert.Equal(Taken + 1, CLng(Card(JobNo)("JobCardRecIssNo")))
+               End Sub)
+    End Sub
 End Class
