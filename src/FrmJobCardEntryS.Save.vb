@@ -148,12 +148,17 @@ Partial Public Class FrmJobCardEntryS
             If EntMode = 2 Then
                 CmdX.CommandText = "Update Bcontrol set RefNo=RefNo"
             Else
-                ' Writes the numbers just allocated back as the new last values, and keeps the
-                ' S.No in LotNo. In edit mode the counters are left as they are because the edited
+                ' Advances the stored last values and keeps the S.No in LotNo; the new numbers are
+                ' read back below inside TranY, so a card saved meanwhile on another workstation is
+                ' counted. In edit mode the counters are left as they are because the edited
                 ' record keeps its own numbers.
-                CmdX.CommandText = "Update Bcontrol set RefNo=" & RefNo & ",JobCardNo=" & RecNo & ",LotNo=" & Val(TxtSNo.Text)
+                CmdX.CommandText = "Update Bcontrol set RefNo=isnull(RefNo,0)+1,JobCardNo=isnull(JobCardNo,0)+1,LotNo=" & Val(TxtSNo.Text)
             End If
             CmdX.ExecuteNonQuery()
+            CmdX.CommandText = "Select RefNo,JobCardNo from BControl"
+            RsY = CmdX.ExecuteReader()
+            If EntMode <> 2 AndAlso RsY.Read() Then RefNo = RsY.Item("RefNo") : RecNo = RsY.Item("JobCardNo")
+            RsY.Close()
             ' A new customer code is the stored Code.cuscode plus one, or 1 when it is empty. For
             ' example, 120 gives 121.
             If Val(CusCode) = 0 Then

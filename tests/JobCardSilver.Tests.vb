@@ -217,4 +217,21 @@ Public Class JobCardSilverTests
                    Assert.Equal(Snap, Photo("63"))
                End Sub)
     End Sub
+
+    <Fact> Public Sub SaveTakesTheNumberAfterOneAnotherWorkstationIsSaving()
+        Ui.Run(Sub()
+                   Open()
+                   Begin("71", "1")
+                   ' Another workstation has taken the next job card number and commits a moment later.
+                   Dim Other As New SqlConnection(Setup.ConStr(conset.TRANDB)) : Other.Open()
+                   Dim T = Other.BeginTransaction()
+                   Call New SqlCommand("update BControl set JobCardNo=isnull(JobCardNo,0)+1", Other, T).ExecuteNonQuery()
+                   Dim Taken = CLng(New SqlCommand("select JobCardNo from BControl", Other, T).ExecuteScalar())
+                   Call New Threading.Thread(Sub()
+                                                 Threading.Thread.Sleep(3000) : T.Commit() : Other.Close()
+                                             End Sub).Start()
+                   Finish("SILVER TWIN", "91.6")
+                   Assert.Equal(Taken + 1, CLng(Card("71", "0001")("JobCardRecIssNo")))
+               End Sub)
+    End Sub
 End Class
