@@ -23,6 +23,8 @@ Partial Public Class FrmJobCardEntryS
         TxtAddress1.Text = ""
         TxtAddress2.Text = ""
         TxtAddress3.Text = ""
+        CboArea.Text = ""
+        CboCity.Text = ""
         TxtAdvance.Text = ""
         TxtCellNo.Text = ""
         TxtCo.Text = ""
