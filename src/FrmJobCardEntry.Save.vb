@@ -172,15 +172,20 @@ Partial Public Class FrmJobCardEntry
 
                 JobCardCusCode = 1
 
-                ' A new customer code is read on MainCon, outside Mytrans, as stored cuscode + 1,
-                ' or 1 when empty. It is then written back under Mytrans.
+                ' A new customer code is read on MainCon as stored cuscode + 1, or 1 when empty. It is
+                ' then advanced under Mytrans and read back there, so a customer saved meanwhile on
+                ' another workstation is counted.
                 Dr = SKDATA("select * from Code", MainCon)
                 If Dr.Read Then
                     JobCardCusCode = If((Dr("cuscode") & "") = "", 1, Dr("cuscode") + 1)
                 End If
 
-                Cmd.CommandText = "Update Code set CusCode=" & JobCardCusCode
+                Cmd.CommandText = "Update Code set CusCode=isnull(CusCode,0)+1"
                 Cmd.ExecuteNonQuery()
+                Cmd.CommandText = "Select CusCode from Code"
+                Dr = Cmd.ExecuteReader
+                If Dr.Read Then JobCardCusCode = Dr("CusCode")
+                Dr.Close()
 
                 ' StrColumn and StrInsert are built in step and must keep the same order. Every
                 ' pair except the last ends with a comma, and single quotes are doubled so text

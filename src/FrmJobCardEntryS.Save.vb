@@ -160,7 +160,8 @@ Partial Public Class FrmJobCardEntryS
             If EntMode <> 2 AndAlso RsY.Read() Then RefNo = RsY.Item("RefNo") : RecNo = RsY.Item("JobCardNo")
             RsY.Close()
             ' A new customer code is the stored Code.cuscode plus one, or 1 when it is empty. For
-            ' example, 120 gives 121.
+            ' example, 120 gives 121. It is advanced under TranX and read back there, so a customer
+            ' saved meanwhile on another workstation is counted.
             If Val(CusCode) = 0 Then
                 CusCode = 1
                 Rs = SKDATA("select * from Code", MainCon)
@@ -168,9 +169,13 @@ Partial Public Class FrmJobCardEntryS
                 If Rs.Read Then
                     CusCode = If(Rs.Item("cuscode") & "" = "", 1, Rs.Item("cuscode") + 1)
                 End If
-                CmdY.CommandText = "Update Code set CusCode=" & CusCode
+                CmdY.CommandText = "Update Code set CusCode=isnull(CusCode,0)+1"
 
                 CmdY.ExecuteNonQuery()
+                CmdY.CommandText = "Select CusCode from Code"
+                Rs = CmdY.ExecuteReader()
+                If Rs.Read Then CusCode = Rs.Item("CusCode")
+                Rs.Close()
                 ' The column list and the value list are built in step, so their order must match.
                 ' Every value ends with a comma except the last one, Cuscode.
                 StrColumn = "cusname,"

@@ -75,6 +75,9 @@ Public Class JobCardSilverTests
                    Assert.Equal("SILVER SAVE", C("CusName")) : Assert.Equal("SILVER", C("Brand")) : Assert.Equal("ANKLET PAIR", C("Complaints"))
                    Assert.Equal("9876543210", Ui.Row(Setup.Company & "MAIN", "select Cell from Customer where CusCode=" & Val(C("CusCode")))("Cell"))
                    Assert.Equal("Job" & C("JobCardRecIssNo") & "-" & C("YearControl") & "1", C("JobCardNo"))
+                   ' Add clears the last customer's area and city with the rest of the customer.
+                   F.CboArea.Text = "ANNA NAGAR" : F.CboCity.Text = "CHENNAI" : Ui.Click(F.CmdAdd)
+                   Assert.Equal("", F.CboArea.Text) : Assert.Equal("", F.CboCity.Text)
                End Sub)
     End Sub
 
@@ -221,17 +224,13 @@ Public Class JobCardSilverTests
     <Fact> Public Sub SaveTakesTheNumberAfterOneAnotherWorkstationIsSaving()
         Ui.Run(Sub()
                    Open()
-                   Begin("71", "1")
-                   ' Another workstation has taken the next job card number and commits a moment later.
-                   Dim Other As New SqlConnection(Setup.ConStr(conset.TRANDB)) : Other.Open()
-                   Dim T = Other.BeginTransaction()
-                   Call New SqlCommand("update BControl set JobCardNo=isnull(JobCardNo,0)+1", Other, T).ExecuteNonQuery()
-                   Dim Taken = CLng(New SqlCommand("select JobCardNo from BControl", Other, T).ExecuteScalar())
-                   Call New Threading.Thread(Sub()
-                                                 Threading.Thread.Sleep(3000) : T.Commit() : Other.Close()
-                                             End Sub).Start()
+                   Begin("73", "1")
+                   ' Other workstations have taken the next job card number and customer code, and commit a moment later.
+                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardNo")
+                   Dim TakenCode = Setup.OtherWorkstationTakes(Setup.Company & "MAIN", "Code", "CusCode", 6)
                    Finish("SILVER TWIN", "91.6")
-                   Assert.Equal(Taken + 1, CLng(Card("71", "0001")("JobCardRecIssNo")))
+                   Dim C = Card("73", "0001")
+                   Assert.Equal(Taken + 1, CDec(C("JobCardRecIssNo"))) : Assert.Equal(TakenCode + 1, CDec(C("CusCode")))
                End Sub)
     End Sub
 End Class

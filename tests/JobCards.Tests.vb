@@ -167,15 +167,9 @@ Public Class JobCardTests
                    Pick(F.CboJobCardNo, JobNo)
                    Ui.Key(F.DtpDeliveryDate, Keys.Enter) : Type(F.CboStaff, "MANI")
                    ' Another workstation has taken the next delivery number and commits a moment later.
-                   Dim Other As New SqlConnection(Setup.ConStr(conset.TRANDB)) : Other.Open()
-                   Dim T = Other.BeginTransaction()
-                   Call New SqlCommand("update BControl set JobCardDeliveryNo=isnull(JobCardDeliveryNo,0)+1", Other, T).ExecuteNonQuery()
-                   Dim Taken = CLng(New SqlCommand("select JobCardDeliveryNo from BControl", Other, T).ExecuteScalar())
-                   Call New Threading.Thread(Sub()
-                                                 Threading.Thread.Sleep(3000) : T.Commit() : Other.Close()
-                                             End Sub).Start()
+                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardDeliveryNo")
                    Ui.Key(F.TxtBalance, Keys.Enter)
-                   Assert.Equal(Taken + 1, CLng(Card(JobNo)("DeliveryNo")))
+                   Assert.Equal(Taken + 1, CDec(Card(JobNo)("DeliveryNo")))
                End Sub)
     End Sub
 
@@ -196,16 +190,11 @@ Public Class JobCardTests
     <Fact> Public Sub EntryTakesTheNumberAfterOneAnotherWorkstationIsSaving()
         Setup.Start()
         Ui.Run(Sub()
-                   ' Another workstation has taken the next job card number and commits a moment later.
-                   Dim Other As New SqlConnection(Setup.ConStr(conset.TRANDB)) : Other.Open()
-                   Dim T = Other.BeginTransaction()
-                   Call New SqlCommand("update BControl set JobCardNo=isnull(JobCardNo,0)+1", Other, T).ExecuteNonQuery()
-                   Dim Taken = CLng(New SqlCommand("select JobCardNo from BControl", Other, T).ExecuteScalar())
-                   Call New Threading.Thread(Sub()
-                                                 Threading.Thread.Sleep(3000) : T.Commit() : Other.Close()
-                                             End Sub).Start()
+                   ' Other workstations have taken the next job card number and customer code, and commit a moment later.
+                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardNo")
+                   Dim TakenCode = Setup.OtherWorkstationTakes(Setup.Company & "MAIN", "Code", "CusCode", 6)
                    Dim JobNo = NewCard("ENTRY TWIN CUSTOMER", "0")
-                   Assert.Equal(Taken + 1, CLng(Card(JobNo)("JobCardRecIssNo")))
+                   Assert.Equal(Taken + 1, CDec(Card(JobNo)("JobCardRecIssNo"))) : Assert.Equal(TakenCode + 1, CDec(Card(JobNo)("CusCode")))
                End Sub)
     End Sub
 End Class

@@ -25,6 +25,18 @@ Public Module Setup
         Return "Data Source=127.0.0.1," & Port & ";Initial Catalog=" & Db & ";User ID=sa;Password=sa"
     End Function
 
+    ''' <summary>Another workstation advances the counter Column of Table in Db in a transaction of its own and commits
+    ''' it Seconds later; returns the number it took.</summary>
+    Public Function OtherWorkstationTakes(ByVal Db As String, ByVal Table As String, ByVal Column As String, Optional ByVal Seconds As Integer = 3) As Decimal
+        Dim Other As New SqlConnection(ConStr(Db)) : Other.Open()
+        Dim T = Other.BeginTransaction()
+        Call New SqlCommand("update " & Table & " set " & Column & "=isnull(" & Column & ",0)+1", Other, T).ExecuteNonQuery()
+        OtherWorkstationTakes = CDec(New SqlCommand("select " & Column & " from " & Table, Other, T).ExecuteScalar())
+        Call New Threading.Thread(Sub()
+                                      Threading.Thread.Sleep(Seconds * 1000) : T.Commit() : Other.Close()
+                                  End Sub).Start()
+    End Function
+
     ''' <summary>Runs one test of this project again in a child test run with company Code and its own temp folder Tmp
     ''' (so its own settings folder), for a job that ends the program (End); returns what the run printed.</summary>
     Public Function Child(ByVal Test As String, ByVal Code As String, ByVal Tmp As String) As String
