@@ -120,6 +120,11 @@ Partial Public Class FrmJobCardEntryS
                         cmd.Transaction = Cntrn1
                         cmd.CommandText = "Update Bcontrol set RefNo=RefNo"
                         cmd.ExecuteNonQuery()
+                        ' Read again under the lock just taken, so a card saved meanwhile on another workstation is counted.
+                        cmd.CommandText = "Select isnull(RefNo,1) RefNo,isnull(JobCardNo,1) JobCardNo from BControl"
+                        Rdr = cmd.ExecuteReader
+                        If Rdr.Read Then IRefNo = Rdr("RefNo") : ICNo = Rdr("JobCardNo")
+                        Rdr.Close()
                         For I = NextSNo To Val(TxtSNo.Text) - 1
                             Rdr = conset.SKDATA("Select * from JobWorks with (nolock) where isnull(IMEINO,'')='" & Format(I, "0000") & "' and isnull(BookNo,'')='" & Replace(Trim(TxtBookNo.Text), "'", "''") & "'", TranCon)
                             If Rdr.Read = False Then

@@ -110,10 +110,12 @@ Public Class JobCardSilverTests
                    Begin("31", "101")
                    Ui.Reply = DialogResult.Yes
                    Finish("SILVER HUNDRED ONE", "91.6")
+                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardNo")
                    Begin("31", "105")
                    Assert.Contains("Are You Generate Missing S.No", Ui.Messages)
                    For Each SNo In {"0102", "0103", "0104"}
                        Dim C = Card("31", SNo)
+                       Assert.Equal(Taken + CDec(SNo) - 101, CDec(C("JobCardRecIssNo")))
                        Assert.Equal("", C("CusName")) : Assert.Equal(0D, CDec(C("CusCode"))) : Assert.Equal(4, CInt(C("ProjectCode")))
                    Next
                    Assert.Null(Card("31", "0100"))
