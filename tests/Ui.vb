@@ -24,6 +24,10 @@ Public Module Ui
                                 End Sub)
             T.IsBackground = True : T.SetApartmentState(ApartmentState.STA) : T.Start()
             Ready.WaitOne()
+            ' The loop ends before the run unloads, so no paint is cut off while finalizers free its fonts (libgdiplus aborts on that).
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                                 Host.BeginInvoke(New Action(AddressOf Application.ExitThread)) : T.Join(10000)
+                                                             End Sub
         End If
         Host.Invoke(Act)
     End Sub
