@@ -69,9 +69,14 @@ Public Class JobCardSilverTests
     <Fact> Public Sub SaveOnEnterInFinenessWritesCardAndCustomer()
         Ui.Run(Sub()
                    Open()
-                   Begin("11", "1") : Finish("SILVER SAVE", "91.6")
+                   Begin("11", "1")
+                   ' Other workstations have taken the next job card number and customer code, and commit a moment later.
+                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardNo")
+                   Dim TakenCode = Setup.OtherWorkstationTakes(Setup.Company & "MAIN", "Code", "CusCode", 6)
+                   Finish("SILVER SAVE", "91.6")
                    Assert.Contains("Do You Want Save", Ui.Messages)
                    Dim C = Card("11", "0001")
+                   Assert.Equal(Taken + 1, CDec(C("JobCardRecIssNo"))) : Assert.Equal(TakenCode + 1, CDec(C("CusCode")))
                    Assert.Equal("SILVER SAVE", C("CusName")) : Assert.Equal("SILVER", C("Brand")) : Assert.Equal("ANKLET PAIR", C("Complaints"))
                    Assert.Equal("9876543210", Ui.Row(Setup.Company & "MAIN", "select Cell from Customer where CusCode=" & Val(C("CusCode")))("Cell"))
                    Assert.Equal("Job" & C("JobCardRecIssNo") & "-" & C("YearControl") & "1", C("JobCardNo"))
@@ -220,19 +225,6 @@ Public Class JobCardSilverTests
                    PickFile = Nothing : Ui.Click(F.cmdFile)
                    Finish("SILVER CANCEL", "91.6")
                    Assert.Equal(Snap, Photo("63"))
-               End Sub)
-    End Sub
-
-    <Fact> Public Sub SaveTakesTheNumberAfterOneAnotherWorkstationIsSaving()
-        Ui.Run(Sub()
-                   Open()
-                   Begin("73", "1")
-                   ' Other workstations have taken the next job card number and customer code, and commit a moment later.
-                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardNo")
-                   Dim TakenCode = Setup.OtherWorkstationTakes(Setup.Company & "MAIN", "Code", "CusCode", 6)
-                   Finish("SILVER TWIN", "91.6")
-                   Dim C = Card("73", "0001")
-                   Assert.Equal(Taken + 1, CDec(C("JobCardRecIssNo"))) : Assert.Equal(TakenCode + 1, CDec(C("CusCode")))
                End Sub)
     End Sub
 End Class

@@ -71,11 +71,15 @@ Public Class JobCardTests
                    Dim Pages = 0
                    AddHandler Forms.FrmJobCardEntry.SKPrint.PrintPage, Sub(S, E) Pages += 1
                    PrintReply = "Yes"
+                   ' Other workstations have taken the next job card number and customer code, and commit a moment later.
+                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardNo")
+                   Dim TakenCode = Setup.OtherWorkstationTakes(Setup.Company & "MAIN", "Code", "CusCode", 6)
                    Dim JobNo = NewCard("ENTRY CUSTOMER", "500")
                    PrintReply = "No"
                    Assert.Contains("Do You Want Print ?", Ui.Messages)
                    Assert.Equal(1, Pages)
                    Dim C = Card(JobNo)
+                   Assert.Equal(Taken + 1, CDec(C("JobCardRecIssNo"))) : Assert.Equal(TakenCode + 1, CDec(C("CusCode")))
                    Dim Cus = Ui.Row(Setup.Company & "MAIN", "select * from Customer where CusCode=" & Val(C("CusCode")))
                    Assert.Equal("ENTRY CUSTOMER", Cus("CusName")) : Assert.Equal("9876543210", Cus("Cell"))
                    Assert.Equal(500D, CDec(C("Advance"))) : Assert.Equal("RAMESH", C("RecdStaff"))
@@ -145,31 +149,18 @@ Public Class JobCardTests
                    Assert.Equal("700.00", F.TxtBalance.Text)
                    Ui.Key(F.DtpDeliveryDate, Keys.Enter) : Type(F.CboStaff, "MANI") : Type(F.TxtDiscount, "100")
                    F.ChkWarranty.Checked = True : Ui.Key(F.ChkWarranty, Keys.Enter) : Type(F.CboWarranty, "3 MONTHS")
+                   ' Another workstation has taken the next delivery number and commits a moment later.
+                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardDeliveryNo")
                    PrintReply = "Yes"
                    Ui.Key(F.TxtBalance, Keys.Enter)
                    PrintReply = "No"
                    Dim C = Card(JobNo)
                    Assert.Equal("MANI", C("DeliveryStaff")) : Assert.Equal(1100D, CDec(C("TotalAmt"))) : Assert.Equal("W", C("WarrantyFlag"))
+                   Assert.Equal(Taken + 1, CDec(C("DeliveryNo")))
                    Assert.Contains("Delivery No : " & C("DeliveryNo"), Ui.Messages)
                    Assert.Equal(4, CInt(Ui.Row(conset.TRANDB, "select count(*) N from Collection where BillNo='" & C("DeliveryBillNo") & "'")("N")))
                    Assert.Equal(1, Pages)
                    Assert.NotNull(Ui.Row(Setup.Company & "MAIN", "select SEND from SMSTable where Message like '%No: " & JobNo & " Delivered Date : " & Format(CDate(C("DeliveryTime")), "dd/MMM/yyyy hh:mm tt") & " %'"))
-               End Sub)
-    End Sub
-
-    <Fact> Public Sub DeliveryTakesTheNumberAfterOneAnotherWorkstationIsSaving()
-        Setup.Start()
-        Ui.Run(Sub()
-                   Dim JobNo = NewCard("DELIVERY TWIN CUSTOMER", "0")
-                   MarkReady(JobNo)
-                   Menu(Forms.MainForm.MnuJobCardDelivery)
-                   Dim F = Forms.FrmJobCardDelivery
-                   Pick(F.CboJobCardNo, JobNo)
-                   Ui.Key(F.DtpDeliveryDate, Keys.Enter) : Type(F.CboStaff, "MANI")
-                   ' Another workstation has taken the next delivery number and commits a moment later.
-                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardDeliveryNo")
-                   Ui.Key(F.TxtBalance, Keys.Enter)
-                   Assert.Equal(Taken + 1, CDec(Card(JobNo)("DeliveryNo")))
                End Sub)
     End Sub
 
@@ -184,17 +175,6 @@ Public Class JobCardTests
                    Assert.Contains("Update Success", Ui.Messages)
                    Dim C = Card(JobNo)
                    Assert.Equal("SURESH", C("ReturnStaff")) : Assert.Equal(Today, CDate(C("ReturnDate")))
-               End Sub)
-    End Sub
-
-    <Fact> Public Sub EntryTakesTheNumberAfterOneAnotherWorkstationIsSaving()
-        Setup.Start()
-        Ui.Run(Sub()
-                   ' Other workstations have taken the next job card number and customer code, and commit a moment later.
-                   Dim Taken = Setup.OtherWorkstationTakes(conset.TRANDB, "BControl", "JobCardNo")
-                   Dim TakenCode = Setup.OtherWorkstationTakes(Setup.Company & "MAIN", "Code", "CusCode", 6)
-                   Dim JobNo = NewCard("ENTRY TWIN CUSTOMER", "0")
-                   Assert.Equal(Taken + 1, CDec(Card(JobNo)("JobCardRecIssNo"))) : Assert.Equal(TakenCode + 1, CDec(Card(JobNo)("CusCode")))
                End Sub)
     End Sub
 End Class
