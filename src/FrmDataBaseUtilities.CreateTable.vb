@@ -16,8 +16,7 @@ Partial Public Class FrmDataBaseUtilities
         ''ALTER FOR ALL ERP
 
         'changed here to ensure that tran of one unit does not conflict with another unit
-        ' Zeros that end the branch number go in front of it, so branch 10 tags with .01, apart from branch 1's .1.
-        Dim BranchTag As String = CStr(Val(DefaultBranch)).TrimEnd("0"c).PadLeft(Len(CStr(Val(DefaultBranch))), "0"c)
+        ' BranchTag (conset) puts zeros that end the branch number in front of it, so branch 10 tags with .01, apart from branch 1's .1.
 
         SKCREATE("update BControl set RefNo=isnull(refno,0)+." & BranchTag & " where isnull(refno,0)-FLOOR(isnull(refno,0))=0", TranCon)
         ' This and the TranCon line above append the branch as a decimal fraction to whole

@@ -651,5 +651,13 @@ Partial Module conset
     ''' </summary>
     Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hWnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As Integer) As Integer
 
+    ''' <summary>
+    ''' The decimal digits that tag a unit's whole counters with its DefaultBranch: zeros that end the branch number go in
+    ''' front of it, so branch 10 gives "01", apart from branch 1's "1"; 3 gives "3" and 12 gives "12".
+    ''' </summary>
+    Public Function BranchTag() As String
+        Return CStr(Val(DefaultBranch)).TrimEnd("0"c).PadLeft(Len(CStr(Val(DefaultBranch))), "0"c)
+    End Function
+
 
 End Module

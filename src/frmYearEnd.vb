@@ -1378,12 +1378,12 @@ Public Class frmYearEnd
                 ProgressBar1.Refresh()
 
 
-                ' RefNo gets "+." and the branch number appended as text. RefNo 0 with
+                ' RefNo gets "+." and BranchTag appended as text. RefNo 0 with
                 ' DefaultBranch "3" becomes 0.3, with "12" 0.12, and with "10" 0.01 (zeros that end the
                 ' branch go in front), apart from "1"'s 0.1. YearControl is the
                 ' two two-digit years joined, 1516 for a 2015 closing date. There is no WHERE, so
                 ' every BControl row changes.
-                conset.SKCREATE("update " & Trim(SKNEXTCon) & ".dbo.BControl set RefNo=isnull(refno,0)+." & CStr(Val(DefaultBranch)).TrimEnd("0"c).PadLeft(Len(CStr(Val(DefaultBranch))), "0"c) & ",YearControl=" & Mid(nextyearstr, Len(nextyearstr) - 1, Len(nextyearstr)) & Mid(nextyearstr + 1, Len(nextyearstr) - 1, Len(nextyearstr)), SKConMast)
+                conset.SKCREATE("update " & Trim(SKNEXTCon) & ".dbo.BControl set RefNo=isnull(refno,0)+." & BranchTag() & ",YearControl=" & Mid(nextyearstr, Len(nextyearstr) - 1, Len(nextyearstr)) & Mid(nextyearstr + 1, Len(nextyearstr) - 1, Len(nextyearstr)), SKConMast)
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 ProgressBar1.Refresh()
 
